@@ -1,0 +1,138 @@
+using System;
+using System.Reflection;
+using System.IO;
+using System.Windows.Forms;
+using System.CodeDom.Compiler;
+using Microsoft.CSharp;
+
+namespace Subassembly
+{
+    internal class CSG3071ECut8RuralInterstate
+    {
+        private static object _subassemblyProxy;
+
+        private static MethodInfo _DrawMethod;
+
+        private static MethodInfo _GetLogicalNamesMethod;
+
+        private static MethodInfo _GetInputParametersMethod;
+
+        private static MethodInfo _GetOutputParametersMethod;
+
+        static CSG3071ECut8RuralInterstate()
+        {
+            _subassemblyProxy = null;
+            _DrawMethod = null;
+            _GetLogicalNamesMethod = null;
+            _GetInputParametersMethod = null;
+            _GetOutputParametersMethod = null;
+            string directoryName = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
+            string name = Path.Combine(directoryName, "8e158143ff2747499b3d032a2512461d_Proxy.dll");
+            string directoryName2 = Path.GetDirectoryName(Application.ExecutablePath);
+            string path = Path.Combine(directoryName2, "ProxyDllTemplate.tpl");
+            bool flag = false;
+            // A missing library always forces a build; an existing one is rebuilt only when the
+            // template's write time is strictly later than the library's.
+            if (!File.Exists(name))
+            {
+                flag = true;
+            }
+            else if (File.Exists(path))
+            {
+                DateTime lastWriteTime = File.GetLastWriteTime(name);
+                DateTime lastWriteTime2 = File.GetLastWriteTime(path);
+                if (lastWriteTime < lastWriteTime2)
+                {
+                    flag = true;
+                }
+            }
+            else
+            {
+                // If the cached library exists but the template is missing, nothing is loaded, so
+                // every method field stays null and each forwarding call then throws on the null
+                // MethodInfo.
+                return;
+            }
+            if (flag)
+            {
+                // The template's three placeholders are filled textually before compiling, so the
+                // generated type name must match the one looked up in InitializeMethods.
+                string text = File.ReadAllText(path);
+                string sourceCodes = text.Replace("%SubassemblyClassName_Proxy%", "CSG3071ECut8RuralInterstate")
+                   .Replace("%XamlFileName_Proxy%", "8e158143ff2747499b3d032a2512461d")
+                   .Replace("%Version_Proxy%", "10.5.604.0");
+                string item = "System.Windows.Forms.dll";
+                string item2 = "Microsoft.CSharp.dll";
+                string item3 = "System.dll";
+                string[] assembliesReferenced = new string[3]
+                {
+                   item,
+                   item2,
+                   item3
+                };
+                // The old library is deleted before compiling; if the compile then fails, the
+                // exception escapes the static constructor and this type stays unusable for the
+                // rest of the process.
+                if (File.Exists(name)) File.Delete(name);
+                CompileCodes(sourceCodes, assembliesReferenced, name);
+            }
+            InitializeMethods(name);
+        }
+
+        private static void InitializeMethods(string dllFile)
+        {
+            // Any load or lookup failure is swallowed, leaving fields null; the same
+            // null-invocation failure then appears later at the first forwarding call.
+            try
+            {
+                Assembly assembly = Assembly.LoadFrom(dllFile);
+                Type type = assembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CSG3071ECut8RuralInterstate", throwOnError: true);
+                _DrawMethod = type.GetMethod("Draw");
+                _GetLogicalNamesMethod = type.GetMethod("GetLogicalNames");
+                _GetInputParametersMethod = type.GetMethod("GetInputParameters");
+                _GetOutputParametersMethod = type.GetMethod("GetOutputParameters");
+                // One shared instance serves all objects of this class, since every forwarding
+                // method uses the static proxy.
+                _subassemblyProxy = Activator.CreateInstance(type);
+            }
+            catch (Exception)
+            {
+            }
+        }
+
+        private static void CompileCodes(string sourceCodes, string[] assembliesReferenced, string outputDLLPath)
+        {
+            CompilerParameters compilerParameters = new CompilerParameters(assembliesReferenced, outputDLLPath, includeDebugInformation: true);
+            compilerParameters.GenerateExecutable = false;
+            using (CSharpCodeProvider cSharpCodeProvider = new CSharpCodeProvider())
+            {
+                CompilerResults compilerResults = cSharpCodeProvider.CompileAssemblyFromSource(compilerParameters, sourceCodes);
+                if (compilerResults.Errors.HasErrors)
+                {
+                    throw new ApplicationException("Failed to compile assembly from source!" + compilerResults.Errors.ToString());
+                }
+            }
+        }
+
+        public void Draw()
+        {
+            // Invoked with no arguments, so the target Draw must take no parameters.
+            _DrawMethod.Invoke(_subassemblyProxy, null);
+        }
+
+        public void GetLogicalNames()
+        {
+            _GetLogicalNamesMethod.Invoke(_subassemblyProxy, null);
+        }
+
+        public void GetOutputParameters()
+        {
+            _GetOutputParametersMethod.Invoke(_subassemblyProxy, null);
+        }
+
+        public void GetInputParameters()
+        {
+            _GetInputParametersMethod.Invoke(_subassemblyProxy, null);
+        }
+    }
+}

@@ -1,0 +1,165 @@
+namespace Subassembly
+{
+	using System;
+	using System.Windows.Forms;
+	using System.IO;
+	using System.Reflection;
+	using System.CodeDom.Compiler;
+
+	class CSG3071EFillShallow
+	{
+		/// <summary>
+		/// Static constructor that creates the proxy instance for this subassembly.
+		/// </summary>
+
+		static CSG3071EFillShallow()
+		{
+			// A proxy assembly is generated on demand for a specific subassembly.
+			_subassemblyProxy = null;
+			_DrawMethod = null;
+			_GetLogicalNamesMethod = null;
+			_GetInputParametersMethod = null;
+			_GetOutputParametersMethod = null;
+
+		string codeBaseDir = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
+		string dllFile = Path.Combine(codeBaseDir, @"821fcb6676924d31a4215a27846df866_Proxy.dll");
+		string executingAssemblyDir = Path.GetDirectoryName(Application.ExecutablePath);
+		string codesTemplateFile = Path.Combine(executingAssemblyDir, @"ProxyDllTemplate.tpl");
+		bool generateDLL = false;
+
+		if (!File.Exists(dllFile))
+		{
+			// Proxy DLL doesn't exist, we shoud generate
+			generateDLL = true;
+		}
+		else
+		{
+			// Check existing proxy DLL's timestamp. If it's older than the template file, re-generate a new one.
+			if (File.Exists(codesTemplateFile))
+			{
+				// Local write times are compared, so a template saved at the same instant as the
+				// DLL does not trigger a rebuild.
+				DateTime dllLastWrite = File.GetLastWriteTime(dllFile);
+				DateTime transformerLastWrite = File.GetLastWriteTime(codesTemplateFile);
+				if (dllLastWrite < transformerLastWrite)
+				{
+					generateDLL = true;
+				}
+			}
+			else
+			{
+				// An existing DLL with no template beside the host is never loaded here, so every
+				// method field stays null and each public call throws.
+				return;
+			}
+		}
+
+		if (generateDLL)
+		{
+				// Read source codes from template.
+				string codestemplate = File.ReadAllText(codesTemplateFile);
+				
+				// Replace & to generate codes
+				string codes = codestemplate.Replace("%SubassemblyClassName_Proxy%", "CSG3071EFillShallow");
+				// These placeholders must match the template text exactly, or they pass through
+				// unreplaced into the compiled source.
+				codes = codes.Replace("%XamlFileName_Proxy%", "821fcb6676924d31a4215a27846df866");
+				codes = codes.Replace("%Version_Proxy%", "10.5.604.0");
+
+				// The referenced assemblies
+				string assembly1 = "System.Windows.Forms.dll";
+				string assembly2	= "Microsoft.CSharp.dll";
+				string assembly3 = "System.dll";
+	string[] assemblies = new string[] { assembly1,	assembly2, assembly3 };
+				
+				// Delete existing file. If not, compiler may complain
+				if (File.Exists( dllFile))
+				{
+					File.Delete(dllFile);
+}
+				// Compile source codes into a proxy .Net assembly
+				CompileCodes(codes, assemblies, dllFile);
+			}
+			
+			// Runs even when compilation was skipped, so an up-to-date DLL from an earlier run is
+			// loaded as is.
+			InitializeMethods(dllFile);
+		}
+		
+		/// <summary>
+		/// Initialize all methods that exposed by proxy object
+		/// </summary>
+		static void InitializeMethods(string dllFile)
+		{
+			// Any load or lookup failure is swallowed, which leaves the fields null or partly set,
+			// and the failure only shows later as an exception from a public call.
+			try
+			{
+				// Load the proxy assembly
+				Assembly proxyAssembly = Assembly.LoadFrom(dllFile);
+				// Activate an instance of subassembly proxy
+				Type subassemblyProxyType = proxyAssembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CSG3071EFillShallow", true);
+				
+				_DrawMethod = subassemblyProxyType.GetMethod("Draw");
+				_GetLogicalNamesMethod = subassemblyProxyType.GetMethod("GetLogicalNames");
+				_GetInputParametersMethod = subassemblyProxyType.GetMethod("GetInputParameters");
+				_GetOutputParametersMethod = subassemblyProxyType.GetMethod("GetOutputParameters");	
+
+				_subassemblyProxy = Activator.CreateInstance(subassemblyProxyType);
+			}
+			catch (Exception)
+			{
+				
+			}
+		}
+
+		/// <summary>
+		/// Compile source codes into an assembly
+		/// </summary>
+		static void CompileCodes(string sourceCodes, string[] assembliesReferenced, string outputDLLPath)
+		{
+			// The third argument keeps the compiled assembly in memory as well as writing it to
+			// outputDLLPath.
+			CompilerParameters parameters = new CompilerParameters(assembliesReferenced, outputDLLPath, true);
+			parameters. GenerateExecutable = false;
+			using (Microsoft.CSharp.CSharpCodeProvider csharpProvider = new Microsoft.CSharp.CSharpCodeProvider())
+			{
+
+				CompilerResults results = csharpProvider.CompileAssemblyFromSource(parameters, new string[]{ sourceCodes});
+				if (results.Errors.HasErrors)
+				{
+					// Errors propagate out of the static constructor, so the class fails as a
+					// TypeInitializationException and stays unusable for the rest of the process.
+					throw new ApplicationException("Failed to compile assembly from source!" + results.Errors.ToString());
+				}
+			}
+		}
+
+		/// <summary>
+		/// Each call forwards with no arguments to the same proxy instance that every caller
+		/// shares.
+		/// </summary>
+		public void Draw()
+		{
+			_DrawMethod.Invoke(_subassemblyProxy, null);
+		}
+		public void GetLogicalNames()
+		{
+			_GetLogicalNamesMethod.Invoke(_subassemblyProxy, null);
+		}
+		public void GetOutputParameters()
+		{
+			_GetOutputParametersMethod.Invoke(_subassemblyProxy, null);
+		}
+		public void GetInputParameters()
+		{
+			_GetInputParametersMethod.Invoke(_subassemblyProxy, null);
+		}
+	
+		private static object _subassemblyProxy;
+		private static MethodInfo _DrawMethod;
+		private static MethodInfo _GetLogicalNamesMethod;
+		private static MethodInfo _GetInputParametersMethod;
+		private static MethodInfo _GetOutputParametersMethod;
+	}
+}

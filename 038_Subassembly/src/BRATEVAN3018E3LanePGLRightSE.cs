@@ -1,0 +1,136 @@
+using System;
+using Microsoft.Win32;
+
+namespace Subassembly
+{
+	internal class BRATEVAN3018E3LanePGLRightSE
+	{
+		// This uses lazy initialization to avoid compiling
+		// the decorated source unless necessary.
+		static object _subassemblyProxy = null;
+		static System.Reflection.MethodInfo _DrawMethod = null;
+		static System.Reflection.MethodInfo _GetLogicalNamesMethod = null;
+		static System.Reflection.MethodInfo _GetInputParametersMethod = null;
+		static System.Reflection.MethodInfo _GetOutputParametersMethod = null;
+		/// <summary>
+		/// Runs once per AppDomain before first use; the DLL sits next to this assembly, while the
+		/// template is looked up next to the host executable.
+		/// </summary>
+		static BRATEVAN3018E3LanePGLRightSE()
+		{
+			bool compileDll = false;
+			string proxyInformationFilePath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location);
+			string outputDLLPath = System.IO.Path.Combine(proxyInformationFilePath, "fbd6da4c7a8f4cb8a3efcd40c5dd8334_Proxy.dll");
+			
+            string exePath= System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath);
+            string tplPath = System.IO.Path.Combine(exePath, "ProxyDllTemplate.tpl");
+            
+            if (System.IO.File.Exists(outputDLLPath))
+            {
+				if (System.IO.File.Exists(tplPath))
+				{
+					System.DateTime outputDLLDateTime = System.IO.File.GetLastWriteTime(outputDLLPath);
+					System.DateTime xmlDateTime = System.IO.File.GetLastWriteTime(tplPath);
+				
+					// A template newer than the DLL forces a rebuild; if the template is absent
+					// the existing DLL is kept as is.
+					if (outputDLLDateTime < xmlDateTime)
+					{
+						compileDll = true;
+					}
+				}
+            }
+            else
+            {
+				// With no DLL at all, compilation is attempted even if the template is missing, so
+				// ReadAllText throws inside the static constructor and the type becomes unusable.
+				compileDll = true;
+            }
+			if (compileDll)
+            {
+				//Assuming the Proxydll template resides in the same directory as the executable
+				string compiledProxyDLLSource = System.IO.File.ReadAllText(tplPath);
+				string strCASCompiledProxyDLLSource = compiledProxyDLLSource.Replace("%SubassemblyClassName_Proxy%", "BRATEVAN3018E3LanePGLRightSE");
+				strCASCompiledProxyDLLSource = strCASCompiledProxyDLLSource.Replace("%XamlFileName_Proxy%", "fbd6da4c7a8f4cb8a3efcd40c5dd8334");
+				strCASCompiledProxyDLLSource = strCASCompiledProxyDLLSource.Replace("%Version_Proxy%", "10.5.604.0");
+				
+				string windowsFormDLL = "System.Windows.Forms.dll";
+				string csharpDLL = "Microsoft.CSharp.dll";
+				string systemDLL = "System.dll";
+				string[] referenceAssemblies = new string[3] { windowsFormDLL, csharpDLL, systemDLL};
+				
+				// The old DLL is removed first so a failed compile cannot leave a stale library to
+				// be loaded below.
+				if (System.IO.File.Exists(outputDLLPath))
+				{
+					System.IO.File.Delete(outputDLLPath);
+				}
+				
+				CompileCodes(strCASCompiledProxyDLLSource, referenceAssemblies, outputDLLPath);
+            }
+            
+			InitializeMethods(outputDLLPath);
+		}
+		
+		private static void InitializeMethods(string dllFile)
+		{
+			try 
+			{
+				System.Reflection.Assembly subassemblyProxyAssembly = System.Reflection.Assembly.LoadFrom(dllFile);
+				// Passing true makes a missing type throw, which is then swallowed by the catch
+				// below, leaving every field null.
+				Type _subassemblyProxyType = subassemblyProxyAssembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.BRATEVAN3018E3LanePGLRightSE", true);
+				_DrawMethod = _subassemblyProxyType.GetMethod("Draw");
+				_GetLogicalNamesMethod = _subassemblyProxyType.GetMethod("GetLogicalNames");
+				_GetInputParametersMethod = _subassemblyProxyType.GetMethod("GetInputParameters");
+				_GetOutputParametersMethod = _subassemblyProxyType.GetMethod("GetOutputParameters");
+				// Any load or reflection failure leaves the method fields and proxy null, so the
+				// public wrappers later fail with a NullReferenceException rather than here.
+				_subassemblyProxy =  System.Activator.CreateInstance(_subassemblyProxyType);
+			}
+			catch (Exception)
+			{
+			}
+		}
+		
+		private static void CompileCodes(string sourceCodes, string[] assembliesReferenced, string outputDLLPath)
+		{
+			// The third argument asks the compiler to keep debug information alongside the output
+			// DLL.
+			System.CodeDom.Compiler.CompilerParameters cmpParams = new System.CodeDom.Compiler.CompilerParameters(assembliesReferenced, outputDLLPath, true);
+			cmpParams.GenerateExecutable = false;
+			
+			using (Microsoft.CSharp.CSharpCodeProvider provider = new Microsoft.CSharp.CSharpCodeProvider())
+            {
+            	System.CodeDom.Compiler.CompilerResults results = provider.CompileAssemblyFromSource(cmpParams, sourceCodes);
+            	if (results.Errors.HasErrors == true)
+            	{
+            		throw new System.ApplicationException("Failed to compile assembly from source!" +results.Errors.ToString());
+            	}
+            }
+		}
+		
+		/// <summary>
+		/// Results of the proxied calls are discarded; these wrappers only trigger the side
+		/// effects.
+		/// </summary>
+		public void Draw()
+		{
+			_DrawMethod.Invoke(_subassemblyProxy, null);
+		}
+		public void GetLogicalNames()
+		{
+			_GetLogicalNamesMethod.Invoke(_subassemblyProxy, null);
+		}
+		public void GetOutputParameters()
+		{
+			_GetOutputParametersMethod.Invoke(_subassemblyProxy, null);
+		}
+		public void GetInputParameters()
+		{
+			_GetInputParametersMethod.Invoke(_subassemblyProxy, null);
+		}
+		
+	}
+	
+}

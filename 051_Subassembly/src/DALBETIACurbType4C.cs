@@ -1,0 +1,170 @@
+using System;
+using System.IO;
+using System.Reflection;
+using Microsoft.CSharp;
+using System.CodeDom;
+using System.CodeDom.Compiler;
+using System.Windows.Forms;
+
+namespace Subassembly
+{
+  internal class DALBETIACurbType4C
+  {
+    /// <summary>
+    /// Runs once per AppDomain, before the first use of this class. An exception thrown here makes
+    /// the class unusable for the rest of the process.
+    /// </summary>
+    static DALBETIACurbType4C()
+    {
+      _subassemblyProxy = null;
+      _DrawMethod = null;
+      _GetLogicalNamesMethod = null;
+      _GetInputParametersMethod = null;
+      _GetOutputParametersMethod = null;
+
+      // The proxy dll is written next to this assembly, but the template is read from the host
+      // executable's folder. These two folders can differ.
+      string _assemblyPath = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location);
+
+      string _dllOutputPath = Path.Combine(_assemblyPath, @"d9e5eb3e472d4d039e0ba7221266f319_Proxy.dll");
+
+      string _executablePath = Path.GetDirectoryName(Application.ExecutablePath);
+      string _templatePath = Path.Combine(_executablePath, @"ProxyDllTemplate.tpl");
+
+      bool shouldCloneSourceCodeAndCompile = false;
+
+      // Clone the source codes from ProxyDllTemplate.tpl and compile the new set of source
+      // codes into a new proxy dll when the template is newer than the proxy dll or the
+      // proxy dll does not exist. Otherwise the existing proxy dll is reused.
+      if (!File.Exists(_dllOutputPath))
+      {
+        shouldCloneSourceCodeAndCompile = true;
+      }
+      else
+      {
+        if (File.Exists(_templatePath))
+        {
+          DateTime dllFileDateTime = File.GetLastWriteTime(_dllOutputPath);
+          DateTime sourceCodeFileDateTime = File.GetLastWriteTime(_templatePath);
+
+          // Rebuilds only when the template's last-write time is strictly later than the dll's.
+          // Equal timestamps keep the existing dll.
+          if (dllFileDateTime < sourceCodeFileDateTime)
+            shouldCloneSourceCodeAndCompile = true;
+        }
+        else
+        {
+          // No template found: leave without loading the proxy dll.
+          return;
+        }
+      }
+
+      if (shouldCloneSourceCodeAndCompile == true)
+      {
+        string _clonedSourceCodes = "";
+        string _templateSourceCodes = File.ReadAllText(_templatePath);
+        // Each Replace returns a new string. The placeholder tokens must match the template text
+        // exactly, or they stay in the source unchanged.
+        _clonedSourceCodes = _templateSourceCodes.Replace("%SubassemblyClassName_Proxy%", "DALBETIACurbType4C");
+        _clonedSourceCodes = _clonedSourceCodes.Replace("%XamlFileName_Proxy%", "d9e5eb3e472d4d039e0ba7221266f319");
+        _clonedSourceCodes = _clonedSourceCodes.Replace("%Version_Proxy%", "10.5.604.0");
+
+        string sWindowsFormsDll = "System.Windows.Forms.dll";
+        string sMicrosoftCSharpDll = "Microsoft.CSharp.dll";
+        string sSystemDll = "System.dll";
+
+        string[] ref_assemblies = { sWindowsFormsDll, 
+                                          sMicrosoftCSharpDll,
+                                          sSystemDll
+                                        };
+
+        // The old dll is removed before compiling, so a failed compile leaves no dll behind
+        // instead of the previous one.
+        if (File.Exists(_dllOutputPath)) 
+          File.Delete(_dllOutputPath);
+
+        CompileCodes(_clonedSourceCodes, ref_assemblies, _dllOutputPath);
+      }
+
+      InitializeMethods(_dllOutputPath);
+    }
+
+    /// <summary>
+    /// Any exception here is swallowed, so fields that were not yet assigned keep their null
+    /// values.
+    /// </summary>
+    static void InitializeMethods(string dllFile)
+    {
+      try
+      {
+        // Load compiled proxy DLL from file
+        System.Reflection.Assembly a = System.Reflection.Assembly.LoadFrom(dllFile);
+
+        // Retrieve the subassmebly proxy type
+        System.Type _subassemblyProxyType = a.GetType("Autodesk.SubassemblyComposer.CivilRuntime.DALBETIACurbType4C", true);
+
+        // GetMethod returns null rather than throwing when no public method has that name.
+        _DrawMethod = _subassemblyProxyType.GetMethod("Draw");
+        _GetLogicalNamesMethod =  _subassemblyProxyType.GetMethod("GetLogicalNames");
+        _GetInputParametersMethod = _subassemblyProxyType.GetMethod("GetInputParameters");
+        _GetOutputParametersMethod = _subassemblyProxyType.GetMethod("GetOutputParameters");
+
+        // The instance is created last, so it exists only if the type was resolved.
+        _subassemblyProxy = Activator.CreateInstance(_subassemblyProxyType);
+      }
+      catch (Exception)
+      {
+      }
+    }
+
+#region "Dynamic Source Codes Compilation Tools"
+    static void CompileCodes(string sourceCodes, string[] assembliesReferenced, string outputDLLPath)
+    {
+      // Setup the compiler options.
+      CompilerParameters compilerParameters = new CompilerParameters(assembliesReferenced, outputDLLPath, true);
+
+      // Output dll only.
+      compilerParameters.GenerateExecutable = false;
+
+      // Compile the source codes into the output dll.
+      using (CSharpCodeProvider codeProvider = new CSharpCodeProvider())
+      {
+        CompilerResults compileResults = codeProvider.CompileAssemblyFromSource(compilerParameters, sourceCodes);
+
+        if (compileResults.Errors.HasErrors)
+        {
+          throw new ApplicationException("Failed to compile assembly from source!" + compileResults.Errors.ToString());
+        }
+      }
+    }
+#endregion
+
+#region "Dynamically Compiled Codes Execution"
+    /// <summary>
+    /// The proxy instance is static, so every instance of this class forwards to the same object. A
+    /// null argument array means the proxy methods take no parameters.
+    /// </summary>
+    public void Draw()
+    {
+      _DrawMethod.Invoke(_subassemblyProxy, null);
+    }
+    public void GetLogicalNames()
+    {
+      _GetLogicalNamesMethod.Invoke(_subassemblyProxy, null);
+    }
+    public void GetOutputParameters()
+    {
+      _GetOutputParametersMethod.Invoke(_subassemblyProxy, null);
+    }
+    public void GetInputParameters()
+    {
+      _GetInputParametersMethod.Invoke(_subassemblyProxy, null);
+    }
+#endregion
+    private static object _subassemblyProxy;
+    private static System.Reflection.MethodInfo _DrawMethod;
+    private static System.Reflection.MethodInfo _GetLogicalNamesMethod;
+    private static System.Reflection.MethodInfo _GetInputParametersMethod;
+    private static System.Reflection.MethodInfo _GetOutputParametersMethod;
+  }
+}

@@ -1,0 +1,132 @@
+using System;
+using System.IO;
+using System.Reflection;
+using System.Windows.Forms;
+using System.CodeDom.Compiler;
+using Microsoft.Win32;
+using Microsoft.CSharp;
+
+namespace Subassembly
+{
+	internal class DALBETIACurbType6
+	{
+		private static object _subassemblyProxy;
+		private static MethodInfo _DrawMethod;
+		private static MethodInfo _GetLogicalNamesMethod;
+		private static MethodInfo _GetInputParametersMethod;
+		private static MethodInfo _GetOutputParametersMethod;
+		static DALBETIACurbType6()
+		{
+			_subassemblyProxy = null;
+			_DrawMethod = null;
+			_GetLogicalNamesMethod = null;
+			_GetInputParametersMethod = null;
+			_GetOutputParametersMethod = null;
+			
+			string proxyFolder = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
+			string subassemblyProxyDLLPath = Path.Combine(proxyFolder, "d0a87045b5574cbdb96a6ad975f60edd" + "_Proxy.dll");
+			string appFolder = Path.GetDirectoryName(Application.ExecutablePath);
+			string proxyDllTemplatePath = Path.Combine(appFolder, "ProxyDllTemplate.tpl");
+
+			bool needsCompilation = false;
+			if (File.Exists(subassemblyProxyDLLPath))
+			{
+			    if (File.Exists(proxyDllTemplatePath))
+			    {
+					DateTime proxyTime = File.GetLastWriteTime(subassemblyProxyDLLPath);
+				    DateTime templateTime = File.GetLastWriteTime(proxyDllTemplatePath);
+				    // Rebuild only when the template is strictly newer than the existing library;
+				    // equal timestamps reuse the library as it stands.
+				    if (proxyTime < templateTime)
+					    needsCompilation = true;
+				}
+			    else
+			    {
+				    // With a library present but no template, construction ends here without
+				    // loading it, so the method fields stay null and every forwarding call fails.
+				    return;
+			    }
+			}
+			else
+			{
+				// No library yet: compilation proceeds even if the template is missing, and
+				// reading it then throws out of the static constructor.
+				needsCompilation = true;
+			}
+
+			if (needsCompilation)
+			{
+                string sourceCodes = File.ReadAllText(proxyDllTemplatePath);
+                sourceCodes = sourceCodes.Replace("%SubassemblyClassName_Proxy%", "DALBETIACurbType6");
+                sourceCodes = sourceCodes.Replace("%XamlFileName_Proxy%", "d0a87045b5574cbdb96a6ad975f60edd");
+                sourceCodes = sourceCodes.Replace("%Version_Proxy%", "10.5.604.0");
+                string assemblyReferenced_0 = "System.Windows.Forms.dll";
+				string assemblyReferenced_1 = "Microsoft.CSharp.dll";
+				string assemblyReferenced_2 = "System.dll";
+				string[] assembliesReferenced = {assemblyReferenced_0, assemblyReferenced_1, assemblyReferenced_2}; 
+				// The old library is deleted first so the compiler can write a fresh file at the
+				// same path.
+				if (File.Exists(subassemblyProxyDLLPath))
+					File.Delete(subassemblyProxyDLLPath);
+				CompileCodes(sourceCodes, assembliesReferenced, subassemblyProxyDLLPath);
+			}
+
+			InitializeMethods(subassemblyProxyDLLPath);
+		}
+
+		private static void InitializeMethods(String dllFile)
+		{
+			// Any load or lookup failure is swallowed; the fields then stay null or partly set.
+			try
+			{
+				Assembly assemblyProxy = Assembly.LoadFrom(dllFile);
+				Type t = assemblyProxy.GetType("Autodesk.SubassemblyComposer.CivilRuntime.DALBETIACurbType6", true /*throwOnError*/);
+				_DrawMethod = t.GetMethod("Draw");
+				_GetLogicalNamesMethod = t.GetMethod("GetLogicalNames");
+				_GetInputParametersMethod = t.GetMethod("GetInputParameters");
+				_GetOutputParametersMethod = t.GetMethod("GetOutputParameters");
+				_subassemblyProxy = Activator.CreateInstance(t);
+			}
+			catch (Exception)
+			{
+			}
+		}
+
+		private static void CompileCodes(string sourceCodes, string[] assembliesReferenced, string outputDLLPath)
+		{
+			// Last argument true means the library is built in memory as well as written to
+			// outputDLLPath.
+			CompilerParameters compilerParameters = new CompilerParameters(assembliesReferenced, outputDLLPath, true);
+			compilerParameters.GenerateExecutable = false;
+			using (CSharpCodeProvider csProvider = new CSharpCodeProvider())
+			{
+				CompilerResults results = csProvider.CompileAssemblyFromSource(compilerParameters, sourceCodes);
+
+				if (results.Errors.HasErrors) {
+					// Throwing here escapes the static constructor, leaving this type unusable for
+					// the rest of the process.
+					throw new ApplicationException("Failed to compile assembly from source!" + results.Errors.ToString());
+				}
+			}
+		}
+		
+		public void Draw()
+		{
+			// Calls only work after InitializeMethods succeeded; otherwise the null MethodInfo
+			// throws.
+			_DrawMethod.Invoke(_subassemblyProxy, null);
+		}
+		public void GetLogicalNames()
+		{
+			_GetLogicalNamesMethod.Invoke(_subassemblyProxy, null);
+		}
+		public void GetOutputParameters()
+		{
+			_GetOutputParametersMethod.Invoke(_subassemblyProxy, null);
+		}
+		public void GetInputParameters()
+		{
+			_GetInputParametersMethod.Invoke(_subassemblyProxy, null);
+		}
+	}
+}

@@ -1,0 +1,14 @@
+namespace AecXBase
+{
+    using System;
+    using System.Runtime.InteropServices;
+
+    [Guid("E8BFD324-BF69-431B-9153-1FF0DEF8F613")]
+    public enum AecHatchType
+    {
+        aecHatchTypeUserDefined,
+        aecHatchTypePreDefined,
+        aecHatchTypeCustomDefined,
+        aecHatchTypeSolidFill
+    }
+}

@@ -1,0 +1,27 @@
+namespace AecXBase
+{
+    using System.Reflection;
+    using System.Runtime.InteropServices;
+    using System.Runtime.CompilerServices;
+    using System.Runtime.InteropServices.CustomMarshalers;
+    using System.Collections;
+    using System;
+
+    [ClassInterface((short)0), DefaultMember("Item"), TypeLibType((short)2), Guid("E8BFE342-BF69-431B-9153-1FF0DEF8F613"), ComImport]
+    public class AecRingsClass : IAecRings, AecRings, IEnumerable
+    {
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0), TypeLibFunc((short)0x400)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        public virtual extern AecRing Item([In, MarshalAs(UnmanagedType.Struct)] object Index);
+        [TypeLibFunc((short)0x400), DispId(-4), MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType=
+            "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
+        public virtual extern IEnumerator GetEnumerator();
+        [DispId(0x13602), MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        public virtual extern AecRing Add();
+        [DispId(0x13603), MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void Remove([In] int Index);
+
+    }
+}

@@ -1,0 +1,72 @@
+namespace AecXBase
+{
+    using System.Runtime.InteropServices;
+    using System.Runtime.CompilerServices;
+    using System.Runtime.InteropServices.CustomMarshalers;
+    using AXDBLib;
+    using System;
+
+    [ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), ClassInterface((short)0), TypeLibType((short)2), Guid("E8BFE316-BF69-431B-9153-1FF0DEF8F613"), ComImport]
+    public class AecSliceClass : IAecSlice, AecSlice, IAcadObjectEvents_Event
+    {
+        [DispId(0x402), MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void GetXData([In, MarshalAs(UnmanagedType.BStr)] string AppName, [Out, MarshalAs(UnmanagedType.Struct)] out object XDataType, [Out, MarshalAs(UnmanagedType.Struct)] out object XDataValue);
+        [DispId(0x403), MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void SetXData([In, MarshalAs(UnmanagedType.Struct)] object XDataType, [MarshalAs(UnmanagedType.Struct), In] object XDataValue);
+        [DispId(0x404), MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void Delete();
+        [return: MarshalAs(UnmanagedType.Interface)]
+        [DispId(0x409), MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern AcadDictionary GetExtensionDictionary();
+        [MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short)0x40), DispId(0x475)]
+        public virtual extern void Erase();
+        [return: MarshalAs(UnmanagedType.Struct)]
+        [DispId(0x505), MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern object ArrayPolar([In] int NumberOfObjects, [In] double AngleToFill, [In, MarshalAs(UnmanagedType.Struct)] object CenterPoint);
+        [return: MarshalAs(UnmanagedType.Struct)]
+        [DispId(0x506), MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern object ArrayRectangular([In] int NumberOfRows, [In] int NumberOfColumns, [In] int NumberOfLevels, [In] double DistBetweenRows, [In] double DistBetweenCols, [In] double DistBetweenLevels);
+        [DispId(0x507), MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void Highlight([In] bool HighlightFlag);
+        [return: MarshalAs(UnmanagedType.IDispatch)]
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x508)]
+        public virtual extern object Copy();
+        [DispId(0x509), MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void Move([MarshalAs(UnmanagedType.Struct), In] object FromPoint, [MarshalAs(UnmanagedType.Struct), In] object ToPoint);
+        [DispId(0x50a), MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void Rotate([In, MarshalAs(UnmanagedType.Struct)] object BasePoint, [In] double RotationAngle);
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x50b)]
+        public virtual extern void Rotate3D([In, MarshalAs(UnmanagedType.Struct)] object Point1, [In, MarshalAs(UnmanagedType.Struct)] object Point2, [In] double RotationAngle);
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x50c)]
+        [return: MarshalAs(UnmanagedType.IDispatch)]
+        public virtual extern object Mirror([MarshalAs(UnmanagedType.Struct), In] object Point1, [In, MarshalAs(UnmanagedType.Struct)] object Point2);
+        [return: MarshalAs(UnmanagedType.IDispatch)]
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x50d)]
+        public virtual extern object Mirror3D([In, MarshalAs(UnmanagedType.Struct)] object Point1, [In, MarshalAs(UnmanagedType.Struct)] object Point2, [MarshalAs(UnmanagedType.Struct), In] object point3);
+        [DispId(0x50e), MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void ScaleEntity([MarshalAs(UnmanagedType.Struct), In] object BasePoint, [In] double ScaleFactor);
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x50f)]
+        public virtual extern void TransformBy([In, MarshalAs(UnmanagedType.Struct)] object TransformationMatrix);
+        [DispId(0x510), MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void Update();
+        [DispId(0x511), MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void GetBoundingBox([Out, MarshalAs(UnmanagedType.Struct)] out object MinPoint, [Out, MarshalAs(UnmanagedType.Struct)] out object MaxPoint);
+        [return: MarshalAs(UnmanagedType.Struct)]
+        [DispId(0x512), MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern object IntersectWith([MarshalAs(UnmanagedType.IDispatch), In] object IntersectObject, [In] AcExtendOption option);
+        [return: MarshalAs(UnmanagedType.Interface)]
+        [DispId(0x10103), MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern AecAnchor GetAnchor();
+        [DispId(0x10104), MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void AttachAnchor([In, MarshalAs(UnmanagedType.Interface)] AecAnchor AecAnchor);
+        [DispId(0x10105), MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void ReleaseAnchor();
+        [DispId(0x10700), MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern int ClosestNode([In, MarshalAs(UnmanagedType.Struct)] object Point);
+        [DispId(0x10701), MethodImpl(MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Struct)]
+        public virtual extern object NodeLocation([In] int Node);
+
+    }
+
+}
