@@ -1,0 +1,62 @@
+using System;
+using System.IO;
+using System.Linq;
+using System.Reflection;
+using System.Text.RegularExpressions;
+using Xunit;
+
+namespace HostTests
+{
+    public class SubassemblyTests
+    {
+        private static readonly string[] Calls = { "GetLogicalNames", "GetInputParameters", "GetOutputParameters", "Draw" };
+
+        [Fact]
+        public void EachClassPlacedAtTheCommandLineRunsItsOwnProxy()
+        {
+            string[] classes = Assembly.LoadFrom(Path.Combine(Host.Build, "Subassembly.dll")).GetTypes()
+                .Where(t => t.Namespace == "Subassembly" && t.GetMethod("Draw") != null).Select(t => t.Name).ToArray();
+            Assert.Equal(51, classes.Length);
+            string folder = Host.CopyBuild();
+
+            string output = Host.Run(folder, string.Concat(classes.Select(c => "Subassembly." + c + "\n")) + "QUIT\n",
+                "\"" + Path.Combine(folder, "Subassembly.dll") + "\"", "\"" + Path.Combine(folder, "TorlaRix.dll") + "\"");
+
+            string[] answers = output.Split(new[] { "Command: " }, StringSplitOptions.None).Skip(1).ToArray();
+            Assert.Equal(classes.Length + 1, answers.Length);
+            var ids = classes.Select((name, i) =>
+            {
+                // This class builds its proxy under the name of the subassembly it wraps.
+                string proxy = name == "SubassemblyProxyHost" ? "ECBG3074E41CFwDtTest" : name;
+                string[] lines = answers[i].Split(new[] { '\n' }, StringSplitOptions.RemoveEmptyEntries);
+                Match first = Regex.Match(lines[0], "^GetLogicalNames " + proxy + " ([0-9a-f]{32}) 10.5.604.0$");
+                Assert.True(first.Success, name + ": " + answers[i]);
+                string id = first.Groups[1].Value;
+                Assert.Equal(Calls.Select(c => c + " " + proxy + " " + id + " 10.5.604.0"), lines);
+                Assert.True(File.Exists(Path.Combine(folder, id + "_Proxy.dll")), id);
+                return id;
+            }).ToList();
+            Assert.Equal(ids.Count, ids.Distinct().Count());
+        }
+
+        // The rebuild rule the classes share: a proxy older than the template is rebuilt, any
+        // other proxy is reused as it stands.
+        [Theory]
+        [InlineData(2000, 2001, true)]
+        [InlineData(2001, 2000, false)]
+        public void ProxyIsRebuiltOnlyWhenTheTemplateIsNewer(int proxyYear, int templateYear, bool rebuilt)
+        {
+            string folder = Host.CopyBuild();
+            string subassembly = "\"" + Path.Combine(folder, "Subassembly.dll") + "\"";
+            string proxy = Path.Combine(folder, "28a1af36bb664289b4b1644d108f9eda_Proxy.dll");
+            Host.Run(folder, "Subassembly.CDNMStandardDitch\nQUIT\n", subassembly);
+            File.SetLastWriteTime(proxy, new DateTime(proxyYear, 1, 1));
+            File.SetLastWriteTime(Path.Combine(folder, "ProxyDllTemplate.tpl"), new DateTime(templateYear, 1, 1));
+
+            string output = Host.Run(folder, "Subassembly.CDNMStandardDitch\nQUIT\n", subassembly);
+
+            Assert.Contains("Draw CDNMStandardDitch 28a1af36bb664289b4b1644d108f9eda 10.5.604.0", output);
+            Assert.Equal(rebuilt, File.GetLastWriteTime(proxy).Year > 2001);
+        }
+    }
+}
