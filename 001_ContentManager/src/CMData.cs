@@ -537,8 +537,6 @@ namespace ContentManager
 
                         break;
 
-                    // The message below prints LayerName, while the check above uses
-                    // C3DObjectLayer.
                     case "C3D_GenNote":
 
                         if (SetGeneralNoteObjectLayer(myItem.C3DObjectLayer))
@@ -547,7 +545,7 @@ namespace ContentManager
                         }
                         else
                         {
-                            ed.WriteMessage("\nNote Object Layer '{0}'  Not Found In Current Drawing, Please Load It and Try Again.", myItem.LayerName);
+                            ed.WriteMessage("\nNote Object Layer '{0}'  Not Found In Current Drawing, Please Load It and Try Again.", myItem.C3DObjectLayer);
 
                         }
 
@@ -563,7 +561,7 @@ namespace ContentManager
                         }
                         else
                         {
-                            ed.WriteMessage("\nPoint Object Layer '{0}'  Not Found In Current Drawing, Please Load It and Try Again.", myItem.LayerName);
+                            ed.WriteMessage("\nPoint Object Layer '{0}'  Not Found In Current Drawing, Please Load It and Try Again.", myItem.C3DObjectLayer);
                         }
 
                         break;
@@ -578,7 +576,7 @@ namespace ContentManager
                         }
                         else
                         {
-                            ed.WriteMessage("\nFeature Line Object Layer '{0}'  Not Found In Current Drawing, Please Load It and Try Again.", myItem.LayerName);
+                            ed.WriteMessage("\nFeature Line Object Layer '{0}'  Not Found In Current Drawing, Please Load It and Try Again.", myItem.C3DObjectLayer);
                         }
 
                         break;

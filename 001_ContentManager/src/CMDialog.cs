@@ -42,8 +42,8 @@ namespace ContentManager
             DataTable dtType = myData.GetDocumentTypes(myTable);
             // Binding a data source selects its first row and raises SelectedIndexChanged, so one
             // Load fills the area and item lists too.
-            cmbTypeSheet.DataSource = dtType;
             cmbTypeSheet.DisplayMember = "DocumentType";
+            cmbTypeSheet.DataSource = dtType;
         }
 
         /// <summary>
@@ -53,8 +53,8 @@ namespace ContentManager
         private void cmbTypeSheet_SelectedIndexChanged(System.Object sender, System.EventArgs e)
         {
             DataTable dtArea = myData.GetDocumentAreas(myTable, cmbTypeSheet.Text);
-            cmbDocumentArea.DataSource = dtArea;
             cmbDocumentArea.DisplayMember = "DocumentArea";
+            cmbDocumentArea.DataSource = dtArea;
         }
 
         private void cmbDocumentArea_SelectedIndexChanged(System.Object sender, System.EventArgs e)
@@ -62,8 +62,8 @@ namespace ContentManager
             // Filters use the combo boxes' displayed text, so all three lists narrow the same
             // table by type, then area.
             DataTable dtDesc = myData.GetItemDescriptions(myTable, cmbTypeSheet.Text, cmbDocumentArea.Text);
-            cmbItemData.DataSource = dtDesc;
             cmbItemData.DisplayMember = "ItemDescription";
+            cmbItemData.DataSource = dtDesc;
         }
 
         private void cmbItemData_SelectedIndexChanged(System.Object sender, System.EventArgs e)

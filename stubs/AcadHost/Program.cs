@@ -4,7 +4,9 @@ using System;
 using System.Collections.Generic;
 using System.Linq;
 using System.Reflection;
+using System.Windows.Forms;
 using Autodesk.AutoCAD.Runtime;
+using CoreApplication = Autodesk.AutoCAD.ApplicationServices.Core.Application;
 
 namespace AcadHost
 {
@@ -20,6 +22,8 @@ namespace AcadHost
         [STAThread]
         private static int Main(string[] args)
         {
+            // The first argument that is not a part is the drawing to open.
+            CoreApplication.DocumentManager.Open(args.FirstOrDefault(a => !a.EndsWith(".dll", StringComparison.OrdinalIgnoreCase)));
             foreach (string arg in args.Where(a => a.EndsWith(".dll", StringComparison.OrdinalIgnoreCase)))
                 Load(Assembly.LoadFrom(arg));
 
@@ -74,10 +78,18 @@ namespace AcadHost
         {
             MethodInfo command;
             Type subassembly;
+            string value;
             if (commands.TryGetValue(line, out command))
+            {
                 command.Invoke(command.IsStatic ? null : Activator.CreateInstance(command.DeclaringType), null);
+                // A modeless dialog the command showed runs until it is closed.
+                foreach (Form dialog in System.Windows.Forms.Application.OpenForms.Cast<Form>().ToList())
+                    System.Windows.Forms.Application.Run(dialog);
+            }
             else if ((subassembly = FindSubassembly(line)) != null)
                 Place(subassembly);
+            else if ((value = CoreApplication.GetSystemVariable(line)) != null)
+                Console.WriteLine(line.ToUpperInvariant() + " = " + value);
             else
                 Console.WriteLine("Unknown command");
         }

@@ -26,4 +26,14 @@ namespace Autodesk.AutoCAD.Runtime
 
         public string GlobalName { get; private set; }
     }
+
+    /// <summary>
+    /// What the host's API throws when it fails.
+    /// </summary>
+    public class Exception : System.Exception
+    {
+        public Exception(string message) : base(message)
+        {
+        }
+    }
 }
