@@ -108,5 +108,6 @@ namespace AecXBase
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Struct)]
         public virtual extern object NodeLocation([In()] int Node);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 }

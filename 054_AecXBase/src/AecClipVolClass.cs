@@ -111,5 +111,6 @@ namespace AecXBase
         [DispId(0x10701)]
         [return: MarshalAs(UnmanagedType.Struct)]
         public virtual extern object NodeLocation([In()] int Node);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 }

@@ -37,5 +37,6 @@ namespace AecXBase
         public virtual extern AecDisplayConfiguration Add([MarshalAs(UnmanagedType.BStr), In] string Name);
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x14101), TypeLibFunc((short) 0x400)]
         public virtual extern void Import([MarshalAs(UnmanagedType.BStr), In] string Filename, [MarshalAs(UnmanagedType.BStr), In] string DisplayConfigurationName);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 }

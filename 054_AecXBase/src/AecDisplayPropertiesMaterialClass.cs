@@ -19,5 +19,6 @@ namespace AecXBase
         public virtual extern AcadDictionary GetExtensionDictionary();
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x475), TypeLibFunc((short) 0x40)]
         public virtual extern void Erase();
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 }

@@ -27,5 +27,6 @@ namespace AecXBase
         [DispId(0x14406), MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AecDisplayRepresentation Duplicate([MarshalAs(UnmanagedType.BStr), In] string UniqueName);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 }

@@ -19,5 +19,6 @@ namespace AecXBase
         public virtual extern AcadDictionary GetExtensionDictionary();
         [TypeLibFunc((short) 0x40), DispId(0x475), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void Erase();
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 }

@@ -37,5 +37,6 @@ namespace AecXBase
         public virtual extern AecDisplaySet Add([MarshalAs(UnmanagedType.BStr), In] string Name);
         [TypeLibFunc((short) 0x400), MethodImpl(MethodImplOptions.InternalCall), DispId(0x14301)]
         public virtual extern void Import([MarshalAs(UnmanagedType.BStr), In] string Filename, [MarshalAs(UnmanagedType.BStr), In] string DisplaySetName);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 }

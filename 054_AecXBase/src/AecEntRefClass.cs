@@ -61,5 +61,6 @@ namespace AecXBase
         public virtual extern void Update();
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x10105)]
         public virtual extern void ReleaseAnchor();
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 }

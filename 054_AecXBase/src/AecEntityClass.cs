@@ -54,5 +54,6 @@ namespace AecXBase
         public virtual extern void TransformBy([In, MarshalAs(UnmanagedType.Struct)] object TransformationMatrix);
         [DispId(0x510), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void Update();
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 }

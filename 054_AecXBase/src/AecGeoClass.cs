@@ -55,5 +55,6 @@ namespace AecXBase
         public virtual extern void AttachAnchor([In, MarshalAs(UnmanagedType.Interface)] AecAnchor AecAnchor);
         [MethodImpl(MethodImplOptions.InternalCall), DispId(65797)]
         public virtual extern void ReleaseAnchor();
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 }

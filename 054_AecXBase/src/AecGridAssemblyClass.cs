@@ -58,5 +58,6 @@ namespace AecXBase
         public virtual extern int ClosestNode([In, MarshalAs(UnmanagedType.Struct)] object Point);
         [MethodImpl(MethodImplOptions.InternalCall), DispId(67329)][return: MarshalAs(UnmanagedType.Struct)]
         public virtual extern object NodeLocation([In] int Node);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 }

@@ -24,5 +24,6 @@ namespace AecXBase
         public virtual extern string ExpandKey([MarshalAs(UnmanagedType.BStr), In] string Key);
         [MethodImpl(MethodImplOptions.InternalCall), DispId(75777), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)][return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AXDBLib.AcadLayer GenerateLayer([MarshalAs(UnmanagedType.BStr), In] string Key);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 }

@@ -65,5 +65,6 @@ namespace AecXBase
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AecLayerKeyStyle Add([In][MarshalAs(UnmanagedType.BStr)] string Name);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 }

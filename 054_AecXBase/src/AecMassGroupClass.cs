@@ -111,5 +111,6 @@ namespace AecXBase
         [global::System.Runtime.InteropServices.DispId(70660)]
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         public virtual extern void ExportFreeForm([global::System.Runtime.InteropServices.InAttribute()] [global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.BStr)] string Filename);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 }

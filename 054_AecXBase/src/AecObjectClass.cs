@@ -32,5 +32,6 @@ namespace AecXBase
         [global::System.Runtime.InteropServices.TypeLibFunc(((short)(64)))]
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         public virtual extern void Erase();
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 }

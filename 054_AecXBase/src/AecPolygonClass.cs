@@ -110,5 +110,6 @@ namespace AecXBase
     [DispIdAttribute(65797)]
     [MethodImplAttribute(MethodImplOptions.InternalCall)]
     public virtual extern void ReleaseAnchor();
+    public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
   }
 }

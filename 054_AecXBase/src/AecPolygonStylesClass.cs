@@ -69,5 +69,6 @@ namespace AecXBase
     [MethodImplAttribute(MethodImplOptions.InternalCall)]
     [return: MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)]
     public virtual extern AecPolygonStyle Add([InAttribute()] [MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string Name);
+    public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
   }
 }

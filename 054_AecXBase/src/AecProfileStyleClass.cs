@@ -35,5 +35,6 @@ namespace AecXBase
     [DispIdAttribute(1141)]
     [MethodImplAttribute(MethodImplOptions.InternalCall)]
     public virtual extern void Erase();
+    public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
   }
 }

@@ -66,7 +66,7 @@ namespace AecXBase
         [DispId(0x10701), MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Struct)]
         public virtual extern object NodeLocation([In] int Node);
-
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 
 }

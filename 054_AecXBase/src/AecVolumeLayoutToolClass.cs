@@ -117,5 +117,6 @@ namespace AecXBase
         [DispId(67329)]
         [return: MarshalAs(UnmanagedType.Struct)]
         public virtual extern object NodeLocation([In] int Node);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 }

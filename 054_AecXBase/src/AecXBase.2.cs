@@ -51,6 +51,7 @@ namespace AecXBase
         public virtual extern AcadDictionary GetExtensionDictionary();
         [TypeLibFunc(0x40), DispId(0x475), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void Erase();
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 
     [ClassInterface(ClassInterfaceType.None), ComImport, Guid("E8BFE32A-BF69-431B-9153-1FF0DEF8F613"), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), TypeLibType(TypeLibTypeFlags.FCanCreate), DefaultMember("Item")]
@@ -83,6 +84,7 @@ namespace AecXBase
         [DispId(0x12400), TypeLibFunc(0x400), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AecMaskBlockStyle Add([MarshalAs(UnmanagedType.BStr), In] string Name);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 
     [ComImport, ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), ClassInterface(ClassInterfaceType.None), Guid("E8BFE310-BF69-431B-9153-1FF0DEF8F613"), TypeLibType(TypeLibTypeFlags.FCanCreate)]
@@ -145,6 +147,7 @@ namespace AecXBase
         public virtual extern void ImportFreeForm([MarshalAs(UnmanagedType.BStr), In] string Filename, [Optional, MarshalAs(UnmanagedType.Struct), In] object CenterAtLocation);
         [DispId(0x1040c), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void ExportFreeForm([MarshalAs(UnmanagedType.BStr), In] string Filename, [Optional, In, MarshalAs(UnmanagedType.Struct)] object CenterAtOrigin);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 
     [ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), ClassInterface(ClassInterfaceType.None), Guid("E8BFE398-BF69-431B-9153-1FF0DEF8F613"), TypeLibType(TypeLibTypeFlags.FCanCreate), ComImport]
@@ -162,6 +165,7 @@ namespace AecXBase
         public virtual extern AcadDictionary GetExtensionDictionary();
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc(0x40), DispId(0x475)]
         public virtual extern void Erase();
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 
     [ClassInterface(ClassInterfaceType.None), ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), Guid("E8BFE39A-BF69-431B-9153-1FF0DEF8F613"), DefaultMember("Item")]
@@ -194,5 +198,6 @@ namespace AecXBase
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x13e00), TypeLibFunc(0x400)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AecMassElementStyle Add([MarshalAs(UnmanagedType.BStr), In] string Name);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 }

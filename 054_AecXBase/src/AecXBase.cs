@@ -30,6 +30,7 @@ namespace AecXBase
         public extern virtual void Erase();
         [DispId(0x403), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public extern virtual void SetXData([In, MarshalAs(UnmanagedType.Struct)] object XDataType, [In, MarshalAs(UnmanagedType.Struct)] object XDataValue);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 
     [ComImport, Guid("E8BFE392-BF69-431B-9153-1FF0DEF8F613"), TypeLibType((short) 2), ClassInterface(ClassInterfaceType.None)]
@@ -49,6 +50,7 @@ namespace AecXBase
         public extern virtual void Erase();
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x403)]
         public extern virtual void SetXData([In, MarshalAs(UnmanagedType.Struct)] object XDataType, [In, MarshalAs(UnmanagedType.Struct)] object XDataValue);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 
     [ComImport, ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), Guid("E8BFE38E-BF69-431B-9153-1FF0DEF8F613"), TypeLibType((short) 2)]
@@ -67,6 +69,7 @@ namespace AecXBase
         public extern virtual void AttachEntity([In, MarshalAs(UnmanagedType.Interface)] AecGeo AecGeo);
         [DispId(0x402), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public extern virtual void GetXData([In, MarshalAs(UnmanagedType.BStr)] string AppName, [Out, MarshalAs(UnmanagedType.Struct)] out object XDataType, [Out, MarshalAs(UnmanagedType.Struct)] out object XDataValue);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 
     [ComImport, Guid("E8BFE386-BF69-431B-9153-1FF0DEF8F613"), ClassInterface(ClassInterfaceType.None), TypeLibType((short) 2), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0")]
@@ -85,6 +88,7 @@ namespace AecXBase
         public extern virtual void Erase();
         [DispId(0x13901), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public extern virtual void AttachEntity([In, MarshalAs(UnmanagedType.Interface)] AecGeo AecGeo);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 
     [ComImport, TypeLibType((short) 2), Guid("E8BFE32E-BF69-431B-9153-1FF0DEF8F613"), ClassInterface(ClassInterfaceType.None)]
@@ -174,5 +178,6 @@ namespace AecXBase
         public extern virtual void Move([In, MarshalAs(UnmanagedType.Struct)] object FromPoint, [In, MarshalAs(UnmanagedType.Struct)] object ToPoint);
         [DispId(0x403), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public extern virtual void SetXData([In, MarshalAs(UnmanagedType.Struct)] object XDataType, [In, MarshalAs(UnmanagedType.Struct)] object XDataValue);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 }

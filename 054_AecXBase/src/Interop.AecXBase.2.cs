@@ -15,7 +15,7 @@ namespace AecXBase {
         "yToken=null\0\0")]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ComImport()]
-    public class AecClipVolResClass : AecXBase.IAecClipVolRes, AecXBase.AecClipVolRes, AXDBLib.IAcadObjectEvents_Event {
+    public class AecClipVolResClass : AecXBase.IAecClipVolRes, AecXBase.AecClipVolRes, AecXBase.IAcadObjectEvents_Event {
         
         [return: MarshalAs(UnmanagedType.Interface)]
         [MethodImpl(MethodImplOptions.InternalCall)]
@@ -113,6 +113,7 @@ namespace AecXBase {
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(1290)]
         public virtual extern void Rotate([In()] [MarshalAs(UnmanagedType.Struct)] object BasePoint, [In()] double RotationAngle);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
     #endregion
     
@@ -219,7 +220,7 @@ namespace AecXBase {
         "yToken=null\0\0")]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ComImport()]
-    public class AecDictRecordClass : AecXBase.IAecDictRecord, AecXBase.AecDictRecord, AXDBLib.IAcadObjectEvents_Event {
+    public class AecDictRecordClass : AecXBase.IAecDictRecord, AecXBase.AecDictRecord, AecXBase.IAcadObjectEvents_Event {
         
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(1027)]
@@ -242,6 +243,7 @@ namespace AecXBase {
         [DispId(1141)]
         [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         public virtual extern void Erase();
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
     #endregion
     
@@ -255,7 +257,7 @@ namespace AecXBase {
         "yToken=null\0\0")]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ComImport()]
-    public class AecDictionaryClass : AecXBase.IAecDictionary, AecXBase.AecDictionary, AXDBLib.IAcadObjectEvents_Event, System.Collections.IEnumerable {
+    public class AecDictionaryClass : AecXBase.IAecDictionary, AecXBase.AecDictionary, AecXBase.IAcadObjectEvents_Event, System.Collections.IEnumerable {
         
         [return: MarshalAs(UnmanagedType.Interface)]
         [MethodImpl(MethodImplOptions.InternalCall)]
@@ -298,6 +300,7 @@ namespace AecXBase {
             ", CustomMarshalers, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d" +
             "50a3a")]
         public virtual extern System.Collections.IEnumerator GetEnumerator();
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
     #endregion
     
@@ -338,7 +341,7 @@ namespace AecXBase {
         "yToken=null\0\0")]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ComImport()]
-    public class AecDisplayConfigurationClass : AecXBase.IAecDisplayConfiguration, AecXBase.AecDisplayConfiguration, AXDBLib.IAcadObjectEvents_Event {
+    public class AecDisplayConfigurationClass : AecXBase.IAecDisplayConfiguration, AecXBase.AecDisplayConfiguration, AecXBase.IAcadObjectEvents_Event {
         
         [return: MarshalAs(UnmanagedType.Interface)]
         [MethodImpl(MethodImplOptions.InternalCall)]
@@ -361,6 +364,7 @@ namespace AecXBase {
         [DispId(1141)]
         [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         public virtual extern void Erase();
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
     #endregion
 }

@@ -114,6 +114,7 @@ namespace AecXBase
         [DispId(1027)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void SetXData([In()] [MarshalAs(UnmanagedType.Struct)] object XDataType, [In()] [MarshalAs(UnmanagedType.Struct)] object XDataValue);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
     
     [TypeLibType(((short)(2)))]
@@ -147,6 +148,7 @@ namespace AecXBase
         [DispId(1027)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void SetXData([In()] [MarshalAs(UnmanagedType.Struct)] object XDataType, [In()] [MarshalAs(UnmanagedType.Struct)] object XDataValue);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
     
     [TypeLibType(((short)(2)))]
@@ -213,6 +215,7 @@ namespace AecXBase
         [DispId(1027)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void SetXData([In()] [MarshalAs(UnmanagedType.Struct)] object XDataType, [In()] [MarshalAs(UnmanagedType.Struct)] object XDataValue);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 
     [Guid("E8BFD318-BF69-431B-9153-1FF0DEF8F613")]
@@ -329,5 +332,6 @@ namespace AecXBase
         [DispId(1027)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void SetXData([In()] [MarshalAs(UnmanagedType.Struct)] object XDataType, [In()] [MarshalAs(UnmanagedType.Struct)] object XDataValue);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 }

@@ -145,6 +145,7 @@ namespace AecXBase
         [DispId(0x10701), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [return: MarshalAs(UnmanagedType.Struct)]
         public virtual extern object NodeLocation([In] int Node);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 
     /// <summary>
@@ -346,6 +347,7 @@ namespace AecXBase
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x10701)]
         [return: MarshalAs(UnmanagedType.Struct)]
         public virtual extern object NodeLocation([In] int Node);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 
     /// <summary>

@@ -162,6 +162,7 @@ namespace AecXBase
         [return: MarshalAs(UnmanagedType.Struct)]
         [DispId(0x10701), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern object NodeLocation([In] int Node);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 
     [Guid("E8BFD308-BF69-431B-9153-1FF0DEF8F613")]

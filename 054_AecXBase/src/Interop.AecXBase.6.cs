@@ -62,6 +62,7 @@ namespace AecXBase
         public virtual extern void AttachAnchor([In, MarshalAs(UnmanagedType.Interface)] AecAnchor AecAnchor);
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x10105)]
         public virtual extern void ReleaseAnchor();
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 
     [ClassInterface(ClassInterfaceType.None), Guid("E8BFE330-BF69-431B-9153-1FF0DEF8F613"), TypeLibType(TypeLibTypeFlags.FCanCreate), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0")]
@@ -80,6 +81,7 @@ namespace AecXBase
         public virtual extern AXDBLib.AcadDictionary GetExtensionDictionary();
         [DispId(0x475), TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void Erase();
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 
     [ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("E8BFE332-BF69-431B-9153-1FF0DEF8F613"), DefaultMember("Item")]
@@ -113,6 +115,7 @@ namespace AecXBase
         [DispId(0x12500), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AecMVBlockStyle Add([In, MarshalAs(UnmanagedType.BStr)] string Name);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 
     [ClassInterface(ClassInterfaceType.None), Guid("E8BFE30A-BF69-431B-9153-1FF0DEF8F613"), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), TypeLibType(TypeLibTypeFlags.FCanCreate)]
@@ -172,5 +175,6 @@ namespace AecXBase
         public virtual extern void AttachAnchor([In, MarshalAs(UnmanagedType.Interface)] AecAnchor AecAnchor);
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x10105)]
         public virtual extern void ReleaseAnchor();
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 }

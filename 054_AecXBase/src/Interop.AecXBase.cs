@@ -42,6 +42,7 @@ namespace AecXBase
         public virtual extern AcadDictionary GetExtensionDictionary();
         [MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc(0x40), DispId(0x475)]
         public virtual extern void Erase();
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 
     [ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), TypeLibType((short) 2), ClassInterface((short) 0), Guid("E8BFE396-BF69-431B-9153-1FF0DEF8F613"), ComImport]
@@ -99,6 +100,7 @@ namespace AecXBase
         public virtual extern void AttachAnchor([In, MarshalAs(UnmanagedType.Interface)] AecAnchor AecAnchor);
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x10105)]
         public virtual extern void ReleaseAnchor();
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 
     [TypeLibType((short) 2), Guid("E8BFE384-BF69-431B-9153-1FF0DEF8F613"), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), ClassInterface((short) 0), ComImport]
@@ -117,6 +119,7 @@ namespace AecXBase
         public virtual extern void Erase();
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x13901)]
         public virtual extern void AttachEntity([In, MarshalAs(UnmanagedType.Interface)] AecGeo AecGeo);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 
     [ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), ClassInterface((short) 0), TypeLibType((short) 2), Guid("E8BFE388-BF69-431B-9153-1FF0DEF8F613"), ComImport]
@@ -135,6 +138,7 @@ namespace AecXBase
         public virtual extern void Erase();
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x13901)]
         public virtual extern void AttachEntity([In, MarshalAs(UnmanagedType.Interface)] AecGeo AecGeo);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 
     [TypeLibType((short) 2), Guid("E8BFE39C-BF69-431B-9153-1FF0DEF8F613"), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), ClassInterface((short) 0), ComImport]
@@ -153,6 +157,7 @@ namespace AecXBase
         public virtual extern void Erase();
         [DispId(0x13901), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void AttachEntity([In, MarshalAs(UnmanagedType.Interface)] AecGeo AecGeo);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 
     [Guid("E8BFE38A-BF69-431B-9153-1FF0DEF8F613"), TypeLibType((short) 2), ClassInterface((short) 0), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), ComImport]
@@ -171,5 +176,6 @@ namespace AecXBase
         public virtual extern void Erase();
         [DispId(0x13901), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void AttachEntity([In, MarshalAs(UnmanagedType.Interface)] AecGeo AecGeo);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }
 }
