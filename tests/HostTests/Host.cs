@@ -37,20 +37,27 @@ namespace HostTests
 
         public static string Run(string folder, string input, params string[] args)
         {
+            using (Process host = Start(folder, input, args))
+            {
+                host.StandardInput.Close();
+                string output = host.StandardOutput.ReadToEnd();
+                host.WaitForExit();
+                return output;
+            }
+        }
+
+        public static Process Start(string folder, string input, params string[] args)
+        {
             ProcessStartInfo start = new ProcessStartInfo("mono", "\"" + Path.Combine(folder, "AcadHost.exe") + "\" " + string.Join(" ", args));
             start.UseShellExecute = false;
             start.RedirectStandardInput = true;
             start.RedirectStandardOutput = true;
             start.WorkingDirectory = Root;
             start.EnvironmentVariables["MONO_IOMAP"] = "all";
-            using (Process host = Process.Start(start))
-            {
-                host.StandardInput.Write(input);
-                host.StandardInput.Close();
-                string output = host.StandardOutput.ReadToEnd();
-                host.WaitForExit();
-                return output;
-            }
+            Process host = Process.Start(start);
+            host.StandardInput.Write(input);
+            host.StandardInput.Flush();
+            return host;
         }
     }
 }
