@@ -83,8 +83,8 @@ namespace AcadHost
             {
                 command.Invoke(command.IsStatic ? null : Activator.CreateInstance(command.DeclaringType), null);
                 // A modeless dialog the command showed runs until it is closed.
-                foreach (Form dialog in System.Windows.Forms.Application.OpenForms.Cast<Form>().ToList())
-                    System.Windows.Forms.Application.Run(dialog);
+                foreach (Form dialog in Application.OpenForms.Cast<Form>().ToList())
+                    Application.Run(dialog);
             }
             else if ((subassembly = FindSubassembly(line)) != null)
                 Place(subassembly);
