@@ -26,6 +26,7 @@ namespace ContentManagerTests
             // The library's drawings are found from the repository root, as the README starts the host.
             Directory.SetCurrentDirectory(Root);
             Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.Open(file);
+            File.Delete(file);
             Console.SetOut(console);
             Console.SetIn(new StringReader(answers));
         }
