@@ -34,9 +34,8 @@ namespace Subassembly
             }
             else
             {
-                // With a proxy present and no template, nothing is rebuilt or loaded here, and the
-                // constructor ends.
-                return;
+                // With a proxy present and no template, nothing is rebuilt and the existing proxy
+                // is loaded below.
             }
 
             if (needToRecreateProxyDLL)
@@ -75,7 +74,7 @@ namespace Subassembly
                 // Dynamically load proxy class from DLL and create an instance
                 System.Reflection.Assembly assem = System.Reflection.Assembly.LoadFrom(dllFile);
                 // Passing true makes a missing type throw instead of returning null. The catch
-                // below absorbs that exception.
+                // below passes that exception on with the proxy's path.
                 System.Type classType_Proxy = assem.GetType("Autodesk.SubassemblyComposer.CivilRuntime.DALBETIACurbType4A", true);
 
                 // Import methods
@@ -87,8 +86,9 @@ namespace Subassembly
                 // Create instance of proxy class
                 _subassemblyProxy = System.Activator.CreateInstance(classType_Proxy);
             }
-            catch (System.Exception)
+            catch (System.Exception e)
             {
+                throw new System.ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -107,7 +107,7 @@ namespace Subassembly
                 if (true == cr.Errors.HasErrors)
                 {
                     // The finally block still disposes the provider when this exception is thrown.
-                    throw new System.ApplicationException("Failed to compile assembly from source!" + cr.Errors.ToString());
+                    throw new System.ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(cr.Errors)));
                 }
             }
             finally

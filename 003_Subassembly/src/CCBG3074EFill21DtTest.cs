@@ -47,8 +47,7 @@ namespace Subassembly
 			}
 			else
 			{
-				// Proxy DLL exists and Proxy DLL template doesn't exist, so return to continue the normal execution
-				return;
+				// Proxy DLL exists and Proxy DLL template doesn't exist, so the existing DLL is loaded as it stands
 			}
 
 
@@ -82,8 +81,8 @@ namespace Subassembly
 			try
 			{
 				Assembly proxyDLL = Assembly.LoadFrom(dllFile);
-				// Passing true makes a missing type throw here, and the catch below swallows it,
-				// leaving every field null.
+				// Passing true makes a missing type throw here, and the catch below passes it on
+				// with the DLL's path.
 				Type proxyType = proxyDLL.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CCBG3074EFill21DtTest", true);
 				_DrawMethod = proxyType.GetMethod("Draw");
 				_GetLogicalNamesMethod = proxyType.GetMethod("GetLogicalNames");
@@ -92,8 +91,9 @@ namespace Subassembly
 
 				_subassemblyProxy = Activator.CreateInstance(proxyType);
 			}
-			catch(Exception)
+			catch(Exception e)
 			{
+				throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
  			}
 		}
 
@@ -109,7 +109,7 @@ namespace Subassembly
 
 				if (results.Errors.HasErrors)
 				{
-					throw new ApplicationException("Failed to compile assembly from source!" + results.Errors.ToString());
+					throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
 				}
 			}
         }

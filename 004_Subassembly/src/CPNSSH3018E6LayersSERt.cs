@@ -42,9 +42,8 @@ namespace Subassembly
 				}
 				else
 				{
-					// If the library exists but the template is missing, nothing is loaded, so
-					// every forwarding method later fails on a null MethodInfo.
-					return;
+					// If the library exists but the template is missing, the existing library is
+					// loaded as it stands.
 				}
 			}
 
@@ -68,8 +67,8 @@ namespace Subassembly
 				CompileCodes(sourceCodes, assembliesReferenced, proxyDLLFile);
 			}
 
-			// Any load or lookup failure is swallowed inside, leaving the method fields null
-			// rather than stopping the type from initializing.
+			// Any load or lookup failure is passed on with the library's path and stops the type
+			// from initializing.
 			InitializeMethods(proxyDLLFile);
 		}
 
@@ -90,8 +89,9 @@ namespace Subassembly
 				_GetOutputParametersMethod = solidProxy.GetMethod("GetOutputParameters");
 				_subassemblyProxy = Activator.CreateInstance(solidProxy);
 			}
-			catch (System.Exception)
+			catch (System.Exception e)
 			{
+				throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
 			}
 		}
 
@@ -109,7 +109,7 @@ namespace Subassembly
 					// This exception escapes the static constructor, so the runtime wraps it in a
 					// TypeInitializationException and this class becomes unusable for the rest of
 					// the process.
-					throw new System.ApplicationException("Failed to compile assembly from source!" + cr.Errors.ToString());
+					throw new System.ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(cr.Errors)));
 				}
 			}
 		}

@@ -31,12 +31,9 @@ namespace Subassembly
 			}
 			else
 			{
-				if (!File.Exists(templateFile))
-					return;
-
-				// Rebuild only when the template was written after the library, so an up-to-date
-				// library is reused as is.
-				if (File.GetLastWriteTime(proxyDll) < File.GetLastWriteTime(templateFile))
+				// Rebuild only when a template exists and was written after the library, so an
+				// up-to-date library, or one with no template, is reused as is.
+				if (File.Exists(templateFile) && File.GetLastWriteTime(proxyDll) < File.GetLastWriteTime(templateFile))
 					rebuild = true;
 			}
 
@@ -66,7 +63,7 @@ namespace Subassembly
 			try
 			{
 				Assembly proxyAssembly = Assembly.LoadFrom(dllFile);
-				// Passing true makes a missing type throw, so it is handled by the catch below
+				// Passing true makes a missing type throw, so it is passed on by the catch below
 				// like any other load failure.
 				Type proxyType = proxyAssembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.BRATEVAN3018E2Lane", true);
 				_DrawMethod = proxyType.GetMethod("Draw");
@@ -77,8 +74,9 @@ namespace Subassembly
 				// fields are static.
 				_subassemblyProxy = Activator.CreateInstance(proxyType);
 			}
-			catch (Exception)
+			catch (Exception e)
 			{
+				throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
 			}
 		}
 
@@ -92,7 +90,7 @@ namespace Subassembly
 			{
 				CompilerResults results = provider.CompileAssemblyFromSource(parameters, new string[] { sourceCodes });
 				if (results.Errors.HasErrors)
-					throw new ApplicationException("Failed to compile assembly from source!" + results.Errors.ToString());
+					throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
 			}
 		}
 

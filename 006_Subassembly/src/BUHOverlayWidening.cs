@@ -46,19 +46,11 @@ namespace Subassembly
             }
             else
             {
-                // When the helper exists but the template is gone, the method returns before
-                // InitializeMethods runs, so the proxy and all method handles stay null and every
-                // public call fails.
-                if (!File.Exists(templatePath))
-                {
-                    return;
-                }
-
                 DateTime proxyWriteTime = File.GetLastWriteTime(proxyDllPath);
                 DateTime templateWriteTime = File.GetLastWriteTime(templatePath);
-                // Rebuilds only when the template was written after the helper; equal timestamps
-                // keep the existing helper.
-                if (proxyWriteTime < templateWriteTime)
+                // Rebuilds only when the template exists and was written after the helper; equal
+                // timestamps, or no template, keep the existing helper.
+                if (File.Exists(templatePath) && proxyWriteTime < templateWriteTime)
                 {
                     needsCompile = true;
                 }
@@ -103,8 +95,7 @@ namespace Subassembly
 
         private static void InitializeMethods(string dllFile)
         {
-            // Any load or lookup failure is swallowed, leaving whatever fields were already set
-            // and the rest null.
+            // Any load or lookup failure is passed on with the helper's path.
             try
             {
                 Assembly proxyAssembly = Assembly.LoadFrom(dllFile);
@@ -117,8 +108,9 @@ namespace Subassembly
                 _GetOutputParametersMethod = proxyType.GetMethod("GetOutputParameters");
                 _subassemblyProxy = Activator.CreateInstance(proxyType);
             }
-            catch (Exception)
+            catch (Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 

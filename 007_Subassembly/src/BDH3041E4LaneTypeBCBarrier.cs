@@ -53,8 +53,7 @@ namespace Subassembly
 			}
 			else
 			{
-				// Do nothing if the template is not exist
-				return;
+				// Do not compile if the template is not exist, load the existing proxy dll
 			}
 			
 			//Compile proxy dll file is needed
@@ -83,7 +82,7 @@ namespace Subassembly
 				// After LoadFrom the dll stays loaded for the rest of the process.
 				Assembly subassemblyDll = Assembly.LoadFrom(dllFile); 
 				// The second argument makes GetType throw instead of returning null, so a missing
-				// class is caught below.
+				// class is caught and passed on below.
 				Type subassemblyClass = subassemblyDll.GetType("Autodesk.SubassemblyComposer.CivilRuntime.BDH3041E4LaneTypeBCBarrier", true);
 
 				_DrawMethod = subassemblyClass.GetMethod("Draw");
@@ -93,11 +92,9 @@ namespace Subassembly
 
 				_subassemblyProxy = Activator.CreateInstance(subassemblyClass);
 			}
-			catch (Exception)
+			catch (Exception e)
 			{
-				// On failure the instance stays null, and any MethodInfo fields set before the
-				// failure stay set.
-				return;
+				throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
 			}
 		}
 
@@ -111,7 +108,7 @@ namespace Subassembly
 			{
 				CompilerResults cr = provider.CompileAssemblyFromSource(cp, new string[] { sourceCodes });
 				if (cr.Errors.HasErrors)
-					throw new ApplicationException("Failed to compile assembly from source!" + cr.Errors.ToString());
+					throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(cr.Errors)));
 			}
 		}
 

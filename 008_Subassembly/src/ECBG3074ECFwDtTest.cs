@@ -74,14 +74,13 @@ namespace Subassembly
 
         private static void InitializeMethods(string dllFile)
         {
-            // Any load or lookup failure is swallowed, leaving the method fields null; later calls
-            // then throw NullReferenceException.
+            // Any load or lookup failure is passed on with the library's path, so the type
+            // initializer fails with its cause.
             try
             {
                 System.Reflection.Assembly libAssembly = System.Reflection.Assembly.LoadFrom(dllFile);
                 // The type is looked up by its full name with throwOnError true, so a template
-                // with a different namespace or class name ends up in the swallowed exception
-                // path.
+                // with a different namespace or class name ends up in the exception path.
                 System.Type helperType = libAssembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.ECBG3074ECFwDtTest", true);
                 _DrawMethod = helperType.GetMethod("Draw");
                 _GetLogicalNamesMethod = helperType.GetMethod("GetLogicalNames");
@@ -91,8 +90,9 @@ namespace Subassembly
                 // are static.
                 _subassemblyProxy = System.Activator.CreateInstance(helperType);
             }
-            catch (System.Exception)
+            catch (System.Exception e)
             {
+                throw new System.ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
         private static void CompileCodes(string sourceCodes, string[] assembliesReferenced, string outputDLLPath)
@@ -108,7 +108,7 @@ namespace Subassembly
                 {
                     // Thrown from the static constructor, this surfaces as a
                     // TypeInitializationException and the type stays unusable for the process.
-                    throw new System.ApplicationException("Failed to compile assembly from source!" + results.Errors.ToString());
+                    throw new System.ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
                 }
             }
         }

@@ -48,10 +48,8 @@ namespace Subassembly
             }
             else
             {
-                // If the cached library exists but the template is missing, nothing is loaded, so
-                // every method field stays null and each forwarding call then throws on the null
-                // MethodInfo.
-                return;
+                // If the cached library exists but the template is missing, the cached library is
+                // loaded as it stands.
             }
             if (flag)
             {
@@ -81,8 +79,8 @@ namespace Subassembly
 
         private static void InitializeMethods(string dllFile)
         {
-            // Any load or lookup failure is swallowed, leaving fields null; the same
-            // null-invocation failure then appears later at the first forwarding call.
+            // Any load or lookup failure is passed on with the library's path, so the type
+            // initializer fails with its cause.
             try
             {
                 Assembly assembly = Assembly.LoadFrom(dllFile);
@@ -95,8 +93,9 @@ namespace Subassembly
                 // method uses the static proxy.
                 _subassemblyProxy = Activator.CreateInstance(type);
             }
-            catch (Exception)
+            catch (Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -109,7 +108,7 @@ namespace Subassembly
                 CompilerResults compilerResults = cSharpCodeProvider.CompileAssemblyFromSource(compilerParameters, sourceCodes);
                 if (compilerResults.Errors.HasErrors)
                 {
-                    throw new ApplicationException("Failed to compile assembly from source!" + compilerResults.Errors.ToString());
+                    throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(compilerResults.Errors)));
                 }
             }
         }

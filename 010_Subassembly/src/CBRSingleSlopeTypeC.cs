@@ -3,8 +3,8 @@ namespace Subassembly
     class CBRSingleSlopeTypeC
     {
             /// <summary>
-            /// Shared by every instance; the static constructor fills these, and each stays null if
-            /// loading or reflection fails, so later calls then throw.
+            /// Shared by every instance; the static constructor fills these, and fails with the cause
+            /// if loading or reflection fails.
             /// </summary>
             private static object _subassemblyProxy;
             private static System.Reflection.MethodInfo _DrawMethod;
@@ -84,7 +84,7 @@ namespace Subassembly
             }
 
             /// <summary>
-            /// Any failure here is swallowed, leaving the proxy and method fields null.
+            /// Any failure here is passed on with the library's path.
             /// </summary>
             private static void InitializeMethods(string dllFile)
             {
@@ -94,7 +94,7 @@ namespace Subassembly
                     System.Reflection.Assembly assem = System.Reflection.Assembly.LoadFrom(dllFile);
                     const string proxyName = "Autodesk.SubassemblyComposer.CivilRuntime.CBRSingleSlopeTypeC";
                     // Passing true makes a missing type throw rather than return null, which the
-                    // catch below then absorbs.
+                    // catch below then passes on.
                     System.Type t = assem.GetType(proxyName, true);
                     _DrawMethod = t.GetMethod("Draw");
                     _GetLogicalNamesMethod = t.GetMethod("GetLogicalNames");
@@ -102,8 +102,9 @@ namespace Subassembly
                     _GetOutputParametersMethod = t.GetMethod("GetOutputParameters");
                     _subassemblyProxy = System.Activator.CreateInstance(t);
                 }
-                catch (System.Exception)
+                catch (System.Exception e)
                 {
+                    throw new System.ApplicationException("Failed to load the proxy from " + dllFile, e);
                 }
             }
 
@@ -120,7 +121,7 @@ namespace Subassembly
                     {
                         // Joins the compiler errors into the message so the cause survives into
                         // the type initializer exception.
-                        throw new System.ApplicationException("Failed to compile assembly from source!" + result.Errors.ToString());
+                        throw new System.ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(result.Errors)));
                     }
                 }
             }

@@ -48,20 +48,12 @@ namespace Subassembly
 				recompileNeeded = true;
 			else
 			{
-				if (File.Exists(templatePath) == false)
-				{
-					// When the DLL exists but the template is missing, the constructor returns
-					// without loading it, so every method pointer stays null and each public call
-					// below throws.
-					return;
-				}
-			
 				DateTime dllCreationTime = File.GetLastWriteTime(compilePath);
 				DateTime templateCreationTime = File.GetLastWriteTime(templatePath);
 				
-				// Rebuild only when the template was written after the DLL; equal timestamps keep
-				// the existing DLL.
-				if (dllCreationTime < templateCreationTime)
+				// Rebuild only when the template exists and was written after the DLL; equal
+				// timestamps, or no template, keep the existing DLL.
+				if (File.Exists(templatePath) && dllCreationTime < templateCreationTime)
 					recompileNeeded = true;
 			}
 			
@@ -89,20 +81,20 @@ namespace Subassembly
 				CompileCodes(sourceCodes, assembliesReferenced, compilePath);
 			}
 			
-			// Reached with a fresh build or an up-to-date DLL. If CompileCodes throws, this line
-			// is never reached and the type initializer fails.
+			// Reached with a fresh build, an up-to-date DLL or a DLL with no template. If
+			// CompileCodes throws, this line is never reached and the type initializer fails.
 			InitializeMethods(compilePath);
 		}
 		
 		private static void InitializeMethods(string dllFile)
         {
-            // Any load, lookup or construction failure is swallowed, leaving the remaining fields
-            // null; callers then fail with a NullReferenceException at Invoke.
+            // Any load, lookup or construction failure is passed on with the DLL's path, so the
+            // type initializer fails with its cause.
             try
             {
                 Assembly asm = Assembly.LoadFrom(dllFile);
 				// The second argument makes a missing type throw instead of returning null, so a
-				// missing type also lands in the empty catch.
+				// missing type also lands in the catch.
 				Type asmType = asm.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CCZC41FS41BSDWMore430711E", true);
                 _DrawMethod = asmType.GetMethod("Draw");
 
@@ -113,8 +105,9 @@ namespace Subassembly
 
                 _subassemblyProxy = Activator.CreateInstance(asmType);
             }
-            catch (Exception)
+            catch (Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
 		}
 		
@@ -130,8 +123,8 @@ namespace Subassembly
                 CompilerResults cr = provider.CompileAssemblyFromSource(cp, sourceCodes);
 				if(cr.Errors.HasErrors)
 				{
-					// Errors.ToString() names the collection type, not the compiler messages.
-					throw new ApplicationException("Failed to compile assembly from source!" + cr.Errors.ToString());
+					// The message lists each compiler message on a line of its own.
+					throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(cr.Errors)));
 				}
 			}
 		}

@@ -49,9 +49,8 @@ namespace Subassembly
                 }
                 else
                 {
-                    // When the helper library exists but the template does not, loading is skipped
-                    // and all method fields stay null, so every forwarding call below will fail.
-                    return;
+                    // When the helper library exists but the template does not, the library is
+                    // loaded as it stands.
                 }
             }
 
@@ -86,14 +85,14 @@ namespace Subassembly
 
         private static void InitializeMethods(string dllFile)
         {
-            // Any load or lookup failure is swallowed, leaving the fields null; callers then fail
-            // on first use instead of here.
+            // Any load or lookup failure is passed on with the library's path, so the type
+            // initializer fails here with its cause.
             try
             {
                 //get the public methods of the proxy class and create an instance of it
                 Assembly assem = Assembly.LoadFrom(dllFile);
                 // The type name must match the namespace and class produced by the template after
-                // the placeholder replacements; a mismatch throws and is swallowed above.
+                // the placeholder replacements; a mismatch throws and is passed on below.
                 Type t = assem.GetType("Autodesk.SubassemblyComposer.CivilRuntime." + "CDNM3041EDepressed", true);
                 // GetMethod returns null when no public method has this name, and throws when
                 // several overloads share it.
@@ -103,8 +102,9 @@ namespace Subassembly
                 _GetOutputParametersMethod = t.GetMethod("GetOutputParameters");
                 _subassemblyProxy = Activator.CreateInstance(t);
             }
-            catch (System.Exception)
+            catch (System.Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -120,7 +120,7 @@ namespace Subassembly
                 CompilerResults results = provider.CompileAssemblyFromSource(parms, new string[] { sourceCodes });
                 if (results.Errors.HasErrors)
                 {
-                    throw new ApplicationException("Failed to compile assembly from source!" + results.Errors.ToString());
+                    throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
                 }
             }
         }

@@ -45,9 +45,8 @@ namespace Subassembly
 				}
 				else
 				{
-					// If the DLL exists but the template is missing, nothing is loaded, so every
-					// public method then invokes on null fields.
-					return;
+					// If the DLL exists but the template is missing, the DLL is loaded as it
+					// stands.
 				}
 			}
 
@@ -79,8 +78,7 @@ namespace Subassembly
 
 		private static void InitializeMethods(string dllFile)
 		{
-			// Any load or reflection failure is swallowed, leaving the fields null for the
-			// instance methods.
+			// Any load or reflection failure is passed on with the DLL's path.
 			try
 			{
 				Assembly iForgotTheName = Assembly.LoadFrom(dllFile);
@@ -92,8 +90,9 @@ namespace Subassembly
 
 				_subassemblyProxy = Activator.CreateInstance(oType);
 			}
-			catch(Exception)
+			catch(Exception e)
 			{
+				throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
 			}
 		}
 
@@ -111,7 +110,7 @@ namespace Subassembly
 				System.CodeDom.Compiler.CompilerResults compilerResults = compiler.CompileAssemblyFromSource(compilerParam, sourceCodes);
 				if(compilerResults.Errors.HasErrors)
 				{
-					throw new ApplicationException("Failed to compile assembly from source!" + compilerResults.Errors.ToString()); 
+					throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(compilerResults.Errors))); 
 				}
 			}
 		}

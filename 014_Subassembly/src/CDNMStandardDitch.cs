@@ -21,8 +21,7 @@ namespace Subassembly
             string proxyDllTplFile = Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "ProxyDllTemplate.tpl");
 
             // Rebuild when the proxy DLL is missing or older than the template. If the DLL exists
-            // but the template does not, the constructor returns early, so no methods are bound
-            // and every public call fails on a null MethodInfo.
+            // but the template does not, the DLL is loaded as it stands.
             bool needBuildProxyDll = false;
             if( !File.Exists(proxyDllFile) )
                 needBuildProxyDll = true;
@@ -33,8 +32,6 @@ namespace Subassembly
                 if( proxyDllWriteTime < proxyDllTplWriteTime )
                     needBuildProxyDll = true;
             }
-            else
-                return;
             if(needBuildProxyDll)
             {
                 // A missing DLL with no template leaves ReadAllText to throw here, so the type
@@ -86,11 +83,9 @@ namespace Subassembly
 
                 _subassemblyProxy = Activator.CreateInstance(type);
             }
-            catch( Exception )
+            catch( Exception e )
             {
-                // Failures are swallowed, so the fields keep whatever was set before the error.
-                // Callers then fail later on a null field rather than here.
-                return;
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -106,7 +101,7 @@ namespace Subassembly
 
                 if( cr.Errors.HasErrors )
                 {
-                    throw new ApplicationException("Failed to compile assembly from source!" + cr.Errors.ToString());
+                    throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(cr.Errors)));
                 }
             }
         }

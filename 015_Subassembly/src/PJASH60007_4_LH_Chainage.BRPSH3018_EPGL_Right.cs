@@ -29,8 +29,7 @@ namespace Subassembly
             string templateFile = System.IO.Path.Combine(nameSpace, "ProxyDllTemplate.tpl");
             bool doCreateProxyDLL = false;
             // Three cases: no DLL means build it; DLL plus template means compare times; DLL
-            // without template means leave the constructor early, so no methods are bound and
-            // every public call meets null fields.
+            // without template means load the DLL as it stands.
             if (!System.IO.File.Exists(proxyDll))
                 doCreateProxyDLL = true;
             else if (System.IO.File.Exists(templateFile))
@@ -43,8 +42,6 @@ namespace Subassembly
                 if (proxyDllLastModified < templateFileLastModified)
                     doCreateProxyDLL = true;
             }
-            else
-                return;
             
             if (doCreateProxyDLL)
             {
@@ -72,13 +69,13 @@ namespace Subassembly
         
         private static void InitializeMethods(string dllFile)
         {
-            // Any load or lookup failure is swallowed, leaving the fields null; the public methods
-            // then throw when they call Invoke.
+            // Any load or lookup failure is passed on with the DLL's path, so the type initializer
+            // fails with its cause.
             try
             {
                 System.Reflection.Assembly assembly = System.Reflection.Assembly.LoadFrom(dllFile);
                 // Passing true makes a missing type throw here instead of returning null, and the
-                // catch below takes it.
+                // catch below passes it on.
                 System.Type type = assembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.BRPSH3018EPGLRight", true);
                 _DrawMethod = type.GetMethod("Draw");
                 _GetLogicalNamesMethod = type.GetMethod("GetLogicalNames");
@@ -86,8 +83,9 @@ namespace Subassembly
                 _GetOutputParametersMethod = type.GetMethod("GetOutputParameters");
                 _subassemblyProxy = System.Activator.CreateInstance(type);
             }
-            catch (System.Exception)
+            catch (System.Exception e)
             {
+                throw new System.ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
         
@@ -101,7 +99,7 @@ namespace Subassembly
                 // Only errors stop the build; warnings are ignored.
                 if (results.Errors.HasErrors)
                 {
-                    throw new System.ApplicationException("Failed to compile assembly from source!" + results.Errors.ToString());
+                    throw new System.ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
                 }
             }
         }

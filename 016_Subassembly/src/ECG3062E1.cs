@@ -44,8 +44,6 @@ namespace Subassembly
                     if(dateTimeProxy < dateTimeRoadwayTemplate)
                         needsRecompile = true;
                 }
-                else
-                    return;
             }
 
             if (needsRecompile)
@@ -93,8 +91,9 @@ namespace Subassembly
                 // One instance is shared by every ECG3062E1 object, since the fields are static.
                 _subassemblyProxy = Activator.CreateInstance(subType);
             }
-            catch (Exception)
+            catch (Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -113,7 +112,7 @@ namespace Subassembly
                 {
                     // Thrown from within the static constructor, so callers see it wrapped in a
                     // TypeInitializationException.
-                    throw new ApplicationException("Failed to compile assembly from source!" + compileResult.Errors.ToString());
+                    throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(compileResult.Errors)));
                 }
             }
         }

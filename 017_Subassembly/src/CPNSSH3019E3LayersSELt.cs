@@ -95,7 +95,7 @@ namespace Subassembly
                 Assembly assembly = Assembly.LoadFrom(dllFile);
                 // The type name is fixed here and is not the one put into the template, so the
                 // template must declare this exact namespace and class; the true flag makes a
-                // mismatch throw, which the catch below then swallows.
+                // mismatch throw, which the catch below then passes on.
                 Type subassemblyProxyType = assembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CPNSSH3019E3LayersSELt", true);
                 _DrawMethod = subassemblyProxyType.GetMethod("Draw");
                 _GetLogicalNamesMethod = subassemblyProxyType.GetMethod("GetLogicalNames");
@@ -103,8 +103,9 @@ namespace Subassembly
                 _GetOutputParametersMethod = subassemblyProxyType.GetMethod("GetOutputParameters");
                 _subassemblyProxy = Activator.CreateInstance(subassemblyProxyType);
             }
-            catch(Exception)
+            catch(Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -129,7 +130,7 @@ namespace Subassembly
                     // Thrown from the static constructor, this surfaces as
                     // TypeInitializationException and the type stays unusable for the rest of the
                     // process.
-                    throw new ApplicationException("Failed to compile assembly from source!" + cr.Errors.ToString());
+                    throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(cr.Errors)));
                 }
             }
         }

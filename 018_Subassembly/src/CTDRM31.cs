@@ -60,10 +60,8 @@ namespace Subassembly
                 }
                 else   // can't find the template file
                 {
-                    // Without the template there is no way to tell whether the existing dll is
-                    // stale, so nothing is loaded and the cached methods and proxy object stay
-                    // null.
-                    return;
+                    // Without the template there is nothing to rebuild from, so the existing dll
+                    // is loaded as it stands.
                 }
             }
 
@@ -115,9 +113,9 @@ namespace Subassembly
                 // have been looked up.
                 _subassemblyProxy = Activator.CreateInstance(subClass);
             }
-            catch (Exception)
+            catch (Exception e)
             {
-
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -141,9 +139,8 @@ namespace Subassembly
                 // At the same time, we need to let the developer know this crash.
                 if (compilingResults.Errors.HasErrors)
                 {
-                    // Errors.ToString() may not list the individual messages; the separate errors
-                    // are in the collection itself.
-                    throw new ApplicationException("Failed to compile assembly from source!" + compilingResults.Errors.ToString());
+                    // The separate errors in the collection are listed, one a line.
+                    throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(compilingResults.Errors)));
                 }
             }
         }

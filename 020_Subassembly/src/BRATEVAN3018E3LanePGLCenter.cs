@@ -30,7 +30,7 @@ namespace Subassembly
         /// The DLL file is named a2d86ed885b043a09916cc6752a7f7bf_Proxy.dll and its path is the same as 
         /// the path of the current executing DLL file.
         /// The DLL file is recompiled when it is missing or older than the template file.
-        /// If the DLL file exists but the template file is missing, nothing is loaded.
+        /// If the DLL file exists but the template file is missing, the DLL file is loaded as it is.
         /// </summary>
         static BRATEVAN3018E3LanePGLCenter()
         {
@@ -44,9 +44,9 @@ namespace Subassembly
 
             bool needCompile = false;
 
-            // Decision table: no library means compile from the template; a library with no
-            // template means stop here and leave every member null; a library older than its
-            // template means recompile; anything else reuses the library as it is.
+            // Decision table: no library means compile from the template; a library older than its
+            // template means recompile; anything else, a library with no template included,
+            // reuses the library as it is.
             if (!File.Exists(dllFile))
                 needCompile = true;
             else
@@ -61,8 +61,6 @@ namespace Subassembly
                     if (dtDll < dtTemplate)
                         needCompile = true;                    
                 }
-                else
-                    return;
             }
 
             if (needCompile)
@@ -96,13 +94,13 @@ namespace Subassembly
         /// <param name="dllFile"></param>
         private static void InitializeMethods(string dllFile)
         {
-            // Any load failure is swallowed, so the proxy still constructs but its fields stay
-            // null and every forwarding call later fails on invocation.
+            // Any load failure is passed on with the library's path, so the type initializer fails
+            // with its cause.
             try
             {
                 Assembly assembly = Assembly.LoadFrom(dllFile);
                 // The name must match the class the template produces after substitution; passing
-                // true makes a missing type throw, which the catch below absorbs.
+                // true makes a missing type throw, which the catch below passes on.
                 Type modelClass = assembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.BRATEVAN3018E3LanePGLCenter", true);
 
                 _DrawMethod = modelClass.GetMethod("Draw");
@@ -112,7 +110,7 @@ namespace Subassembly
 
                 _subassemblyProxy = Activator.CreateInstance(modelClass);
             }
-            catch (Exception) { }
+            catch (Exception e) { throw new ApplicationException("Failed to load the proxy from " + dllFile, e); }
         }
 
         /// <summary>
@@ -137,7 +135,7 @@ namespace Subassembly
                 // used again for the lifetime of the process.
                 if (cr.Errors.HasErrors)
                 {
-                    throw new ApplicationException("Failed to compile assembly from source!" + cr.Errors.ToString());
+                    throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(cr.Errors)));
                 }
             }
         }

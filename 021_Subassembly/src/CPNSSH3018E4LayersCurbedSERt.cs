@@ -62,9 +62,8 @@ namespace Subassembly
          }
          else
          {
-            // A proxy DLL exists but the template is missing: return before InitializeMethods, so
-            // the existing proxy is not loaded and every delegate stays null.
-            return;
+            // A proxy DLL exists but the template is missing: the existing proxy is loaded as it
+            // stands.
          }
 
          //To dynamic compile a new dll for proxy, and load it.
@@ -100,8 +99,7 @@ namespace Subassembly
       #region Internal function
       private static void InitializeMethods(string dllFile)
       {
-         // Any load or reflection failure is swallowed; the fields keep whatever was set before
-         // the exception, so later calls can hit null.
+         // Any load or reflection failure is passed on with the DLL's path.
          try
          {
             //Load subassembly proxy dll from file
@@ -117,8 +115,9 @@ namespace Subassembly
             // instance.
             _subassemblyProxy = Activator.CreateInstance(classType);
          }
-         catch (Exception )
+         catch (Exception e)
          {
+            throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
          }
       }
 
@@ -137,7 +136,7 @@ namespace Subassembly
             {
                // This exception escapes the static constructor, so the type becomes unusable for
                // the rest of the application domain.
-               throw new System.ApplicationException("Failed to compile assembly from source!" + results.Errors.ToString());
+               throw new System.ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
             }
          }
          finally

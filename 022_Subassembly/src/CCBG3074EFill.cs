@@ -43,9 +43,7 @@ namespace Subassembly {
                         isNeedGenerateDLL = true;
                     }
             } else {
-                // The dll exists but the template is missing, so nothing is loaded; every field
-                // stays null and each forwarding method will then throw NullReferenceException.
-                return;
+                // The dll exists but the template is missing, so the dll is loaded as it stands.
             }
 			
             if(isNeedGenerateDLL) {
@@ -76,8 +74,8 @@ namespace Subassembly {
 		
         // Use reflection to locate the proxy's methods
         private static void InitializeMethods(string dllFile) {
-            // Any load, lookup or construction failure is swallowed, so callers see it later as a
-            // NullReferenceException in the forwarding methods, not here.
+            // Any load, lookup or construction failure is passed on with the dll's path, so the
+            // type initializer fails here with its cause.
             try {
                 System.Reflection.Assembly proxyAssembly = System.Reflection.Assembly.LoadFrom(dllFile);
                 // This type name must match the namespace and class that the template produces
@@ -91,7 +89,8 @@ namespace Subassembly {
                 _GetInputParametersMethod = proxyType.GetMethod("GetInputParameters");
                 _GetOutputParametersMethod = proxyType.GetMethod("GetOutputParameters");
                 _subassemblyProxy = Activator.CreateInstance(proxyType);
-            }catch(Exception) {
+            }catch(Exception e) {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 		
@@ -107,7 +106,7 @@ namespace Subassembly {
                 if(m_result.Errors.HasErrors) {
                     // A failure here escapes the static constructor, so the class fails with
                     // TypeInitializationException for the rest of the AppDomain.
-                    throw new System.ApplicationException("Failed to compile assembly from source!"+m_result.Errors.ToString());
+                    throw new System.ApplicationException("Failed to compile assembly from source!"+string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(m_result.Errors)));
                 }
             }
         }

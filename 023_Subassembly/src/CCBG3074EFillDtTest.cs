@@ -43,8 +43,7 @@ namespace Subassembly
             }
             else
             {
-                //The template file is missing; stop here.
-                return;
+                //The template file is missing; load the existing dll as it stands.
             }
 
             if (createProxy)
@@ -80,7 +79,7 @@ namespace Subassembly
         }
 
         /// <summary>
-        /// Any failure here is swallowed, leaving every proxy field null.
+        /// Any failure here is passed on with the dll's path.
         /// </summary>
         static void InitializeMethods(String dllFile)
         {
@@ -101,8 +100,9 @@ namespace Subassembly
                 // The instance is created last, so it stays null if any earlier lookup throws.
                 _subassemblyProxy = Activator.CreateInstance(type);
             }
-            catch (Exception)
+            catch (Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -123,7 +123,7 @@ namespace Subassembly
                     // Thrown during static construction, this surfaces as a
                     // TypeInitializationException, and the class stays unusable for the rest of
                     // the AppDomain.
-                    throw new System.ApplicationException("Failed to compile assembly from source!" + results.Errors.ToString());
+                    throw new System.ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
                 }
             }
             finally

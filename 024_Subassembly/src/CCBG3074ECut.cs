@@ -79,7 +79,7 @@ namespace Subassembly
 
         private static void InitializeMethods(string dllFile)
         {
-            // Any load or lookup failure is ignored, and the method and instance fields stay null.
+            // Any load or lookup failure is passed on with the helper's path.
             try
             {
                 // reflection for dll
@@ -93,8 +93,9 @@ namespace Subassembly
                 _GetOutputParametersMethod = proxyType.GetMethod(@"GetOutputParameters");
                 _subassemblyProxy = Activator.CreateInstance(proxyType);
             }
-            catch (Exception)
+            catch (Exception e)
             {
+                throw new ApplicationException(@"Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -111,7 +112,7 @@ namespace Subassembly
                 // message.
                 if (result.Errors.HasErrors)
                 {
-                    throw new ApplicationException(@"Failed to compile assembly from source!" + result.Errors.ToString());
+                    throw new ApplicationException(@"Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(result.Errors)));
                 }
             }
         }

@@ -53,7 +53,6 @@ namespace Subassembly
             {
                 // An existing library with no template beside the application executable is loaded
                 // as it is, without a staleness check.
-                return;
             }
 
             if (generateProxyDll)
@@ -78,16 +77,16 @@ namespace Subassembly
 		}
 
 		/// <summary>
-		/// Any load, lookup or construction failure is swallowed, which leaves the cached members
-		/// null, and later calls to the forwarding methods then throw.
+		/// Any load, lookup or construction failure is passed on with the library's path, so the
+		/// type initializer fails with its cause.
 		/// </summary>
 		private static void InitializeMethods(string dllFile)
 		{
 			try
 			{
 				Assembly dllAssemblyCompiled = System.Reflection.Assembly.LoadFrom(dllFile);
-				// The second argument makes GetType throw when the class is absent, and the empty
-				// catch absorbs that.
+				// The second argument makes GetType throw when the class is absent, and the catch
+				// passes that on.
 				Type subassemblyProxyType = dllAssemblyCompiled.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CPNSPavtPGLatCrown2Lanes", true);
 				MethodInfo DrawMethod_ = subassemblyProxyType.GetMethod("Draw");
 				_DrawMethod = DrawMethod_;
@@ -99,8 +98,9 @@ namespace Subassembly
 				_GetOutputParametersMethod = GetOutputParametersMethod_;
 				_subassemblyProxy = Activator.CreateInstance(subassemblyProxyType);
 			}
-			catch (Exception)
+			catch (Exception e)
 			{
+				throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
 			}
 		}
 
@@ -116,7 +116,7 @@ namespace Subassembly
 				{
 					// The compiler's error list is included in the message so a template fault can
 					// be traced.
-					throw new System.ApplicationException("Failed to compile assembly from source!" + compilerResults.Errors.ToString());
+					throw new System.ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(compilerResults.Errors)));
 				}
 			}
 			finally

@@ -39,8 +39,8 @@ namespace Subassembly
             }
             else
             {
-                // If the dll exists but the template does not, the constructor returns before
-                // InitializeMethods, so nothing is loaded and the method fields stay null.
+                // If the dll exists but the template does not, the existing dll is loaded as it
+                // stands.
                 if (System.IO.File.Exists(proxyTemplateFile))
                 {
                     DateTime dllCreateDateTime = System.IO.File.GetLastWriteTime(dllFile);
@@ -53,7 +53,6 @@ namespace Subassembly
                 else
                 {
                     //The proxy template is missing, do not need to recreate the dll file even though it's outdated.
-                    return;
                 }
             }
 
@@ -87,8 +86,8 @@ namespace Subassembly
 
         private static void InitializeMethods(string dllFile)
         {
-            // Any load or lookup failure is caught, leaving the method fields null, so the
-            // wrappers below then fail when called.
+            // Any load or lookup failure is caught and passed on with the dll's path, so the type
+            // initializer fails with its cause.
             try
             {
                 //Load the dll 
@@ -103,8 +102,9 @@ namespace Subassembly
                 //Create an instance of the subassembly Proxy class
                 _subassemblyProxy = Activator.CreateInstance(type);
             }
-            catch (Exception)
+            catch (Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -126,7 +126,7 @@ namespace Subassembly
                 {
                     // Thrown from inside the static constructor, this surfaces to callers as a
                     // type initialization failure.
-                    throw new System.ApplicationException("Failed to compile assembly from source!" + compilerResults.Errors.ToString());
+                    throw new System.ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(compilerResults.Errors)));
                 }
             }
         }

@@ -48,9 +48,7 @@ namespace Subassembly
 			}
 			else
 			{
-				// An existing DLL with no template beside the host is never loaded here, so every
-				// method field stays null and each public call throws.
-				return;
+				// An existing DLL with no template beside the host is loaded as it stands.
 			}
 		}
 
@@ -81,8 +79,8 @@ namespace Subassembly
 				CompileCodes(codes, assemblies, dllFile);
 			}
 			
-			// Runs even when compilation was skipped, so an up-to-date DLL from an earlier run is
-			// loaded as is.
+			// Runs even when compilation was skipped, so an up-to-date DLL from an earlier run, or
+			// one with no template, is loaded as is.
 			InitializeMethods(dllFile);
 		}
 		
@@ -91,8 +89,8 @@ namespace Subassembly
 		/// </summary>
 		static void InitializeMethods(string dllFile)
 		{
-			// Any load or lookup failure is swallowed, which leaves the fields null or partly set,
-			// and the failure only shows later as an exception from a public call.
+			// Any load or lookup failure is passed on with the DLL's path, so the type initializer
+			// fails with its cause.
 			try
 			{
 				// Load the proxy assembly
@@ -107,9 +105,9 @@ namespace Subassembly
 
 				_subassemblyProxy = Activator.CreateInstance(subassemblyProxyType);
 			}
-			catch (Exception)
+			catch (Exception e)
 			{
-				
+				throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
 			}
 		}
 
@@ -130,7 +128,7 @@ namespace Subassembly
 				{
 					// Errors propagate out of the static constructor, so the class fails as a
 					// TypeInitializationException and stays unusable for the rest of the process.
-					throw new ApplicationException("Failed to compile assembly from source!" + results.Errors.ToString());
+					throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
 				}
 			}
 		}

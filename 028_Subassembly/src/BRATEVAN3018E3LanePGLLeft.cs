@@ -39,9 +39,8 @@ namespace Subassembly
             }
             else
             {
-                // When the proxy exists but the template does not, the existing proxy is not
-                // loaded either, because the early return below skips InitializeMethods and the
-                // forwarded members stay null.
+                // When the proxy exists but the template does not, the existing proxy is loaded
+                // as it stands.
                 if (File.Exists(templateFile))
                 {
                     DateTime proxyTime = File.GetLastWriteTime(proxyDll);
@@ -50,10 +49,6 @@ namespace Subassembly
                     // equal timestamps keep the current proxy.
                     if (proxyTime < templateTime)
                         needsCompile = true;
-                }
-                else
-                {
-                    return;
                 }
             }
 
@@ -72,8 +67,8 @@ namespace Subassembly
                     File.Delete(proxyDll);
                 CompileCodes(source, references, proxyDll);
             }
-            // Reached after a fresh compile or when the existing proxy is at least as new as the
-            // template.
+            // Reached after a fresh compile, when the existing proxy is at least as new as the
+            // template, or when there is no template.
             InitializeMethods(proxyDll);
         }
 
@@ -91,8 +86,9 @@ namespace Subassembly
                 _GetOutputParametersMethod = proxyType.GetMethod("GetOutputParameters");
                 _subassemblyProxy = Activator.CreateInstance(proxyType);
             }
-            catch (Exception)
+            catch (Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 

@@ -62,7 +62,6 @@ namespace Subassembly
             else
             {
                 //Template is deleted, use the already generated proxy DLL.
-                return;
             }
 
             if (needCompile)
@@ -102,8 +101,7 @@ namespace Subassembly
         private static void InitializeMethods(string dllFile)
         {
             try{
-                // Any exception in this block leaves every method field and the proxy instance at
-                // null.
+                // Any exception in this block is passed on with the DLL's path.
                 Assembly assembly = Assembly.LoadFrom(dllFile);
                 // Passing true makes a missing type throw, so it goes to the catch below instead
                 // of failing later on a null Type.
@@ -116,7 +114,7 @@ namespace Subassembly
                 _GetOutputParametersMethod = proxyType.GetMethod("GetOutputParameters");
                 _subassemblyProxy = Activator.CreateInstance(proxyType);
             }
-            catch(Exception e){}
+            catch(Exception e){ throw new ApplicationException("Failed to load the proxy from " + dllFile, e); }
         }
 
 
@@ -141,7 +139,7 @@ namespace Subassembly
                     // Thrown from the static constructor, this surfaces as a
                     // TypeInitializationException, and the type stays unusable for the rest of the
                     // process.
-                    throw new System.ApplicationException("Failed to compile assembly from source!" + cr.Errors.ToString());
+                    throw new System.ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(cr.Errors)));
                 }
             }
         }

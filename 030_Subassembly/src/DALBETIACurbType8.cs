@@ -27,8 +27,8 @@ namespace Subassembly
             string compilerRunningPath = Path.GetDirectoryName(Application.ExecutablePath);
             string csTemplateFile = Path.Combine(compilerRunningPath, "ProxyDllTemplate.tpl");
             bool isCompile = false;
-            // With a library but no template there is nothing to rebuild from and the static
-            // fields stay null, so later calls on this class throw NullReferenceException.
+            // With a library but no template there is nothing to rebuild from, so the library is
+            // loaded as it stands.
             if (!File.Exists(dllFile))
                 isCompile = true;
             else if (File.Exists(csTemplateFile))
@@ -40,8 +40,6 @@ namespace Subassembly
                 if (dllFileTime < csTemplatFileTime)
                     isCompile = true;
             }
-            else
-                return;
 
             string[] importAssemblies = { "System.Windows.Forms.dll", "Microsoft.CSharp.dll", "System.dll" };
 
@@ -69,7 +67,7 @@ namespace Subassembly
 
         private static void InitializeMethods(string dllFile)
         {
-            // Any load, lookup or construction failure is swallowed, leaving later fields null; a
+            // Any load, lookup or construction failure is passed on with the library's path; a
             // method missing from the type yields a null MethodInfo rather than an exception.
             try
             {
@@ -84,8 +82,9 @@ namespace Subassembly
 
                 _subassemblyProxy = Activator.CreateInstance(classType);
             }
-            catch (Exception)
+            catch (Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -102,7 +101,7 @@ namespace Subassembly
 
                 if (results.Errors.HasErrors)
                 {
-                    throw new ApplicationException("Failed to compile assembly from source!" + results.Errors.ToString());
+                    throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
                 }
             }
         }

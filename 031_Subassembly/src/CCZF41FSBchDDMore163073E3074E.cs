@@ -33,8 +33,8 @@ namespace Subassembly
             string proxyTemplateFileLocal = Path.Combine(proxyTemplatePathLocal, "ProxyDllTemplate.tpl");
             bool needCompile = false;
             // Compiles when the DLL is missing, or when the template exists and was written later
-            // than the DLL. If the DLL exists but the template does not, nothing is loaded, so
-            // every forwarding call meets null members.
+            // than the DLL. If the DLL exists but the template does not, the DLL is loaded as it
+            // stands.
             if (!File.Exists(outputDLLPath))
                 needCompile = true;
             else
@@ -46,8 +46,6 @@ namespace Subassembly
                     if (outputDLLWriteTime < proxyTemplateFileWriteTime)
                         needCompile = true;
                 }
-                else
-                    return;
             }
             
             if (needCompile)
@@ -76,8 +74,8 @@ namespace Subassembly
 
         private static void InitializeMethods(string dllFile)
         {
-            // Any load or lookup failure is swallowed, leaving the fields null or partly set, so
-            // later calls can fail without the cause being shown.
+            // Any load or lookup failure is passed on with the DLL's path, so the type initializer
+            // fails with its cause.
             try
             {
                 Assembly proxyAssembly = Assembly.LoadFrom(dllFile);
@@ -92,8 +90,9 @@ namespace Subassembly
                 //If you need to use the constructor with parameters, you can pass in the parameters
                 _subassemblyProxy = Activator.CreateInstance(proxyType);
             }
-            catch(Exception)
+            catch(Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
         
@@ -110,7 +109,7 @@ namespace Subassembly
 
                 if (compileResult.Errors.HasErrors)
                 {
-                    throw new ApplicationException("Failed to compile assembly from source!" + compileResult.Errors.ToString());
+                    throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(compileResult.Errors)));
                 }
             }
         }

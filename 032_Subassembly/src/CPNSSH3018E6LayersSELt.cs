@@ -15,9 +15,8 @@ namespace Subassembly
         static MethodInfo _GetOutputParametersMethod;
 
         /// <summary>
-        /// Runs once per AppDomain, before first use of the type. A proxy load failure leaves the
-        /// method fields null. Draw and the Get* calls will then throw NullReferenceException
-        /// rather than reporting why.
+        /// Runs once per AppDomain, before first use of the type. A proxy load failure fails the
+        /// type initializer with its cause.
         /// </summary>
         static CPNSSH3018E6LayersSELt()
         {
@@ -51,9 +50,7 @@ namespace Subassembly
                 }
                 else
                 {
-                    // DLL exists but template is missing. The constructor returns without loading
-                    // the existing DLL, so every method field stays null.
-                    return;
+                    // DLL exists but template is missing. The existing DLL is loaded as it stands.
                 }
             }
 
@@ -90,7 +87,7 @@ namespace Subassembly
             {
                 Assembly ProxyAssembly = Assembly.LoadFrom(dllFile);
                 // throwOnError makes a missing type raise here instead of yielding null. The catch
-                // below swallows it, along with any load or construction failure.
+                // below passes it on, along with any load or construction failure.
                 Type typeProxy = ProxyAssembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CPNSSH3018E6LayersSELt", throwOnError: true);
 
                 _DrawMethod = typeProxy.GetMethod("Draw");
@@ -100,8 +97,9 @@ namespace Subassembly
 
                 _subassemblyProxy = Activator.CreateInstance(typeProxy);
             }
-            catch (Exception )
+            catch (Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -116,7 +114,7 @@ namespace Subassembly
                 CompilerResults compileResult = csProvider.CompileAssemblyFromSource(compilerParameters, sourceCodes);
                 if (compileResult.Errors.HasErrors)
                 {
-                    throw new ApplicationException("Failed to compile assembly from source!" + compileResult.Errors.ToString());
+                    throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(compileResult.Errors)));
                 }
             }
         }

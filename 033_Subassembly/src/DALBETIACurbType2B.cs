@@ -44,12 +44,10 @@ namespace Subassembly
 			else
 			{
 				//The template doesn't exist, use the existing proxy dll
-				return;
 			}
 
-			// Regeneration happens only when the DLL is missing or older than the template; the
-			// early return above means a missing template never reaches this point while the DLL
-			// exists.
+			// Regeneration happens only when the DLL is missing or older than the template; a
+			// missing template with an existing DLL leaves isChanged false.
 			if (isChanged)
 			{
 				// If the DLL is missing and the template is also missing, this throws and the
@@ -83,9 +81,8 @@ namespace Subassembly
 		//Initialize the methods of compiled dll
 		private static void InitializeMethods(string dllFile)
 		{
-			// Any load or reflection failure is swallowed, which leaves the cached method fields
-			// null; each forwarding call below then throws NullReferenceException instead of
-			// failing here.
+			// Any load or reflection failure is passed on with the DLL's path, so the type
+			// initializer fails here with its cause.
 			try
 			{
 				Assembly assembly = Assembly.LoadFrom(dllFile);
@@ -99,8 +96,9 @@ namespace Subassembly
 				_GetOutputParametersMethod = proxyType.GetMethod("GetOutputParameters");
 				_subassemblyProxy = Activator.CreateInstance(proxyType);
 			}
-			catch (Exception)
+			catch (Exception e)
 			{
+				throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
 			}
 		}
 
@@ -117,7 +115,7 @@ namespace Subassembly
 				CompilerResults results = provider.CompileAssemblyFromSource(compilerParameters, sourceCodes);
 				if (results.Errors.HasErrors)
 				{
-					throw new ApplicationException("Failed to compile assembly from source!" + results.Errors.ToString());
+					throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
 				}
 			}
 		}

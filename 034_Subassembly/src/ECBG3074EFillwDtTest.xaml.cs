@@ -44,7 +44,7 @@ namespace Subassembly
         /// </summary>
         static ECBG3074EFillwDtTest()
         {
-            // All cached members start as null, so they stay null when loading fails.
+            // All cached members start as null; a loading failure fails the type initializer.
             _subassemblyProxy = null;
             _DrawMethod = null;
             _GetLogicalNamesMethod = null;
@@ -153,8 +153,9 @@ namespace Subassembly
                 // block succeeded.
                 _subassemblyProxy = Activator.CreateInstance(subassemblyType);
             }
-            catch (Exception)
+            catch (Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -177,7 +178,7 @@ namespace Subassembly
                 if (cr.Errors.HasErrors)
                 {
                     throw new ApplicationException(
-                        "Failed to compile assembly from source!" + cr.Errors.ToString());
+                        "Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(cr.Errors)));
                 }
             }
         }

@@ -74,8 +74,9 @@ namespace Subassembly
                 // method fields are static.
                 _subassemblyProxy = Activator.CreateInstance(type);
             }
-            catch (Exception)
+            catch (Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
         private static void CompileCodes(string sourceCodes,string[] assembliesReferenced,string outputDLLPath)
@@ -89,7 +90,7 @@ namespace Subassembly
                 var compile_res = compiler.CompileAssemblyFromSource(parameters, sourceCodes);
                 if (compile_res.Errors.HasErrors)
                 {
-                    throw new ApplicationException("Failed to compile assembly from source!" + compile_res.Errors.ToString());
+                    throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(compile_res.Errors)));
                 }
             }
         }

@@ -46,10 +46,8 @@ namespace Subassembly
             }
             else
             {
-                // Reached only when the proxy DLL exists but the template is missing, so nothing
-                // is loaded and the static method fields stay null; every public method then
-                // throws NullReferenceException.
-                return;
+                // Reached only when the proxy DLL exists but the template is missing, so the
+                // existing proxy is loaded as it stands.
             }
             if (regenerateDLL)
             {
@@ -79,8 +77,8 @@ namespace Subassembly
 
         private static void InitializeMethods(string dllFile)
         {
-            // Any load, type lookup or construction failure is swallowed, leaving the proxy and
-            // method fields null, so the failure surfaces later on the first forwarded call.
+            // Any load, type lookup or construction failure is passed on with the proxy's path, so
+            // the type initializer fails with its cause.
             try
             {
                 Assembly proxyAssembly = Assembly.LoadFrom(dllFile);
@@ -94,8 +92,9 @@ namespace Subassembly
 
                 _subassemblyProxy = Activator.CreateInstance(proxyType);
             }
-            catch (Exception)
+            catch (Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -112,7 +111,7 @@ namespace Subassembly
                 // TypeInitializationException on first use of this class.
                 if (results.Errors.HasErrors)
                 {
-                    throw new ApplicationException("Failed to compile assembly from source!" + results.Errors.ToString());
+                    throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
                 }
             }
         }

@@ -39,9 +39,8 @@ namespace  Subassembly
 			}
 			else
 			{
-				// Without the template nothing can be regenerated, so the static fields stay null
-				// and every public method then throws NullReferenceException.
-				return; // Template file is missing!
+				// Without the template nothing can be regenerated, so the existing DLL is loaded
+				// as it stands.
 			}
 
 			if (needToGenerateDll)
@@ -71,7 +70,7 @@ namespace  Subassembly
 
 		private static void InitializeMethods(string dllFile)
 		{
-			// Any load or reflection failure is swallowed here, so the fields can remain null.
+			// Any load or reflection failure is passed on here with the DLL's path.
 			try
 			{
 				Assembly proxyAssembly = Assembly.LoadFrom(dllFile);
@@ -83,8 +82,9 @@ namespace  Subassembly
 				_GetOutputParametersMethod = type.GetMethod("GetOutputParameters");
 				_subassemblyProxy = Activator.CreateInstance(type);
 			}
-			catch (Exception)
+			catch (Exception e)
 			{
+				throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
 			}
 		}
 
@@ -100,7 +100,7 @@ namespace  Subassembly
 				CompilerResults results = provider.CompileAssemblyFromSource(param, sourceCodes);
 				if (results.Errors.HasErrors)
 				{
-					throw new ApplicationException("Failed to compile assembly from source!" + results.Errors.ToString());
+					throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
 				}
 			}
 		}

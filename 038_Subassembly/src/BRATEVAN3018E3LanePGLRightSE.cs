@@ -77,19 +77,20 @@ namespace Subassembly
 			try 
 			{
 				System.Reflection.Assembly subassemblyProxyAssembly = System.Reflection.Assembly.LoadFrom(dllFile);
-				// Passing true makes a missing type throw, which is then swallowed by the catch
-				// below, leaving every field null.
+				// Passing true makes a missing type throw, which is then passed on by the catch
+				// below.
 				Type _subassemblyProxyType = subassemblyProxyAssembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.BRATEVAN3018E3LanePGLRightSE", true);
 				_DrawMethod = _subassemblyProxyType.GetMethod("Draw");
 				_GetLogicalNamesMethod = _subassemblyProxyType.GetMethod("GetLogicalNames");
 				_GetInputParametersMethod = _subassemblyProxyType.GetMethod("GetInputParameters");
 				_GetOutputParametersMethod = _subassemblyProxyType.GetMethod("GetOutputParameters");
-				// Any load or reflection failure leaves the method fields and proxy null, so the
-				// public wrappers later fail with a NullReferenceException rather than here.
+				// Any load or reflection failure is passed on with the DLL's path, so the type
+				// initializer fails here with its cause.
 				_subassemblyProxy =  System.Activator.CreateInstance(_subassemblyProxyType);
 			}
-			catch (Exception)
+			catch (Exception e)
 			{
+				throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
 			}
 		}
 		
@@ -105,7 +106,7 @@ namespace Subassembly
             	System.CodeDom.Compiler.CompilerResults results = provider.CompileAssemblyFromSource(cmpParams, sourceCodes);
             	if (results.Errors.HasErrors == true)
             	{
-            		throw new System.ApplicationException("Failed to compile assembly from source!" +results.Errors.ToString());
+            		throw new System.ApplicationException("Failed to compile assembly from source!" +string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
             	}
             }
 		}

@@ -51,9 +51,7 @@ namespace Subassembly
                 else
                 {
                     // With an existing library but no template there is nothing to rebuild from,
-                    // so the constructor stops here and never loads the library; the forwarding
-                    // methods then invoke null method handles.
-                    return;
+                    // so the library is loaded as it stands.
                 }
             }
 
@@ -81,8 +79,7 @@ namespace Subassembly
 
         private static void InitializeMethods(string dllFile)
         {
-            // Any load or lookup failure is swallowed, leaving the method handles and the instance
-            // null.
+            // Any load or lookup failure is passed on with the library's path.
             try
             {
                 Assembly proxyAssembly = Assembly.LoadFrom(dllFile);
@@ -95,8 +92,9 @@ namespace Subassembly
                 _GetOutputParametersMethod = proxyType.GetMethod("GetOutputParameters");
                 _subassemblyProxy = Activator.CreateInstance(proxyType);
             }
-            catch (Exception)
+            catch (Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -113,7 +111,7 @@ namespace Subassembly
                 {
                     // This throws out of the static constructor, so the type fails to initialize
                     // and every later use of the class throws.
-                    throw new ApplicationException("Failed to compile assembly from source!" + results.Errors.ToString());
+                    throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
                 }
             }
         }

@@ -47,7 +47,7 @@ namespace Subassembly
             }
             else
             {
-                return; // No proxy template file exists, directly use existing proxy dll.
+                // No proxy template file exists, directly use existing proxy dll.
             }
 
             if (needRegenerateProxyDll)
@@ -78,7 +78,7 @@ namespace Subassembly
             {                
                 var proxyDll = Assembly.LoadFrom(dllFile);
                 // Passing true makes a missing type throw instead of returning null, so the catch
-                // below handles it.
+                // below passes it on.
                 var proxyType = proxyDll.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CPNSPavtPGLatCrown", true);
                 _DrawMethod = proxyType.GetMethod("Draw");
                 _GetLogicalNamesMethod = proxyType.GetMethod("GetLogicalNames");
@@ -88,8 +88,9 @@ namespace Subassembly
                 // completed.
                 _subassemblyProxy = Activator.CreateInstance(proxyType);
             }
-            catch(Exception)
+            catch(Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }            
         }
         static void CompileCodes(string sourceCodes, string[] assembliesReferenced, string outputDLLPath)
@@ -107,7 +108,7 @@ namespace Subassembly
                     // This runs inside the static constructor, so the exception surfaces as a
                     // TypeInitializationException and the class cannot be used for the rest of the
                     // process.
-                    throw new ApplicationException("Failed to compile assembly from source!" + results.Errors.ToString());
+                    throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
                 }
 
             }

@@ -15,8 +15,8 @@ namespace Subassembly
         private static MethodInfo _GetOutputParametersMethod;
         
         /// <summary>
-        /// Runs once per process before first use. A missing template with an existing DLL returns
-        /// early and skips loading, leaving every cached member null.
+        /// Runs once per process before first use. A missing template with an existing DLL loads
+        /// the DLL as it stands.
         /// </summary>
         static ELSALIOLaneRt()
         {
@@ -36,8 +36,8 @@ namespace Subassembly
             }
             else
             {
-                // With no template the existing DLL cannot be checked or rebuilt, so nothing is
-                // loaded.
+                // With no template the existing DLL cannot be checked or rebuilt, so it is loaded
+                // as it stands.
                 if(File.Exists(codeFile))
                 {
                     DateTime lastDLLFileTime = File.GetLastWriteTime(dllFile);
@@ -51,9 +51,7 @@ namespace Subassembly
                 }
                 else
                 {
-                    // Returning here leaves _DrawMethod and the other members null, so later Draw
-                    // or Get calls throw NullReferenceException.
-                    return;
+                    // Without a template the existing DLL is loaded below.
                 }
             }
             if (compileDLLNeeded)
@@ -86,12 +84,12 @@ namespace Subassembly
         {
             try
             {
-                // Any failure here, such as a missing type, is swallowed, which leaves the members
-                // null rather than failing at startup.
+                // Any failure here, such as a missing type, is passed on with the DLL's path, which
+                // fails the type initializer with its cause.
                 Assembly asmToRun = Assembly.LoadFrom(dllFile);
 
                 // Passing true makes GetType throw if the type is absent, and the catch below
-                // absorbs that exception.
+                // passes that exception on.
                 Type type = asmToRun.GetType("Autodesk.SubassemblyComposer.CivilRuntime.ELSALIOLaneRt", true);
                 _DrawMethod = type.GetMethod("Draw");
                 _GetLogicalNamesMethod = type.GetMethod("GetLogicalNames");
@@ -99,8 +97,9 @@ namespace Subassembly
                 _GetOutputParametersMethod = type.GetMethod("GetOutputParameters");
                 _subassemblyProxy = System.Activator.CreateInstance(type);
             }
-            catch (Exception)
+            catch (Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
         
@@ -119,7 +118,7 @@ namespace Subassembly
                 if (cr.Errors.HasErrors)
                 {
                     //	we ignore warnings
-                    throw new System.ApplicationException("Failed to compile assembly from source!" + cr.Errors.ToString());
+                    throw new System.ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(cr.Errors)));
                 }
             }
         }

@@ -42,7 +42,6 @@ namespace Subassembly
                     // template update replaces the stale library on next load.
                     if (xamlLogicFileDate < templateFileDate) doCodeGeneration = true;
                 }
-                else return;
             }
 
             if (doCodeGeneration)
@@ -67,7 +66,7 @@ namespace Subassembly
                 CompileCodes(sourceCodes, referenceAssemblies, xamlLogicDllFile);               
             }
             
-            // initialize the class members
+            // initialize the class members, also from a library that has no template
             InitializeMethods(xamlLogicDllFile);
         }
 
@@ -92,11 +91,9 @@ namespace Subassembly
                 // create instance
                 _subassemblyProxy = Activator.CreateInstance(type1);
             }
-            catch (System.Exception)
+            catch (System.Exception e)
             {
-                // Any load or lookup failure is swallowed; fields set before the failure keep
-                // their values and the rest stay null.
-                return;
+                throw new System.ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -113,7 +110,7 @@ namespace Subassembly
                 {
                     // The exception escapes the static constructor, so the type becomes unusable
                     // for the rest of the process.
-                    throw new System.ApplicationException("Failed to compile assembly from source!" + compileRes.Errors.ToString());
+                    throw new System.ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(compileRes.Errors)));
                 }
             }
             finally

@@ -26,7 +26,7 @@ namespace Subassembly
 
             bool compileProxyDLL = false;
             // A missing library always triggers compilation; this reads the template, which must
-            // then exist.
+            // then exist. A library with no template is loaded as it stands.
             if (!File.Exists(assemblyDLLFile))
                 compileProxyDLL = true;
             else if (File.Exists(proxyDLLTemplatePath))
@@ -38,8 +38,6 @@ namespace Subassembly
                 if (assemblyLastTime < proxyTemplateLastTime)
                     compileProxyDLL = true;
             }
-            else
-                return;
 
             if (compileProxyDLL)
             {
@@ -68,12 +66,12 @@ namespace Subassembly
 
         static void InitializeMethods(string dllFile)
         {
-            // Any load or lookup failure is swallowed, leaving the remaining fields null; later
-            // calls then throw on Invoke.
+            // Any load or lookup failure is passed on with the library's path, so the type
+            // initializer fails with its cause.
             try
             {
                 Assembly assembly = Assembly.LoadFrom(dllFile);
-                // Passing true makes a missing type throw, which the catch below absorbs.
+                // Passing true makes a missing type throw, which the catch below passes on.
                 Type proxyClass = assembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CPNSSH3018E4LayersCurbed", true);
                 _DrawMethod = proxyClass.GetMethod("Draw");
                 _GetLogicalNamesMethod = proxyClass.GetMethod("GetLogicalNames");
@@ -81,8 +79,9 @@ namespace Subassembly
                 _GetOutputParametersMethod = proxyClass.GetMethod("GetOutputParameters");
                 _subassemblyProxy = Activator.CreateInstance(proxyClass);
             }
-            catch (Exception)
+            catch (Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -104,7 +103,7 @@ namespace Subassembly
                 {
                     // This exception escapes the static constructor, so the type fails to
                     // initialise.
-                    throw new ApplicationException("Failed to compile assembly from source!" + compileRes.Errors.ToString());
+                    throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(compileRes.Errors)));
                 }
             }
         }

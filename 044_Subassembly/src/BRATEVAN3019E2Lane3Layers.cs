@@ -76,8 +76,8 @@ internal class BRATEVAN3019E2Lane3Layers
 
   private static void InitializeMethods(String dllFile)
   {
-    // Any load or lookup failure is swallowed, leaving the method fields null, so later calls then
-    // throw.
+    // Any load or lookup failure is passed on with the DLL's path, so the type initializer fails
+    // with its cause.
     try
     {
       Assembly assembly = Assembly.LoadFrom(dllFile);
@@ -89,8 +89,9 @@ internal class BRATEVAN3019E2Lane3Layers
       _GetOutputParametersMethod = type.GetMethod("GetOutputParameters");
       _subassemblyProxy = Activator.CreateInstance(type);
     }
-    catch(Exception)
+    catch(Exception e)
     {
+      throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
     }  
   }
   
@@ -105,7 +106,7 @@ internal class BRATEVAN3019E2Lane3Layers
       CompilerResults results = csProvider.CompileAssemblyFromSource(compilerParams, sourceCodes);
       if (results.Errors.HasErrors)
       {
-          throw new ApplicationException("Failed to compile assembly from source!" + results.Errors.ToString());
+          throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
       }
     }
   }

@@ -38,16 +38,11 @@ namespace Subassembly
             }
             else
             {
-                // When the proxy DLL exists but the template does not, this returns before
-                // InitializeMethods, so every MethodInfo field and the proxy instance stay null.
-                if (!File.Exists(templatePath))
-                    return;
-
                 DateTime proxyWriteTime = File.GetLastWriteTime(proxyDllPath);
                 DateTime templateWriteTime = File.GetLastWriteTime(templatePath);
-                // The proxy is rebuilt only when the template was written after it. Equal
-                // timestamps keep the existing DLL.
-                if (proxyWriteTime < templateWriteTime)
+                // The proxy is rebuilt only when the template exists and was written after it.
+                // Equal timestamps, or no template, keep the existing DLL.
+                if (File.Exists(templatePath) && proxyWriteTime < templateWriteTime)
                     needsRebuild = true;
             }
 
@@ -80,8 +75,8 @@ namespace Subassembly
 
         private static void InitializeMethods(string dllFile)
         {
-            // Any load or lookup failure is swallowed. The fields assigned before the failure keep
-            // their values and the rest stay null.
+            // Any load or lookup failure is passed on with the DLL's path, so the type initializer
+            // fails with its cause.
             try
             {
                 Assembly proxyAssembly = Assembly.LoadFrom(dllFile);
@@ -94,8 +89,9 @@ namespace Subassembly
                 // all lookups ran.
                 _subassemblyProxy = Activator.CreateInstance(proxyType);
             }
-            catch (Exception)
+            catch (Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 

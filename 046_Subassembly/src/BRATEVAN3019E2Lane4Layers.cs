@@ -46,9 +46,8 @@ namespace Subassembly
                 }
                 else
                 {
-                    // An existing proxy DLL is neither rebuilt nor loaded when the template is
-                    // missing, so all four fields stay null.
-                    return;
+                    // An existing proxy DLL is not rebuilt when the template is missing; it is
+                    // loaded as it stands.
                 }
             }
 
@@ -76,8 +75,8 @@ namespace Subassembly
 
         private static void InitializeMethods(string dllFile)
         {
-            // Any load or lookup failure is swallowed, leaving fields null; the pass-through
-            // methods then throw NullReferenceException.
+            // Any load or lookup failure is passed on with the DLL's path, so the type initializer
+            // fails with its cause.
             try
             {
                 System.Reflection.Assembly assembly = System.Reflection.Assembly.LoadFrom(dllFile);
@@ -90,8 +89,9 @@ namespace Subassembly
                 _GetOutputParametersMethod = type.GetMethod("GetOutputParameters");
                 _subassemblyProxy = Activator.CreateInstance(type);
             }
-            catch(Exception)
+            catch(Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -107,7 +107,7 @@ namespace Subassembly
                 if (cr.Errors.HasErrors)
                 {
                     // Appends the error collection's ToString, not the individual messages.
-                    throw new System.ApplicationException("Failed to compile assembly from source!" + cr.Errors.ToString());
+                    throw new System.ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(cr.Errors)));
                 }
             }
         }

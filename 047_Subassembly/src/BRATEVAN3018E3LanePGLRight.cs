@@ -22,7 +22,7 @@ namespace Subassembly
         {
             //Initialize to null first
             _subassemblyProxy = null;
-            // The method fields start out null, so they stay null if loading fails.
+            // The method fields start out null; a loading failure fails the type initializer.
             _DrawMethod = null;
             _GetLogicalNamesMethod = null;
             _GetInputParametersMethod = null;
@@ -62,7 +62,7 @@ namespace Subassembly
                 }
                 else
                 {
-                    return;
+                    //No template: the existing DLL is loaded as it stands
                 }
             }
 
@@ -117,9 +117,10 @@ namespace Subassembly
                 _GetOutputParametersMethod = type.GetMethod("GetOutputParameters");
                 _subassemblyProxy = Activator.CreateInstance(type);
             }
-            catch (Exception)
+            catch (Exception e)
             {
                 //Something happened where dll file is saved but cannot be loaded
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -138,7 +139,7 @@ namespace Subassembly
                 {
                     // Thrown from inside the static constructor, this surfaces to callers as a
                     // TypeInitializationException, and the class cannot be used afterwards.
-                    throw new ApplicationException("Failed to compile assembly from source!" + cr.Errors.ToString());
+                    throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(cr.Errors)));
                 }
             }
         }

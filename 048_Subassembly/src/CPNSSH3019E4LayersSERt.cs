@@ -51,9 +51,8 @@ namespace Subassembly
                 }
                 else
                 {
-                    // With a library present but no template, nothing is loaded, so the four
-                    // public methods invoke a null MethodInfo and throw NullReferenceException.
-                    return;
+                    // With a library present but no template, the library is loaded as it
+                    // stands.
                 }
             }
 
@@ -86,8 +85,8 @@ namespace Subassembly
 
         private static void InitializeMethods(string dllFile)
         {
-            // Any load failure is swallowed here, leaving the cached members null; the failure
-            // only shows later as a NullReferenceException in Draw or the other calls.
+            // Any load failure is passed on here with the library's path, so the type initializer
+            // fails with its cause.
             try
             {
                 Assembly proxyAssembly = Assembly.LoadFrom(dllFile);
@@ -100,8 +99,9 @@ namespace Subassembly
                 _GetOutputParametersMethod = proxyType.GetMethod("GetOutputParameters");
                 _subassemblyProxy = Activator.CreateInstance(proxyType);
             }
-            catch (Exception)
+            catch (Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -119,7 +119,7 @@ namespace Subassembly
                 {
                     // This throws from the static constructor, so the type fails with
                     // TypeInitializationException and stays unusable for the rest of the process.
-                    throw new ApplicationException("Failed to compile assembly from source!" + results.Errors.ToString());
+                    throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
                 }
             }
         }

@@ -27,13 +27,9 @@ namespace Subassembly
       string proxyTemplateFile = Path.GetDirectoryName(Application.ExecutablePath);
       proxyTemplateFile = Path.Combine(proxyTemplateFile, "ProxyDllTemplate.tpl");
 
-      // An existing library is kept as is when no template sits beside the host executable, since
-      // there is nothing to rebuild from.
-      if (File.Exists(dllFile) && File.Exists(proxyTemplateFile) == false)
-        return;
-
       // Rebuilds when the library is missing, or when the template exists and was written after
-      // the library; a missing template with a present library returned above.
+      // the library. An existing library is loaded as is when no template sits beside the host
+      // executable, since there is nothing to rebuild from.
       if (File.Exists(dllFile) == false || (File.Exists(proxyTemplateFile) && File.GetLastWriteTime(dllFile) < File.GetLastWriteTime(proxyTemplateFile)))
       {
         string proxyClassTemplate = File.ReadAllText(proxyTemplateFile);
@@ -59,8 +55,8 @@ namespace Subassembly
 
     private static void InitializeMethods(string dllFile)
     {
-      // Any load or lookup failure is swallowed, leaving the fields null, so the forwarding
-      // methods below then throw on first call.
+      // Any load or lookup failure is passed on with the library's path, so the type initializer
+      // fails with its cause.
       try
       {
         Assembly assembly = Assembly.LoadFrom(dllFile);
@@ -72,8 +68,9 @@ namespace Subassembly
 
         _subassemblyProxy = Activator.CreateInstance(type);
       }
-      catch (Exception)
+      catch (Exception e)
       {
+        throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
       }
     }
 
@@ -88,15 +85,15 @@ namespace Subassembly
       using (Microsoft.CSharp.CSharpCodeProvider provider = new Microsoft.CSharp.CSharpCodeProvider())
       {
         System.CodeDom.Compiler.CompilerResults results = provider.CompileAssemblyFromSource(compilerParameters, sourceCodes);
-        // Errors.ToString() gives the collection's type name, not the messages.
+        // The message lists each compiler error on a line of its own.
         if (results.Errors.HasErrors)
-          throw new ApplicationException("Failed to compile assembly from source!" + results.Errors.ToString());
+          throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
       }
     }
 
     /// <summary>
-    /// Relies on the static constructor having set _DrawMethod; null here means the library failed
-    /// to load.
+    /// Relies on the static constructor having set _DrawMethod; null here means the library has no
+    /// Draw method.
     /// </summary>
     public void Draw()
     {

@@ -36,7 +36,6 @@ namespace Subassembly
             else
             {
                 // there is no template, means inside Civil 3D assembly folder, don't need recreate
-                return;
             }
 
             if ( needRecreateDll == true )
@@ -87,9 +86,10 @@ namespace Subassembly
                 // forwards to the same object.
                 _subassemblyProxy = Activator.CreateInstance(t);
             }
-            catch ( Exception )
+            catch ( Exception e )
             {
                 // why some products don't have .Net Runtime CSharp
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -105,7 +105,7 @@ namespace Subassembly
                 System.CodeDom.Compiler.CompilerResults cr = provider.CompileAssemblyFromSource(cp, sourceCodes);
                 if (cr.Errors.HasErrors)
                 {
-                    throw new System.ApplicationException("Failed to compile assembly from source!" + cr.Errors.ToString());
+                    throw new System.ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(cr.Errors)));
                 }
             }
         }

@@ -54,8 +54,7 @@ namespace Subassembly
         }
         else
         {
-          // No template found: leave without loading the proxy dll.
-          return;
+          // No template found: load the existing proxy dll as it stands.
         }
       }
 
@@ -90,8 +89,8 @@ namespace Subassembly
     }
 
     /// <summary>
-    /// Any exception here is swallowed, so fields that were not yet assigned keep their null
-    /// values.
+    /// Any exception here is passed on with the dll's path, so the type initializer fails with
+    /// its cause.
     /// </summary>
     static void InitializeMethods(string dllFile)
     {
@@ -112,8 +111,9 @@ namespace Subassembly
         // The instance is created last, so it exists only if the type was resolved.
         _subassemblyProxy = Activator.CreateInstance(_subassemblyProxyType);
       }
-      catch (Exception)
+      catch (Exception e)
       {
+        throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
       }
     }
 
@@ -133,7 +133,7 @@ namespace Subassembly
 
         if (compileResults.Errors.HasErrors)
         {
-          throw new ApplicationException("Failed to compile assembly from source!" + compileResults.Errors.ToString());
+          throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(compileResults.Errors)));
         }
       }
     }

@@ -16,8 +16,8 @@ namespace Subassembly
 
         #region Constructor
         /// <summary>
-        /// Runs once per AppDomain; every outcome other than a successful load leaves the proxy and
-        /// methods null.
+        /// Runs once per AppDomain; every outcome other than a successful load fails the type
+        /// initializer with its cause.
         /// </summary>
         static CSG3071E3074EFill8342()
         {
@@ -59,10 +59,8 @@ namespace Subassembly
                 }
                 else
                 {
-                    // No cached library to compare against a missing template, so nothing is built
-                    // or loaded; every public method then invokes a null MethodInfo and throws
-                    // NullReferenceException.
-                    return;
+                    // No template to compare the cached library against, so nothing is built and
+                    // the cached library is loaded as it stands.
                 }
             }
 
@@ -96,8 +94,8 @@ namespace Subassembly
                 // LoadFrom locks the file for the process lifetime, so a later rebuild in the same
                 // process would fail at Delete.
                 Assembly asm = Assembly.LoadFrom(dllFile);
-                // Passing true makes a missing type throw, which the catch below swallows, leaving
-                // all fields null.
+                // Passing true makes a missing type throw, which the catch below passes on with
+                // the library's path.
                 Type type = asm.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CSG3071E3074EFill8342", true);
 
                 _DrawMethod = type.GetMethod("Draw");
@@ -107,8 +105,9 @@ namespace Subassembly
 
                 _subassemblyProxy = Activator.CreateInstance(type);
             }
-            catch (Exception)
+            catch (Exception e)
             {
+                throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
             }
         }
 
@@ -125,7 +124,7 @@ namespace Subassembly
                 var results = provider.CompileAssemblyFromSource(parameters, sourceCodes);
                 if (results.Errors.HasErrors)
                 {
-                    throw new ApplicationException("Failed to compile assembly from source!" + results.Errors.ToString());
+                    throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
                 }
             }
         }

@@ -42,9 +42,7 @@ namespace Subassembly
 				}
 			    else
 			    {
-				    // With a library present but no template, construction ends here without
-				    // loading it, so the method fields stay null and every forwarding call fails.
-				    return;
+				    // With a library present but no template, the library is loaded as it stands.
 			    }
 			}
 			else
@@ -76,7 +74,7 @@ namespace Subassembly
 
 		private static void InitializeMethods(String dllFile)
 		{
-			// Any load or lookup failure is swallowed; the fields then stay null or partly set.
+			// Any load or lookup failure is passed on with the library's path.
 			try
 			{
 				Assembly assemblyProxy = Assembly.LoadFrom(dllFile);
@@ -87,8 +85,9 @@ namespace Subassembly
 				_GetOutputParametersMethod = t.GetMethod("GetOutputParameters");
 				_subassemblyProxy = Activator.CreateInstance(t);
 			}
-			catch (Exception)
+			catch (Exception e)
 			{
+				throw new ApplicationException("Failed to load the proxy from " + dllFile, e);
 			}
 		}
 
@@ -105,7 +104,7 @@ namespace Subassembly
 				if (results.Errors.HasErrors) {
 					// Throwing here escapes the static constructor, leaving this type unusable for
 					// the rest of the process.
-					throw new ApplicationException("Failed to compile assembly from source!" + results.Errors.ToString());
+					throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
 				}
 			}
 		}

@@ -14,16 +14,12 @@ namespace HostTests
         [Fact]
         public void EachClassPlacedAtTheCommandLineRunsItsOwnProxy()
         {
-            string[] classes = Assembly.LoadFrom(Path.Combine(Host.Build, "Subassembly.dll")).GetTypes()
-                .Where(t => t.Namespace == "Subassembly" && t.GetMethod("Draw") != null).Select(t => t.Name).ToArray();
+            string[] classes = Classes();
             Assert.Equal(51, classes.Length);
             string folder = Host.CopyBuild();
 
-            string output = Host.Run(folder, string.Concat(classes.Select(c => "Subassembly." + c + "\n")) + "QUIT\n",
-                "\"" + Path.Combine(folder, "Subassembly.dll") + "\"", "\"" + Path.Combine(folder, "TorlaRix.dll") + "\"");
+            string[] answers = PlaceAll(folder, classes);
 
-            string[] answers = output.Split(new[] { "Command: " }, StringSplitOptions.None).Skip(1).ToArray();
-            Assert.Equal(classes.Length + 1, answers.Length);
             var ids = classes.Select((name, i) =>
             {
                 // This class builds its proxy under the name of the subassembly it wraps.
@@ -37,6 +33,47 @@ namespace HostTests
                 return id;
             }).ToList();
             Assert.Equal(ids.Count, ids.Distinct().Count());
+
+            // Without the template, each proxy already built is loaded as it stands.
+            File.Delete(Path.Combine(folder, "ProxyDllTemplate.tpl"));
+            Assert.Equal(answers, PlaceAll(folder, classes));
+        }
+
+        [Fact]
+        public void AProxyThatFailsToLoadFailsThePlacementWithItsCause()
+        {
+            string[] classes = Classes();
+            string folder = Host.CopyBuild();
+            PlaceAll(folder, classes);
+            foreach (string proxy in Directory.GetFiles(folder, "*_Proxy.dll"))
+                File.WriteAllText(proxy, "");
+
+            string[] answers = PlaceAll(folder, classes);
+
+            Assert.All(answers, answer =>
+            {
+                Assert.Contains("System.ApplicationException: Failed to load the proxy from " + folder, answer);
+                Assert.DoesNotContain("NullReferenceException", answer);
+            });
+        }
+
+        private static string[] Classes()
+        {
+            return Assembly.LoadFrom(Path.Combine(Host.Build, "Subassembly.dll")).GetTypes()
+                .Where(t => t.Namespace == "Subassembly" && t.GetMethod("Draw") != null).Select(t => t.Name).ToArray();
+        }
+
+        /// <summary>
+        /// Places each class once in one run of the host and returns what each placement printed.
+        /// </summary>
+        private static string[] PlaceAll(string folder, string[] classes)
+        {
+            string output = Host.Run(folder, string.Concat(classes.Select(c => "Subassembly." + c + "\n")) + "QUIT\n",
+                "\"" + Path.Combine(folder, "Subassembly.dll") + "\"", "\"" + Path.Combine(folder, "TorlaRix.dll") + "\"");
+
+            string[] answers = output.Split(new[] { "Command: " }, StringSplitOptions.None).Skip(1).ToArray();
+            Assert.Equal(classes.Length + 1, answers.Length);
+            return answers.Take(classes.Length).ToArray();
         }
 
         // The rebuild rule the classes share: a proxy older than the template is rebuilt, any
