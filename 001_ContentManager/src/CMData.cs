@@ -51,8 +51,8 @@ namespace ContentManager
         {
             //Define Variable for Storage
             string ItemName = null;
-            // These locals are declared outside the node loop, so an attribute that is missing on
-            // one ContentItem keeps the value read from the previous ContentItem.
+            // These locals are declared outside the node loop and cleared for each ContentItem, so
+            // an attribute that is missing on one ContentItem is left empty.
             string ItemDescription = null;
             string DocuType = null;
             string DocuArea = null;
@@ -117,7 +117,9 @@ namespace ContentManager
                     // always passes.
                     if (node.Name == "ContentItem") //Just Check the Content Items and Don't Read the Block Library Section
                     {
-                        string nodeValue = null;
+                        //Clear the Values Read for the Previous Item
+                        ItemName = ItemDescription = DocuType = DocuArea = LayerName = LinetypeName = LinetypeScale = BlockOrHatchName = BlockOrHatchScale
+                            = TextStyleName = C3DObjectStyle = C3DLabelStyle = C3DObjectLayer = C3DObjectLabelLayer = ItemFunction = null;
 
                         //Read Each Element of the Attribute and Store It In Local Variable
                         foreach (XmlAttribute xmlAttribute in node.Attributes)
@@ -184,22 +186,19 @@ namespace ContentManager
                             }
                         }
 
-                        //Take Each Element and Make a String Seperated by Commas and With the ItemFunction at the End
-                        nodeValue = DocuType + "," + DocuArea + "," + ItemName + "," + ItemDescription + "," + LayerName + "," + LinetypeName + "," + LinetypeScale + "," + BlockOrHatchName + "," + BlockOrHatchScale + ","
-                            + TextStyleName + "," + C3DObjectStyle + "," + C3DLabelStyle + "," + C3DObjectLayer + "," + C3DObjectLabelLayer + "," + ItemFunction;
+                        //Take Each Element in Column Order With the ItemFunction at the End
+                        string[] values = { DocuType, DocuArea, ItemName, ItemDescription, LayerName, LinetypeName, LinetypeScale, BlockOrHatchName, BlockOrHatchScale,
+                            TextStyleName, C3DObjectStyle, C3DLabelStyle, C3DObjectLayer, C3DObjectLabelLayer, ItemFunction };
 
                         //Add the Unique Item to the DataTable
                         DataRow dr = dt.NewRow();
 
-                        // The split relies on no field containing a comma. A comma inside a value
-                        // moves every later value one column to the right, and the extra pieces
-                        // past the last column are dropped by the loop limit below.
-                        string[] values = nodeValue.Split(',');
-                        // The loop stops at whichever is shorter, the split pieces or the columns,
-                        // so extra pieces are never written past the last column.
+                        // Each value keeps its own column, commas included, and a missing
+                        // attribute is stored as an empty string. The loop stops at whichever is
+                        // shorter, the values or the columns.
                         for (int i = 0; i < values.Count<string>() && i < dt.Columns.Count; i++)
                         {
-                            dr[i] = values[i];
+                            dr[i] = values[i] ?? "";
                         }
                         dt.Rows.Add(dr);
                     }
@@ -248,14 +247,15 @@ namespace ContentManager
                 xmlDoc.Load(ContentLibraryPath);
 
                 // Like the ContentItem pass, this matches BlockLibrary elements at any depth.
-                // DWGPath and DWGName also carry over to the next element when an attribute is
-                // missing.
+                // DWGPath and DWGName are also cleared for each element, so a missing attribute is
+                // left empty.
                 xmlNodeList = xmlDoc.GetElementsByTagName("BlockLibrary");
                 foreach (XmlNode node in xmlNodeList)
                 {
                     if (node.Name == "BlockLibrary") //Just Check the Block Library Items
                     {
-                        string nodeValue = null;
+                        //Clear the Values Read for the Previous Library
+                        DWGPath = DWGName = null;
 
                         //Read Each Element of the Attribute and Store It In Local Variable
                         foreach (XmlAttribute xmlAttribute in node.Attributes)
@@ -271,18 +271,17 @@ namespace ContentManager
 
                         }
 
-                        //Take Each Element and Make a String Seperated by Commas
-                        nodeValue = DWGPath + "," + DWGName;
+                        //Take Each Element in Column Order
+                        string[] values = { DWGPath, DWGName };
 
                         //Add the Unique Item to the DataTable
                         DataRow dr = dt.NewRow();
 
-                        // The path and the name are joined with a comma and then split again, so a
-                        // comma inside a path breaks the two columns apart in the wrong place.
-                        string[] values = nodeValue.Split(',');
+                        // The path and the name keep their own columns, so a comma inside a path
+                        // stays in the path.
                         for (int i = 0; i < values.Count<string>() && i < dt.Columns.Count; i++)
                         {
-                            dr[i] = values[i];
+                            dr[i] = values[i] ?? "";
                         }
                         dt.Rows.Add(dr);
                     }
@@ -957,15 +956,15 @@ namespace ContentManager
                         ed.WriteMessage("\n'{0}' Is Not A Valid Linetype Scale, Please Fix Database For This Item.", ValueOfScaleAsString);
                     }
 
-                    // Both branches return the parsed number, so zero and negative values pass
-                    // through unchanged.
+                    // A positive number is returned as it is; zero, a negative number or a
+                    // missing value falls back to 1.
                     if (ConvertedScale > 0)
                     {
                         ValueToReturn = ConvertedScale;
                     }
                     else
                     {
-                        ValueToReturn = ConvertedScale;
+                        ValueToReturn = 1.0;
                     }
 
                     break;
@@ -1299,7 +1298,16 @@ namespace ContentManager
                 else
                 {
                     //Convert the String to a Double and the Back to a String to make sure its Legitimate
-                    Angle = Convert.ToString(Convert.ToDouble(pResRotation.StringResult));
+                    try
+                    {
+                        Angle = Convert.ToString(Convert.ToDouble(pResRotation.StringResult));
+                    }
+                    //No Number Found Then Nothing is Inserted
+                    catch (FormatException)
+                    {
+                        ed.WriteMessage("\n'{0}' Is Not A Valid Rotation Angle.", pResRotation.StringResult);
+                        return false;
+                    }
                 }
 
                 //Send the Command Line Insertion Value
@@ -1316,7 +1324,8 @@ namespace ContentManager
                 ed.WriteMessage("\nBlock '{0}' Not Found In Current DWG, Please Insert Block and Try Again.\n", BlockName);
             }
 
-            // This returns true in every case except when the point prompt is cancelled.
+            // This returns true in every case except when the point prompt is cancelled or the
+            // angle is not a number.
             return true;
         }
 

@@ -1,4 +1,5 @@
 using System.Data;
+using System.IO;
 using Autodesk.AutoCAD.DatabaseServices;
 using Autodesk.Civil.ApplicationServices;
 using Autodesk.Civil.Settings;
@@ -55,6 +56,17 @@ namespace ContentManagerTests
         }
 
         [Fact]
+        public void AngleThatIsNotANumberIsReportedAndNothingIsInserted()
+        {
+            using (Cad cad = new Cad("10,20\nNorth\n"))
+            {
+                cad.Launch("Survey Plans", "Points and Symbols", "North Arrow");
+
+                Assert.Equal("\nSpecify Insertion Point: \nSpecify Rotation Angle: \n'North' Is Not A Valid Rotation Angle.", cad.Output);
+            }
+        }
+
+        [Fact]
         public void PlaceMtextSetsTextStyleAndLayerThenQueuesMtext()
         {
             using (Cad cad = new Cad())
@@ -87,6 +99,28 @@ namespace ContentManagerTests
                     + "FeatureLine Object Layer Set to 'C-TOPO-FEAT'.\nCommand: _AeccDrawFeatureLine\n"
                     + "\nGeneral Note Object Layer Set to 'C-ANNO-NOTE'.\nCommand: _AeccLblDlgGeneralNote\n"
                     + "Command: _AeccCreatePoints\n", cad.Output);
+            }
+        }
+
+        [Fact]
+        public void ItemWithACommaInItsDescriptionKeepsEachValueInItsColumn()
+        {
+            string library = Path.Combine(Path.GetDirectoryName(typeof(CMData).Assembly.Location), "ContentManager.xml");
+            string text = File.ReadAllText(library);
+            File.WriteAllText(library, text.Replace("\"Edge of Pavement\"", "\"Edge of Pavement, Left\""));
+            try
+            {
+                using (Cad cad = new Cad())
+                {
+                    cad.Launch("Roadway Plans", "Pavement", "Edge of Pavement, Left");
+
+                    Assert.Equal("C-ROAD-EDGE", cad.Variable("CLAYER"));
+                    Assert.EndsWith("Command: Pline\n", cad.Output);
+                }
+            }
+            finally
+            {
+                File.WriteAllText(library, text);
             }
         }
 
