@@ -100,9 +100,7 @@ namespace ContentManager
                 ContentLibraryPath = directoryName + "\\" + ContentLibraryXML;
 
                 //Read the XML Library
-                XmlDocument xmlDoc = null;
-                XmlNodeList xmlNodeList = null;
-                xmlDoc = new XmlDocument();
+                XmlDocument xmlDoc = new XmlDocument();
 
                 // XmlDocument.Load throws if the file is missing or is not well-formed XML, and
                 // the catch below handles both cases.
@@ -110,7 +108,7 @@ namespace ContentManager
 
                 // GetElementsByTagName searches the whole document, so ContentItem elements are
                 // collected at any depth.
-                xmlNodeList = xmlDoc.GetElementsByTagName("ContentItem");
+                XmlNodeList xmlNodeList = xmlDoc.GetElementsByTagName("ContentItem");
                 foreach (XmlNode node in xmlNodeList)
                 {
                     // GetElementsByTagName returns only elements with this name, so this check
@@ -196,7 +194,7 @@ namespace ContentManager
                         // Each value keeps its own column, commas included, and a missing
                         // attribute is stored as an empty string. The loop stops at whichever is
                         // shorter, the values or the columns.
-                        for (int i = 0; i < values.Count<string>() && i < dt.Columns.Count; i++)
+                        for (int i = 0; i < values.Length && i < dt.Columns.Count; i++)
                         {
                             dr[i] = values[i] ?? "";
                         }
@@ -240,16 +238,14 @@ namespace ContentManager
                 ContentLibraryPath = directoryName + "\\" + ContentLibraryXML;
 
                 //Read the XML Library
-                XmlDocument xmlDoc = null;
-                XmlNodeList xmlNodeList = null;
-                xmlDoc = new XmlDocument();
+                XmlDocument xmlDoc = new XmlDocument();
 
                 xmlDoc.Load(ContentLibraryPath);
 
                 // Like the ContentItem pass, this matches BlockLibrary elements at any depth.
                 // DWGPath and DWGName are also cleared for each element, so a missing attribute is
                 // left empty.
-                xmlNodeList = xmlDoc.GetElementsByTagName("BlockLibrary");
+                XmlNodeList xmlNodeList = xmlDoc.GetElementsByTagName("BlockLibrary");
                 foreach (XmlNode node in xmlNodeList)
                 {
                     if (node.Name == "BlockLibrary") //Just Check the Block Library Items
@@ -279,7 +275,7 @@ namespace ContentManager
 
                         // The path and the name keep their own columns, so a comma inside a path
                         // stays in the path.
-                        for (int i = 0; i < values.Count<string>() && i < dt.Columns.Count; i++)
+                        for (int i = 0; i < values.Length && i < dt.Columns.Count; i++)
                         {
                             dr[i] = values[i] ?? "";
                         }
@@ -313,10 +309,9 @@ namespace ContentManager
         //Return a DataTable of Document Areas for the Chosen Document Type
         public DataTable GetDocumentAreas(DataTable dtMaster, string DocumentType)
         {
-            DataTable dtDocumentArea = new DataTable();
             // Clone copies the schema only, with no rows, so that ImportRow below has matching
             // columns.
-            dtDocumentArea = dtMaster.Clone();
+            DataTable dtDocumentArea = dtMaster.Clone();
 
             // Values are escaped so that a name containing an apostrophe, for example O'Brien,
             // becomes O''Brien and does not end the filter literal early.
@@ -337,8 +332,7 @@ namespace ContentManager
         //Return a DataTable of Item Descriptions for the Chosen Document Type and Document Area
         public DataTable GetItemDescriptions(DataTable dtMaster, string DocumentType, string DocumentArea)
         {
-            DataTable dtDocuments = new DataTable();
-            dtDocuments = dtMaster.Clone();
+            DataTable dtDocuments = dtMaster.Clone();
 
             // Rows are filtered on both type and area. The whole row is kept so the caller can
             // list the item descriptions.
@@ -355,8 +349,7 @@ namespace ContentManager
         //Return a DataTable with the Item for the Chosen Document Type and Document Area
         public DataTable GetItem(DataTable dtMaster, string DocumentType, string DocumentArea, string ItemDescription)
         {
-            DataTable dtItem = new DataTable();
-            dtItem = dtMaster.Clone();
+            DataTable dtItem = dtMaster.Clone();
 
             // When several items share the same type, area and description, all of them are
             // returned, and LaunchItem runs each one in turn.
@@ -410,8 +403,6 @@ namespace ContentManager
                             C3DLabelLayer = myItem.Field<string>("C3DLabelLayer"),
                             ItemFunction = myItem.Field<string>("ItemFunction")
                          };
-
-            ObjectId msObjId = ObjectId.Null;
 
             foreach (var myItem in Items)
             {
@@ -478,7 +469,7 @@ namespace ContentManager
                             {
                                 // The return value is ignored, and InsertBlock returns true even
                                 // when its own lookup fails.
-                                bool run = InsertBlock(myItem.BlockOrHatchName, myItem.BlockOrHatchScale);
+                                InsertBlock(myItem.BlockOrHatchName, myItem.BlockOrHatchScale);
                             }
                             else
                             {
@@ -628,7 +619,6 @@ namespace ContentManager
         /// </summary>
         private bool FindLayer(string LayerName)
         {
-            ObjectId layerObjId = ObjectId.Null;
             using (DocumentLock aclock = AcadDoc.LockDocument())
             {
                 using (Transaction trans = AcadDoc.TransactionManager.StartTransaction())
@@ -649,7 +639,7 @@ namespace ContentManager
         /// <summary>
         /// Sets TEXTSTYLE only when the style already exists in the drawing.
         /// </summary>
-        private bool FindAndSetTextStyle(string TextSTyleName)
+        private bool FindAndSetTextStyle(string TextStyleName)
         {
             ObjectId TextStyleObjID = ObjectId.Null;
             using (DocumentLock aclock = AcadDoc.LockDocument())
@@ -657,9 +647,9 @@ namespace ContentManager
                 using (Transaction trans = AcadDoc.TransactionManager.StartTransaction())
                 {
                     SymbolTable st = (SymbolTable)trans.GetObject(db.TextStyleTableId, OpenMode.ForRead);
-                    if (st.Has(TextSTyleName) == true)
+                    if (st.Has(TextStyleName) == true)
                     {
-                        TextStyleObjID = st[TextSTyleName];
+                        TextStyleObjID = st[TextStyleName];
                         db.Textstyle = TextStyleObjID;
                         trans.Commit();
                         return true;
@@ -760,16 +750,14 @@ namespace ContentManager
         /// </summary>
         private bool FindOrAddBlock(string BlockName)
         {
-            ObjectId BlockObjID = ObjectId.Null;
             bool BlockExists = false;
             bool BlockFound = false;
             string BlockPath = null;
 
             //Get the Directories  & Blocks from Library XML
-            DataTable dtDirs = new DataTable();
             // The XML is re-read on every call, so changes to the library take effect without
             // restarting.
-            dtDirs = GetExternalBlockLibraries();
+            DataTable dtDirs = GetExternalBlockLibraries();
 
             using (DocumentLock aclock = AcadDoc.LockDocument())
             {
@@ -807,7 +795,7 @@ namespace ContentManager
                             Database ExtDb = new Database(false, true);
 
                             //Read Block From External Database
-                            BlockPath = System.Environment.ExpandEnvironmentVariables(DWG.DWGPath.ToString() + DWG.DWGName.ToString());
+                            BlockPath = System.Environment.ExpandEnvironmentVariables(DWG.DWGPath + DWG.DWGName);
 
                             // Environment variables in the path are expanded first. DWGPath has to
                             // end with a separator, because the name is appended directly, for
@@ -920,7 +908,6 @@ namespace ContentManager
         private double SetLineTypeScale(string ValueOfScaleAsString)
         {
             double DWGScale = db.Ltscale;
-            double TempScale = db.Celtscale;
 
             //Default Return Value
             double ValueToReturn;
@@ -990,7 +977,7 @@ namespace ContentManager
             {
                 if (ValueOfScaleAsString == "DWGScale")
                 {
-                    ValueToReturn = db.Ltscale; ;
+                    ValueToReturn = db.Ltscale;
                 }
                 else
                 {
@@ -1016,9 +1003,6 @@ namespace ContentManager
                     {
                         //Find the Current Value for the Object Layer
                         string c3dfLayerName = CivilDoc.Settings.DrawingSettings.ObjectLayerSettings.GetObjectLayerSetting(SettingsObjectLayerType.GeneralNoteLabel).LayerName.ToString();
-
-                        //Create a Local Object ID
-                        ObjectId c3dfObjID = ObjectId.Null;
 
                         //Cross Check The Current Value vs. Desired Value
                         if (C3DObjectLayer.ToUpper() != c3dfLayerName.ToUpper())
@@ -1082,9 +1066,6 @@ namespace ContentManager
                         //Find the Current Value for the Object Layer
                         string c3dfLayerName = CivilDoc.Settings.DrawingSettings.ObjectLayerSettings.GetObjectLayerSetting(SettingsObjectLayerType.Alignment).LayerName.ToString();
 
-                        //Create a Local Object ID
-                        ObjectId c3dfObjID = ObjectId.Null;
-
                         //Cross Check The Current Value vs. Desired Value
                         if (C3DObjectLayer.ToUpper() != c3dfLayerName.ToUpper())
                         {
@@ -1144,9 +1125,6 @@ namespace ContentManager
                     {
                         //Find the Current Value for the Object Label Layer
                         string c3dfLayerName = CivilDoc.Settings.DrawingSettings.ObjectLayerSettings.GetObjectLayerSetting(SettingsObjectLayerType.AlignmentLabeling).LayerName.ToString();
-
-                        //Create a Local Object ID
-                        ObjectId c3dfObjID = ObjectId.Null;
 
                         //Cross Check The Current Value vs. Desired Value
                         if (C3DObjectLabelLayer.ToUpper() != c3dfLayerName.ToUpper())
@@ -1208,9 +1186,6 @@ namespace ContentManager
                     {
                         //Find the Current Value for the Object Layer
                         string c3dfLayerName = CivilDoc.Settings.DrawingSettings.ObjectLayerSettings.GetObjectLayerSetting(SettingsObjectLayerType.Featureline).LayerName.ToString();
-
-                        //Create a Local Object ID
-                        ObjectId c3dfObjID = ObjectId.Null;
 
                         //Cross Check The Current Value vs. Desired Value
                         if (C3DObjectLayer.ToUpper() != c3dfLayerName.ToUpper())
@@ -1335,13 +1310,12 @@ namespace ContentManager
         /// </summary>
         private bool FindBlock(string BlockName)
         {
-            ObjectId BlockObjID = ObjectId.Null;
             using (DocumentLock aclock = AcadDoc.LockDocument())
             {
                 using (Transaction trans = AcadDoc.TransactionManager.StartTransaction())
                 {
-                    BlockTable ht = (BlockTable)trans.GetObject(db.BlockTableId, OpenMode.ForRead);
-                    if (ht.Has(BlockName) == true)
+                    BlockTable bt = (BlockTable)trans.GetObject(db.BlockTableId, OpenMode.ForRead);
+                    if (bt.Has(BlockName) == true)
                     {
                         return true;
                     }

@@ -33,12 +33,11 @@ namespace ContentManager
             InitializeComponent();
         }
 
-        private void frmMainWindow_Load(object sender, System.EventArgs e)
+        private void CMDialog_Load(object sender, System.EventArgs e)
         {
             // The content table is loaded once per window, and every later list and lookup filters
             // this in-memory copy.
             myTable = myData.GetTable();
-            String sRows = myTable.Rows.Count.ToString();
             DataTable dtType = myData.GetDocumentTypes(myTable);
             // Binding a data source selects its first row and raises SelectedIndexChanged, so one
             // Load fills the area and item lists too.
@@ -143,7 +142,7 @@ namespace ContentManager
             this.Name = "CMDialog";
             this.ShowInTaskbar = false;
             this.Text = "Content Manager App";
-            this.Load += new System.EventHandler(frmMainWindow_Load);
+            this.Load += new System.EventHandler(CMDialog_Load);
             this.ResumeLayout(false);
             this.PerformLayout();
         }
