@@ -78,10 +78,10 @@ namespace Subassembly
                 System.Type classType_Proxy = assem.GetType("Autodesk.SubassemblyComposer.CivilRuntime.DALBETIACurbType4A", true);
 
                 // Import methods
-                _DrawMethod = (classType_Proxy.GetMethod("Draw"));
-                _GetLogicalNamesMethod = (classType_Proxy.GetMethod("GetLogicalNames"));
-                _GetInputParametersMethod = (classType_Proxy.GetMethod("GetInputParameters"));
-                _GetOutputParametersMethod = (classType_Proxy.GetMethod("GetOutputParameters"));
+                _DrawMethod = classType_Proxy.GetMethod("Draw");
+                _GetLogicalNamesMethod = classType_Proxy.GetMethod("GetLogicalNames");
+                _GetInputParametersMethod = classType_Proxy.GetMethod("GetInputParameters");
+                _GetOutputParametersMethod = classType_Proxy.GetMethod("GetOutputParameters");
 
                 // Create instance of proxy class
                 _subassemblyProxy = System.Activator.CreateInstance(classType_Proxy);
@@ -95,15 +95,15 @@ namespace Subassembly
         private static void CompileCodes(System.String sourceCodes, System.String[] assembliesReferenced, System.String outputDLLPath)
         {
             // The third argument asks the compiler to emit debug information along with the proxy.
-            System.CodeDom.Compiler.CompilerParameters comPramerters = new System.CodeDom.Compiler.CompilerParameters(assembliesReferenced, outputDLLPath, true);
+            System.CodeDom.Compiler.CompilerParameters compilerParameters = new System.CodeDom.Compiler.CompilerParameters(assembliesReferenced, outputDLLPath, true);
 
             // make sure that here Executable is set to FALSE
-            comPramerters.GenerateExecutable = false;
+            compilerParameters.GenerateExecutable = false;
 
             Microsoft.CSharp.CSharpCodeProvider cSharpCodeProvider = new Microsoft.CSharp.CSharpCodeProvider();
             try
             {
-                System.CodeDom.Compiler.CompilerResults cr = cSharpCodeProvider.CompileAssemblyFromSource(comPramerters, sourceCodes);
+                System.CodeDom.Compiler.CompilerResults cr = cSharpCodeProvider.CompileAssemblyFromSource(compilerParameters, sourceCodes);
                 if (true == cr.Errors.HasErrors)
                 {
                     // The finally block still disposes the provider when this exception is thrown.
@@ -113,7 +113,7 @@ namespace Subassembly
             finally
             {
                 if (null != cSharpCodeProvider)
-                    ((System.IDisposable)cSharpCodeProvider).Dispose();
+                    cSharpCodeProvider.Dispose();
             }
         }
         
