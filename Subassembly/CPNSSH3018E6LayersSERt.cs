@@ -1,5 +1,4 @@
 using System;
-using Exception = System.Exception;
 
 namespace Subassembly
 {
@@ -21,8 +20,8 @@ namespace Subassembly
 
 			// The library sits next to this assembly, but the template is looked up beside the
 			// host executable, so the two folders can differ.
-			string xamlFolder = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location);
-			string proxyDLLFile = System.IO.Path.Combine(xamlFolder, "48b17bafa959416c8aeb9124c325d667" + "_Proxy.dll");
+			string assemblyFolder = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location);
+			string proxyDLLFile = System.IO.Path.Combine(assemblyFolder, "48b17bafa959416c8aeb9124c325d667" + "_Proxy.dll");
 			string proxyDLLTemplateFolder = System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath);
 			string proxyDLLTemplate = System.IO.Path.Combine(proxyDLLTemplateFolder, "ProxyDllTemplate.tpl");
 			bool needToRebuild = false;
@@ -53,10 +52,7 @@ namespace Subassembly
 				sourceCodes = sourceCodes.Replace("%SubassemblyClassName_Proxy%", "CPNSSH3018E6LayersSERt");
 				sourceCodes = sourceCodes.Replace("%XamlFileName_Proxy%", "48b17bafa959416c8aeb9124c325d667");
 				sourceCodes = sourceCodes.Replace("%Version_Proxy%", "10.5.604.0");
-				string systemWindowsForms = "System.Windows.Forms.dll";
-				string systemRuntimeCSharp = "Microsoft.CSharp.dll";
-				string systemNamespace = "System.dll";
-				string[] assembliesReferenced = new[] { systemWindowsForms, systemRuntimeCSharp, systemNamespace };
+				string[] assembliesReferenced = new[] { "System.Windows.Forms.dll", "Microsoft.CSharp.dll", "System.dll" };
 
 				// The old library is deleted before compiling, so a compile failure leaves no
 				// library behind.
@@ -80,14 +76,14 @@ namespace Subassembly
 				System.Reflection.Assembly proxyDLL = System.Reflection.Assembly.LoadFrom(dllFile);
 
 				// get the proxy class
-				System.Type solidProxy = proxyDLL.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CPNSSH3018E6LayersSERt", true); // namespace.classname
+				System.Type proxyType = proxyDLL.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CPNSSH3018E6LayersSERt", true); // namespace.classname
 
 				// get the proxy methods
-				_DrawMethod = solidProxy.GetMethod("Draw");
-				_GetLogicalNamesMethod = solidProxy.GetMethod("GetLogicalNames");
-				_GetInputParametersMethod = solidProxy.GetMethod("GetInputParameters");
-				_GetOutputParametersMethod = solidProxy.GetMethod("GetOutputParameters");
-				_subassemblyProxy = Activator.CreateInstance(solidProxy);
+				_DrawMethod = proxyType.GetMethod("Draw");
+				_GetLogicalNamesMethod = proxyType.GetMethod("GetLogicalNames");
+				_GetInputParametersMethod = proxyType.GetMethod("GetInputParameters");
+				_GetOutputParametersMethod = proxyType.GetMethod("GetOutputParameters");
+				_subassemblyProxy = Activator.CreateInstance(proxyType);
 			}
 			catch (System.Exception e)
 			{
