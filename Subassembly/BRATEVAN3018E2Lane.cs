@@ -88,7 +88,7 @@ namespace Subassembly
 
 			using (CSharpCodeProvider provider = new CSharpCodeProvider())
 			{
-				CompilerResults results = provider.CompileAssemblyFromSource(parameters, new string[] { sourceCodes });
+				CompilerResults results = provider.CompileAssemblyFromSource(parameters, sourceCodes);
 				if (results.Errors.HasErrors)
 					throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
 			}
