@@ -116,14 +116,13 @@ namespace Subassembly
 
         private static void CompileCodes(string sourceCodes, string[] assembliesReferenced, string outputDLLPath)
         {
-            // The final true keeps the compiled assembly in memory as well as writing it to the
-            // output path.
+            // The final true asks for debug information in the compiled helper.
             CompilerParameters parameters = new CompilerParameters(assembliesReferenced, outputDLLPath, true);
             parameters.GenerateExecutable = false;
 
             using (CSharpCodeProvider provider = new CSharpCodeProvider())
             {
-                CompilerResults results = provider.CompileAssemblyFromSource(parameters, new string[] { sourceCodes });
+                CompilerResults results = provider.CompileAssemblyFromSource(parameters, sourceCodes);
                 if (results.Errors.HasErrors)
                 {
                     StringBuilder errors = new StringBuilder();
