@@ -24,15 +24,15 @@ namespace Subassembly
 		static BDH3041E4LaneTypeBCBarrier()
 		{
 			// Get the current assembly directory
-			string currentDll = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
+			string currentDllDir = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
 
 			//Generate the proxy file of the subassembly definition class
-			string proxyDllFileName = Path.Combine(currentDll, "d0b700bd9d0a407eb14bccdfd70c5cb3_Proxy.dll");
+			string proxyDllFileName = Path.Combine(currentDllDir, "d0b700bd9d0a407eb14bccdfd70c5cb3_Proxy.dll");
 
 			// The template is looked for beside the host executable, not beside this plug-in,
 			// while the proxy dll is written beside this plug-in.
-			string executable = Path.GetDirectoryName(Application.ExecutablePath);
-			string templateFile = Path.Combine(executable, "ProxyDllTemplate.tpl");
+			string executableDir = Path.GetDirectoryName(Application.ExecutablePath);
+			string templateFile = Path.Combine(executableDir, "ProxyDllTemplate.tpl");
 
 			bool needToCompile = false;
 			if (!File.Exists(proxyDllFileName))
@@ -45,10 +45,10 @@ namespace Subassembly
 				// Compare the modifies time of the template file and the proxy dll
 				// If the template is latest, should generate the new proxy dll file.
 				DateTime dllWriteTime	   = File.GetLastWriteTime(proxyDllFileName);
-				DateTime templateWirteTime = File.GetLastWriteTime(templateFile);
+				DateTime templateWriteTime = File.GetLastWriteTime(templateFile);
 				// Rebuilds only when the template is strictly newer than the existing proxy; equal
 				// times keep the old dll.
-				if (dllWriteTime < templateWirteTime)
+				if (dllWriteTime < templateWriteTime)
 					needToCompile = true;
 			}
 			else
@@ -106,14 +106,15 @@ namespace Subassembly
 
 			using (CSharpCodeProvider provider = new CSharpCodeProvider())
 			{
-				CompilerResults cr = provider.CompileAssemblyFromSource(cp, new string[] { sourceCodes });
+				CompilerResults cr = provider.CompileAssemblyFromSource(cp, sourceCodes);
 				if (cr.Errors.HasErrors)
 					throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(cr.Errors)));
 			}
 		}
 
 		/// <summary>
-		/// If loading failed, these fields are null and each call throws NullReferenceException.
+		/// A method the proxy does not have leaves its field null, and its call throws
+		/// NullReferenceException.
 		/// </summary>
 		public void Draw()                 { _DrawMethod.Invoke(_subassemblyProxy, null);  }
 		public void GetLogicalNames()      { _GetLogicalNamesMethod.Invoke(_subassemblyProxy, null); }
