@@ -26,24 +26,24 @@ namespace Subassembly
             _GetLogicalNamesMethod = null;
             _GetInputParametersMethod = null;
             _GetOutputParametersMethod = null;
-            string directoryName = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
-            string name = Path.Combine(directoryName, "8e158143ff2747499b3d032a2512461d_Proxy.dll");
-            string directoryName2 = Path.GetDirectoryName(Application.ExecutablePath);
-            string path = Path.Combine(directoryName2, "ProxyDllTemplate.tpl");
-            bool flag = false;
+            string assemblyDir = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
+            string dllFile = Path.Combine(assemblyDir, "8e158143ff2747499b3d032a2512461d_Proxy.dll");
+            string executableDir = Path.GetDirectoryName(Application.ExecutablePath);
+            string templateFile = Path.Combine(executableDir, "ProxyDllTemplate.tpl");
+            bool needRebuild = false;
             // A missing library always forces a build; an existing one is rebuilt only when the
             // template's write time is strictly later than the library's.
-            if (!File.Exists(name))
+            if (!File.Exists(dllFile))
             {
-                flag = true;
+                needRebuild = true;
             }
-            else if (File.Exists(path))
+            else if (File.Exists(templateFile))
             {
-                DateTime lastWriteTime = File.GetLastWriteTime(name);
-                DateTime lastWriteTime2 = File.GetLastWriteTime(path);
-                if (lastWriteTime < lastWriteTime2)
+                DateTime dllWriteTime = File.GetLastWriteTime(dllFile);
+                DateTime templateWriteTime = File.GetLastWriteTime(templateFile);
+                if (dllWriteTime < templateWriteTime)
                 {
-                    flag = true;
+                    needRebuild = true;
                 }
             }
             else
@@ -51,30 +51,27 @@ namespace Subassembly
                 // If the cached library exists but the template is missing, the cached library is
                 // loaded as it stands.
             }
-            if (flag)
+            if (needRebuild)
             {
                 // The template's three placeholders are filled textually before compiling, so the
                 // generated type name must match the one looked up in InitializeMethods.
-                string text = File.ReadAllText(path);
-                string sourceCodes = text.Replace("%SubassemblyClassName_Proxy%", "CSG3071ECut8RuralInterstate")
+                string template = File.ReadAllText(templateFile);
+                string sourceCodes = template.Replace("%SubassemblyClassName_Proxy%", "CSG3071ECut8RuralInterstate")
                    .Replace("%XamlFileName_Proxy%", "8e158143ff2747499b3d032a2512461d")
                    .Replace("%Version_Proxy%", "10.5.604.0");
-                string item = "System.Windows.Forms.dll";
-                string item2 = "Microsoft.CSharp.dll";
-                string item3 = "System.dll";
-                string[] assembliesReferenced = new string[3]
+                string[] assembliesReferenced = new string[]
                 {
-                   item,
-                   item2,
-                   item3
+                   "System.Windows.Forms.dll",
+                   "Microsoft.CSharp.dll",
+                   "System.dll"
                 };
                 // The old library is deleted before compiling; if the compile then fails, the
                 // exception escapes the static constructor and this type stays unusable for the
                 // rest of the process.
-                if (File.Exists(name)) File.Delete(name);
-                CompileCodes(sourceCodes, assembliesReferenced, name);
+                if (File.Exists(dllFile)) File.Delete(dllFile);
+                CompileCodes(sourceCodes, assembliesReferenced, dllFile);
             }
-            InitializeMethods(name);
+            InitializeMethods(dllFile);
         }
 
         private static void InitializeMethods(string dllFile)
