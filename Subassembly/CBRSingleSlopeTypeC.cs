@@ -27,8 +27,8 @@ namespace Subassembly
 
                 string loaderPath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location);
                 string proxyDllFile = System.IO.Path.Combine(loaderPath, "f0387413faf24ca5b5f1198dec6d033b_Proxy.dll");
-                string executablePath = System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath);
-                string codeTemplateFile = System.IO.Path.Combine(executablePath, "ProxyDllTemplate.tpl");
+                string executableDir = System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath);
+                string codeTemplateFile = System.IO.Path.Combine(executableDir, "ProxyDllTemplate.tpl");
                 bool needCompile = false;
                 if (!System.IO.File.Exists(proxyDllFile))
                     needCompile = true;
