@@ -48,12 +48,12 @@ namespace Subassembly
 				recompileNeeded = true;
 			else
 			{
-				DateTime dllCreationTime = File.GetLastWriteTime(compilePath);
-				DateTime templateCreationTime = File.GetLastWriteTime(templatePath);
+				DateTime dllWriteTime = File.GetLastWriteTime(compilePath);
+				DateTime templateWriteTime = File.GetLastWriteTime(templatePath);
 				
 				// Rebuild only when the template exists and was written after the DLL; equal
 				// timestamps, or no template, keep the existing DLL.
-				if (File.Exists(templatePath) && dllCreationTime < templateCreationTime)
+				if (File.Exists(templatePath) && dllWriteTime < templateWriteTime)
 					recompileNeeded = true;
 			}
 			
