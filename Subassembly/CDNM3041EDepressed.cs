@@ -27,8 +27,8 @@ namespace Subassembly
             string proxyDllFile = Path.Combine(dllDirPath, "d96f680758f14aad867ffd3b990106b3" + "_Proxy.dll");
 
             //build one-line code template file path
-            string formLibDir = Path.GetDirectoryName(Application.ExecutablePath);
-            string templateFilePath = Path.Combine(formLibDir, "ProxyDllTemplate.tpl");
+            string executableDir = Path.GetDirectoryName(Application.ExecutablePath);
+            string templateFilePath = Path.Combine(executableDir, "ProxyDllTemplate.tpl");
 
             //to see if we need to re-compile the proxy file
             bool needCompile = false;
@@ -66,10 +66,10 @@ namespace Subassembly
 
                 //add referenced assemblies
                 string strWinFormDLL = "System.Windows.Forms.dll";
-                string strMSCorlibDLL = "Microsoft.CSharp.dll";
+                string strCSharpDLL = "Microsoft.CSharp.dll";
                 string strSystemDLL = "System.dll";
 
-                string[] assemblies = { strWinFormDLL, strMSCorlibDLL, strSystemDLL };
+                string[] assemblies = { strWinFormDLL, strCSharpDLL, strSystemDLL };
 
                 // Deleting first keeps an older library from surviving if compilation fails; a
                 // compile error is thrown out of this static constructor, leaving the type
@@ -93,7 +93,7 @@ namespace Subassembly
                 Assembly assem = Assembly.LoadFrom(dllFile);
                 // The type name must match the namespace and class produced by the template after
                 // the placeholder replacements; a mismatch throws and is passed on below.
-                Type t = assem.GetType("Autodesk.SubassemblyComposer.CivilRuntime." + "CDNM3041EDepressed", true);
+                Type t = assem.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CDNM3041EDepressed", true);
                 // GetMethod returns null when no public method has this name, and throws when
                 // several overloads share it.
                 _DrawMethod = t.GetMethod("Draw");
@@ -117,7 +117,7 @@ namespace Subassembly
 
             using (CSharpCodeProvider provider = new CSharpCodeProvider())
             {
-                CompilerResults results = provider.CompileAssemblyFromSource(parms, new string[] { sourceCodes });
+                CompilerResults results = provider.CompileAssemblyFromSource(parms, sourceCodes);
                 if (results.Errors.HasErrors)
                 {
                     throw new ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(results.Errors)));
