@@ -19,12 +19,12 @@ namespace Subassembly
 		/// </summary>
 		static ELSALIOLaneShoulderLt()
 		{
-			string autoCADCompilingPath = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
-			string proxyPath = Path.Combine(autoCADCompilingPath, "d0b7bde5821d4345b783f2aad5e55a36_Proxy.dll");
+			string assemblyDir = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
+			string proxyPath = Path.Combine(assemblyDir, "d0b7bde5821d4345b783f2aad5e55a36_Proxy.dll");
 
 			// The template is looked for beside the host executable, not beside this assembly.
-			string initialLocation = Path.GetDirectoryName(Application.ExecutablePath);
-			string templateLocation = Path.Combine(initialLocation, "ProxyDllTemplate.tpl");
+			string executableDir = Path.GetDirectoryName(Application.ExecutablePath);
+			string templateLocation = Path.Combine(executableDir, "ProxyDllTemplate.tpl");
 
 			bool needToCompileSubassembly = false;
 
@@ -37,10 +37,10 @@ namespace Subassembly
 				if(File.Exists(templateLocation))
 				{
 					DateTime dllLastWriteTime = File.GetLastWriteTime(proxyPath);
-					DateTime xamlLastWriteTime = File.GetLastWriteTime(templateLocation);							
+					DateTime templateLastWriteTime = File.GetLastWriteTime(templateLocation);							
 					// Rebuilds only when the template is newer than the DLL; equal timestamps keep
 					// the existing DLL.
-					if(dllLastWriteTime < xamlLastWriteTime)
+					if(dllLastWriteTime < templateLastWriteTime)
 						needToCompileSubassembly = true;
 				}
 				else
@@ -60,10 +60,7 @@ namespace Subassembly
    				sourceCodes = sourceCodes.Replace("%XamlFileName_Proxy%", "d0b7bde5821d4345b783f2aad5e55a36");
 				sourceCodes = sourceCodes.Replace("%Version_Proxy%", "10.5.604.0");
 
-				string thisDll_System_Windows_Forms = "System.Windows.Forms.dll";
-				string thisDll_Microsoft_CSharp = "Microsoft.CSharp.dll";
-				string this_System = "System.dll";
-				string[] assembliesReferenced = new string[]{ thisDll_System_Windows_Forms, thisDll_Microsoft_CSharp, this_System  };
+				string[] assembliesReferenced = new string[]{ "System.Windows.Forms.dll", "Microsoft.CSharp.dll", "System.dll" };
 
 				// Deleting first means a failed compile leaves no DLL, so the next run compiles
 				// again instead of loading a stale one.
@@ -81,8 +78,8 @@ namespace Subassembly
 			// Any load or reflection failure is passed on with the DLL's path.
 			try
 			{
-				Assembly iForgotTheName = Assembly.LoadFrom(dllFile);
-				Type oType = iForgotTheName.GetType("Autodesk.SubassemblyComposer.CivilRuntime.ELSALIOLaneShoulderLt", true);
+				Assembly proxyAssembly = Assembly.LoadFrom(dllFile);
+				Type oType = proxyAssembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.ELSALIOLaneShoulderLt", true);
        			_DrawMethod = oType.GetMethod("Draw");
 				_GetLogicalNamesMethod = oType.GetMethod("GetLogicalNames");
 				_GetInputParametersMethod = oType.GetMethod("GetInputParameters");
