@@ -25,8 +25,8 @@ namespace Subassembly
             // Creates proxy DLL file
             string subassemblyPath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location);
             string proxyDll = System.IO.Path.Combine(subassemblyPath, "da79b1fe2c1f4c0f85496f783beeed9b_Proxy.dll");
-            string nameSpace = System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath);
-            string templateFile = System.IO.Path.Combine(nameSpace, "ProxyDllTemplate.tpl");
+            string executableDir = System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath);
+            string templateFile = System.IO.Path.Combine(executableDir, "ProxyDllTemplate.tpl");
             bool doCreateProxyDLL = false;
             // Three cases: no DLL means build it; DLL plus template means compare times; DLL
             // without template means load the DLL as it stands.
@@ -51,10 +51,7 @@ namespace Subassembly
                 proxyCodes = proxyCodes.Replace("%SubassemblyClassName_Proxy%", "BRPSH3018EPGLRight");
                 proxyCodes = proxyCodes.Replace("%XamlFileName_Proxy%", "da79b1fe2c1f4c0f85496f783beeed9b");
                 proxyCodes = proxyCodes.Replace("%Version_Proxy%", "10.5.604.0");
-                string assembly1 = "System.Windows.Forms.dll";
-                string assembly2 = "Microsoft.CSharp.dll";
-                string assembly3 = "System.dll";
-                string[] assemblies = new string[] { assembly1, assembly2, assembly3 };
+                string[] assemblies = new string[] { "System.Windows.Forms.dll", "Microsoft.CSharp.dll", "System.dll" };
                 // The old DLL is deleted before compiling so the compiler writes a fresh file; if
                 // compiling then fails, the exception leaves no DLL behind and the next load tries
                 // to build again.
