@@ -38,10 +38,10 @@ namespace Subassembly
                 if (File.Exists(templatePath))
                 {
                     DateTime dateTimeProxy = File.GetLastWriteTime(outputDLLPath);
-                    DateTime dateTimeRoadwayTemplate = File.GetLastWriteTime(templatePath);
+                    DateTime dateTimeTemplate = File.GetLastWriteTime(templatePath);
                     // Rebuilds only when the template is strictly newer. Equal timestamps keep the
                     // existing DLL.
-                    if(dateTimeProxy < dateTimeRoadwayTemplate)
+                    if(dateTimeProxy < dateTimeTemplate)
                         needsRecompile = true;
                 }
             }
@@ -57,10 +57,10 @@ namespace Subassembly
                 
                 //fix the references
                 string reference_System_Windows_Forms = "System.Windows.Forms.dll";
-                string reference_System_Dotnet = "Microsoft.CSharp.dll";
+                string reference_Microsoft_CSharp = "Microsoft.CSharp.dll";
                 string reference_System = "System.dll";
 
-                string[] referencedAssemblies = new string[] { reference_System_Windows_Forms, reference_System_Dotnet, reference_System };
+                string[] referencedAssemblies = new string[] { reference_System_Windows_Forms, reference_Microsoft_CSharp, reference_System };
 
                 //delete the existing file.
                 if (File.Exists(outputDLLPath))
@@ -105,9 +105,9 @@ namespace Subassembly
             //let's generate a dll
             compileParameters.GenerateExecutable = false;
 
-            using (var _compiler = new CSharpCodeProvider())
+            using (var compiler = new CSharpCodeProvider())
             {
-                var compileResult = _compiler.CompileAssemblyFromSource(compileParameters, sourceCodes);
+                var compileResult = compiler.CompileAssemblyFromSource(compileParameters, sourceCodes);
                 if (compileResult.Errors.HasErrors)
                 {
                     // Thrown from within the static constructor, so callers see it wrapped in a
