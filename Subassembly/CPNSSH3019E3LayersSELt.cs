@@ -42,9 +42,9 @@ namespace Subassembly
             else if(File.Exists(proxyTemplateFile))
             {
                 DateTime dllTime = File.GetLastWriteTime(proxyDll);
-                DateTime templeTime = File.GetLastWriteTime(proxyTemplateFile);
+                DateTime templateTime = File.GetLastWriteTime(proxyTemplateFile);
                 // Only strictly older dlls are rebuilt; equal timestamps keep the existing proxy.
-                if (dllTime < templeTime)
+                if (dllTime < templateTime)
                 {
                     needCompile = true;
                 }
@@ -93,9 +93,9 @@ namespace Subassembly
         {
             try {
                 Assembly assembly = Assembly.LoadFrom(dllFile);
-                // The type name is fixed here and is not the one put into the template, so the
-                // template must declare this exact namespace and class; the true flag makes a
-                // mismatch throw, which the catch below then passes on.
+                // The full type name is fixed here, so the template must declare this exact
+                // namespace and class; the true flag makes a mismatch throw, which the catch below
+                // then passes on.
                 Type subassemblyProxyType = assembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CPNSSH3019E3LayersSELt", true);
                 _DrawMethod = subassemblyProxyType.GetMethod("Draw");
                 _GetLogicalNamesMethod = subassemblyProxyType.GetMethod("GetLogicalNames");
@@ -116,7 +116,7 @@ namespace Subassembly
         /// <param name="assembliesReferenced"></param>
         private static void CompileCodes(string sourceCodes, string[] assembliesReferenced, string outputDLLPath)
         {
-            // The true flag keeps the CodeDOM temp files; passing an output path writes the
+            // The true flag asks for debug information; passing an output path writes the
             // assembly to disk, which Assembly.LoadFrom needs.
             CompilerParameters cp = new CompilerParameters(assembliesReferenced, outputDLLPath, true);
 
