@@ -75,13 +75,9 @@ namespace Subassembly
                 sourceCode = sourceCode.Replace("%Version_Proxy%", "10.5.604.0");
 
                 // Dependencies
-                string assemblyName1 = "System.Windows.Forms.dll";
-                string assemblyName2 = "Microsoft.CSharp.dll";
-                string assemblyName3 = "System.dll";
-
                 // Only these references are passed to the compiler. Anything else the template
                 // uses must be reachable through them.
-                string[] assemblies = new string[] { assemblyName1, assemblyName2, assemblyName3 };
+                string[] assemblies = new string[] { "System.Windows.Forms.dll", "Microsoft.CSharp.dll", "System.dll" };
 
                 // Ensure the old proxy dll is deleted before it is rebuilt.
                 if (File.Exists(proxyDllFile))
