@@ -39,8 +39,8 @@ namespace Subassembly
 
             // The template is looked up beside the host executable, while the library sits beside
             // this assembly, so the two folders can differ.
-            string applicationPath = Path.GetDirectoryName(Application.ExecutablePath);
-            string templateCodes = Path.Combine(applicationPath, "ProxyDllTemplate.tpl");
+            string applicationDir = Path.GetDirectoryName(Application.ExecutablePath);
+            string templateFile = Path.Combine(applicationDir, "ProxyDllTemplate.tpl");
 
             bool needCompile = false;
 
@@ -51,10 +51,10 @@ namespace Subassembly
                 needCompile = true;
             else
             {
-                if (File.Exists(templateCodes))
+                if (File.Exists(templateFile))
                 {
                     DateTime dtDll = File.GetLastWriteTime(dllFile);
-                    DateTime dtTemplate = File.GetLastWriteTime(templateCodes);
+                    DateTime dtTemplate = File.GetLastWriteTime(templateFile);
 
                     // Rebuild only when the template was written after the library; equal
                     // timestamps keep the existing library.
@@ -67,15 +67,15 @@ namespace Subassembly
             {
                 // Each placeholder must appear in the template exactly as written here; an
                 // unmatched one stays in the source and is likely to fail compilation.
-                string subassemblyCodes = File.ReadAllText(templateCodes);
+                string subassemblyCodes = File.ReadAllText(templateFile);
                 subassemblyCodes = subassemblyCodes.Replace("%SubassemblyClassName_Proxy%", "BRATEVAN3018E3LanePGLCenter");
                 subassemblyCodes = subassemblyCodes.Replace("%XamlFileName_Proxy%", "a2d86ed885b043a09916cc6752a7f7bf");
                 subassemblyCodes = subassemblyCodes.Replace("%Version_Proxy%", "10.5.604.0");
 
                 string windowFormDll = "System.Windows.Forms.dll";
-                string subassemblyComposerDll = "Microsoft.CSharp.dll";
+                string cSharpDll = "Microsoft.CSharp.dll";
                 string systemDll = "System.dll";
-                string[] assemblies = new string[] { windowFormDll, subassemblyComposerDll, systemDll };
+                string[] assemblies = new string[] { windowFormDll, cSharpDll, systemDll };
 
                 // Deleting first means a failed compile leaves no library, so the next load tries
                 // to compile again instead of reusing a stale file.
@@ -101,14 +101,14 @@ namespace Subassembly
                 Assembly assembly = Assembly.LoadFrom(dllFile);
                 // The name must match the class the template produces after substitution; passing
                 // true makes a missing type throw, which the catch below passes on.
-                Type modelClass = assembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.BRATEVAN3018E3LanePGLCenter", true);
+                Type proxyClass = assembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.BRATEVAN3018E3LanePGLCenter", true);
 
-                _DrawMethod = modelClass.GetMethod("Draw");
-                _GetLogicalNamesMethod = modelClass.GetMethod("GetLogicalNames");
-                _GetInputParametersMethod = modelClass.GetMethod("GetInputParameters");
-                _GetOutputParametersMethod = modelClass.GetMethod("GetOutputParameters");
+                _DrawMethod = proxyClass.GetMethod("Draw");
+                _GetLogicalNamesMethod = proxyClass.GetMethod("GetLogicalNames");
+                _GetInputParametersMethod = proxyClass.GetMethod("GetInputParameters");
+                _GetOutputParametersMethod = proxyClass.GetMethod("GetOutputParameters");
 
-                _subassemblyProxy = Activator.CreateInstance(modelClass);
+                _subassemblyProxy = Activator.CreateInstance(proxyClass);
             }
             catch (Exception e) { throw new ApplicationException("Failed to load the proxy from " + dllFile, e); }
         }
@@ -122,14 +122,13 @@ namespace Subassembly
         /// <param name="outputDLLPath"></param>
         private static void CompileCodes(string sourceCodes, string[] assembliesReferenced, string outputDLLPath)
         {
-            // The third argument keeps the compiled assembly in memory as well as writing it to
-            // the output path.
+            // The third argument asks for debug information along with the output file.
             CompilerParameters objCompilerParameters = new CompilerParameters(assembliesReferenced, outputDLLPath, true);
             objCompilerParameters.GenerateExecutable = false;
 
-            using (CSharpCodeProvider objCSharpCodePrivoder = new CSharpCodeProvider())
+            using (CSharpCodeProvider objCSharpCodeProvider = new CSharpCodeProvider())
             {
-                CompilerResults cr = objCSharpCodePrivoder.CompileAssemblyFromSource(objCompilerParameters, sourceCodes);
+                CompilerResults cr = objCSharpCodeProvider.CompileAssemblyFromSource(objCompilerParameters, sourceCodes);
 
                 // On errors the exception escapes the static constructor, so this type cannot be
                 // used again for the lifetime of the process.
