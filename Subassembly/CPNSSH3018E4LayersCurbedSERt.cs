@@ -106,7 +106,7 @@ namespace Subassembly
             Assembly asmProxy = Assembly.LoadFrom(dllFile);
 
             //Create proxy object from dll
-            Type classType = asmProxy.GetType("Autodesk.SubassemblyComposer.CivilRuntime." + "CPNSSH3018E4LayersCurbedSERt", true);
+            Type classType = asmProxy.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CPNSSH3018E4LayersCurbedSERt", true);
             _DrawMethod = classType.GetMethod("Draw");
             _GetLogicalNamesMethod = classType.GetMethod("GetLogicalNames");
             _GetInputParametersMethod = classType.GetMethod("GetInputParameters");
@@ -123,15 +123,15 @@ namespace Subassembly
 
       private static void CompileCodes(string sourceCodes, string[] assembliesReferenced, string outputDLLPath)
       {
-         // The final true makes the compiler produce an in-memory assembly; the output path is
-         // still where the DLL is written and later loaded from.
+         // The final true asks for debug information; the output path is where the DLL is
+         // written and later loaded from.
          System.CodeDom.Compiler.CompilerParameters parameters = new System.CodeDom.Compiler.CompilerParameters(assembliesReferenced, outputDLLPath, true);
          parameters.GenerateExecutable = false;
          Microsoft.CSharp.CSharpCodeProvider provider = new Microsoft.CSharp.CSharpCodeProvider();
          System.CodeDom.Compiler.CompilerResults results;
          try
          {
-            results = provider.CompileAssemblyFromSource(parameters, new string[] { sourceCodes });
+            results = provider.CompileAssemblyFromSource(parameters, sourceCodes);
             if (results.Errors.HasErrors)
             {
                // This exception escapes the static constructor, so the type becomes unusable for
@@ -143,7 +143,7 @@ namespace Subassembly
          {
             // provider is assigned before the try, so this check always passes.
             if (provider != null)
-               ((IDisposable)provider).Dispose();
+               provider.Dispose();
          }
       }
       #endregion
@@ -151,8 +151,8 @@ namespace Subassembly
       #region external function
 
       /// <summary>
-      /// These calls invoke with no arguments and discard any result; if loading failed, the null
-      /// MethodInfo throws NullReferenceException.
+      /// These calls invoke with no arguments and discard any result; a method the proxy does not
+      /// have leaves a null MethodInfo, which throws NullReferenceException.
       /// </summary>
       public void Draw()
       {
