@@ -82,8 +82,8 @@ namespace Subassembly {
                 // after its placeholders are replaced; passing true makes a mismatch throw instead
                 // of returning null.
                 System.Type proxyType = proxyAssembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CCBG3074EFill", true);
-                // GetMethod returns null when the name is absent or overloaded ambiguously, in
-                // which case calling that forwarder fails.
+                // GetMethod returns null when the name is absent, in which case calling that
+                // forwarder fails.
                 _DrawMethod = proxyType.GetMethod("Draw");
                 _GetLogicalNamesMethod = proxyType.GetMethod("GetLogicalNames");
                 _GetInputParametersMethod = proxyType.GetMethod("GetInputParameters");
@@ -101,12 +101,12 @@ namespace Subassembly {
             System.CodeDom.Compiler.CompilerParameters compilerargs = new System.CodeDom.Compiler.CompilerParameters(assembliesReferenced, outputDLLPath, true);
             compilerargs.GenerateExecutable = false;
             using (Microsoft.CSharp.CSharpCodeProvider provider = new Microsoft.CSharp.CSharpCodeProvider()) {
-                System.CodeDom.Compiler.CompilerResults m_result = provider.CompileAssemblyFromSource(compilerargs, sourceCodes);
+                System.CodeDom.Compiler.CompilerResults result = provider.CompileAssemblyFromSource(compilerargs, sourceCodes);
                 // Only errors stop the build; warnings are ignored.
-                if(m_result.Errors.HasErrors) {
+                if(result.Errors.HasErrors) {
                     // A failure here escapes the static constructor, so the class fails with
                     // TypeInitializationException for the rest of the AppDomain.
-                    throw new System.ApplicationException("Failed to compile assembly from source!"+string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(m_result.Errors)));
+                    throw new System.ApplicationException("Failed to compile assembly from source!"+string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(result.Errors)));
                 }
             }
         }
