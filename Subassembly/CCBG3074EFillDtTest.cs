@@ -90,7 +90,7 @@ namespace Subassembly
                 Assembly assem = Assembly.LoadFrom(dllFile);
                 // With throwOnError set to true, a missing type throws and skips all the bindings
                 // below.
-                Type type = assem.GetType("Autodesk.SubassemblyComposer.CivilRuntime." + "CCBG3074EFillDtTest", true);
+                Type type = assem.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CCBG3074EFillDtTest", true);
                 // GetMethod returns null rather than throwing when no public method has this name.
                 _DrawMethod = type.GetMethod("Draw");
                 _GetLogicalNamesMethod = type.GetMethod("GetLogicalNames");
