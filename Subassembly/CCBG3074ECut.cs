@@ -65,8 +65,8 @@ namespace Subassembly
                 // referenced assemblies
                 string assemblyWinForms = @"System.Windows.Forms.dll";
                 string assemblyCSharp = @"Microsoft.CSharp.dll";
-                string assemblyMscorlib = @"System.dll";
-                string[] referencedAssemblies = new string[] { assemblyWinForms, assemblyCSharp, assemblyMscorlib };
+                string assemblySystem = @"System.dll";
+                string[] referencedAssemblies = new string[] { assemblyWinForms, assemblyCSharp, assemblySystem };
 
                 // Deleting first means that a failed compile leaves no helper behind, so the next
                 // load finds it missing and tries again.
@@ -107,7 +107,7 @@ namespace Subassembly
 
             using (Microsoft.CSharp.CSharpCodeProvider csharpCompiler = new Microsoft.CSharp.CSharpCodeProvider())
             {
-                CompilerResults result = csharpCompiler.CompileAssemblyFromSource(compilerParams, new string[] { sourceCodes });
+                CompilerResults result = csharpCompiler.CompileAssemblyFromSource(compilerParams, sourceCodes);
                 // Any compiler error stops the build, and the error collection is appended to the
                 // message.
                 if (result.Errors.HasErrors)
