@@ -31,8 +31,8 @@ namespace Subassembly
 
             string executingDllDirectory = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location);
             string proxyDll = System.IO.Path.Combine(executingDllDirectory, "4727cb732ff247b9b21b20a88b7e1f5f_Proxy.dll");
-            string d2kmPath = System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath);
-            string proxyDllTemplate = System.IO.Path.Combine(d2kmPath, "ProxyDllTemplate.tpl");
+            string executableDir = System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath);
+            string proxyDllTemplate = System.IO.Path.Combine(executableDir, "ProxyDllTemplate.tpl");
             bool generateProxyDll = false;
             // The library is rebuilt when it is missing, or when the template's write time is
             // later than the library's.
@@ -63,10 +63,7 @@ namespace Subassembly
                 classCodes = classCodes.Replace("%SubassemblyClassName_Proxy%", "CPNSPavtPGLatCrown2Lanes");
                 classCodes = classCodes.Replace("%XamlFileName_Proxy%", "4727cb732ff247b9b21b20a88b7e1f5f");
                 classCodes = classCodes.Replace("%Version_Proxy%", "10.5.604.0");
-                string dllReferencePath = "System.Windows.Forms.dll";
-                string dllReferencePath1 = "Microsoft.CSharp.dll";
-                string dllReferencePath2 = "System.dll";
-                string[] assembliesReferenced = new string[] { dllReferencePath, dllReferencePath1, dllReferencePath2 };
+                string[] assembliesReferenced = new string[] { "System.Windows.Forms.dll", "Microsoft.CSharp.dll", "System.dll" };
                 // The old file is removed before compiling so the compiler writes a fresh output
                 // file.
                 if (System.IO.File.Exists(proxyDll)) System.IO.File.Delete(proxyDll);
@@ -88,14 +85,10 @@ namespace Subassembly
 				// The second argument makes GetType throw when the class is absent, and the catch
 				// passes that on.
 				Type subassemblyProxyType = dllAssemblyCompiled.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CPNSPavtPGLatCrown2Lanes", true);
-				MethodInfo DrawMethod_ = subassemblyProxyType.GetMethod("Draw");
-				_DrawMethod = DrawMethod_;
-				MethodInfo GetLogicalNamesMethod_ = subassemblyProxyType.GetMethod("GetLogicalNames");
-				_GetLogicalNamesMethod = GetLogicalNamesMethod_;
-				MethodInfo GetInputParametersMethod_ = subassemblyProxyType.GetMethod("GetInputParameters");
-				_GetInputParametersMethod = GetInputParametersMethod_;
-				MethodInfo GetOutputParametersMethod_ = subassemblyProxyType.GetMethod("GetOutputParameters");
-				_GetOutputParametersMethod = GetOutputParametersMethod_;
+				_DrawMethod = subassemblyProxyType.GetMethod("Draw");
+				_GetLogicalNamesMethod = subassemblyProxyType.GetMethod("GetLogicalNames");
+				_GetInputParametersMethod = subassemblyProxyType.GetMethod("GetInputParameters");
+				_GetOutputParametersMethod = subassemblyProxyType.GetMethod("GetOutputParameters");
 				_subassemblyProxy = Activator.CreateInstance(subassemblyProxyType);
 			}
 			catch (Exception e)
@@ -108,10 +101,10 @@ namespace Subassembly
 		{
 			System.CodeDom.Compiler.CompilerParameters objCompilerParameters = new System.CodeDom.Compiler.CompilerParameters(assembliesReferenced, outputDLLPath, true);
 			objCompilerParameters.GenerateExecutable = false;
-			Microsoft.CSharp.CSharpCodeProvider objCSharpCodePrivoder = new Microsoft.CSharp.CSharpCodeProvider();
+			Microsoft.CSharp.CSharpCodeProvider objCSharpCodeProvider = new Microsoft.CSharp.CSharpCodeProvider();
 			try
 			{
-				System.CodeDom.Compiler.CompilerResults compilerResults = objCSharpCodePrivoder.CompileAssemblyFromSource(objCompilerParameters, sourceCodes);
+				System.CodeDom.Compiler.CompilerResults compilerResults = objCSharpCodeProvider.CompileAssemblyFromSource(objCompilerParameters, sourceCodes);
 				if (compilerResults.Errors.HasErrors)
 				{
 					// The compiler's error list is included in the message so a template fault can
@@ -121,7 +114,7 @@ namespace Subassembly
 			}
 			finally
 			{
-				if (objCSharpCodePrivoder != null) ((IDisposable)objCSharpCodePrivoder).Dispose();
+				if (objCSharpCodeProvider != null) objCSharpCodeProvider.Dispose();
 			}
 		}
 
