@@ -20,13 +20,11 @@ namespace HostTests
 
             string[] answers = PlaceAll(folder, classes);
 
-            var ids = classes.Select((name, i) =>
+            var ids = classes.Select((proxy, i) =>
             {
-                // This class builds its proxy under the name of the subassembly it wraps.
-                string proxy = name == "SubassemblyProxyHost" ? "ECBG3074E41CFwDtTest" : name;
                 string[] lines = answers[i].Split(new[] { '\n' }, StringSplitOptions.RemoveEmptyEntries);
                 Match first = Regex.Match(lines[0], "^GetLogicalNames " + proxy + " ([0-9a-f]{32}) 10.5.604.0$");
-                Assert.True(first.Success, name + ": " + answers[i]);
+                Assert.True(first.Success, proxy + ": " + answers[i]);
                 string id = first.Groups[1].Value;
                 Assert.Equal(Calls.Select(c => c + " " + proxy + " " + id + " 10.5.604.0"), lines);
                 Assert.True(File.Exists(Path.Combine(folder, id + "_Proxy.dll")), id);

@@ -1,7 +1,6 @@
 using System;
 using System.CodeDom.Compiler;
 using System.Windows.Forms;
-using Subassembly;
 
 namespace Subassembly
 {
@@ -9,7 +8,7 @@ namespace Subassembly
     /// Wraps a runtime-compiled proxy type. All state is static and is set up once by the static
     /// constructor, so every instance shares one proxy object.
     /// </summary>
-    internal class SubassemblyProxyHost
+    internal class ECBG3074E41CFwDtTest
     {
         private static object _subassemblyProxy = null;
         private static System.Reflection.MethodInfo _DrawMethod = null;
@@ -17,7 +16,7 @@ namespace Subassembly
         private static System.Reflection.MethodInfo _GetInputParametersMethod = null;
         private static System.Reflection.MethodInfo _GetOutputParametersMethod = null;
 
-        static SubassemblyProxyHost()
+        static ECBG3074E41CFwDtTest()
         {
             //Determine the proxy dll file name
             string executingAssemblyFolder = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location);
@@ -43,11 +42,11 @@ namespace Subassembly
                 // stands.
                 if (System.IO.File.Exists(proxyTemplateFile))
                 {
-                    DateTime dllCreateDateTime = System.IO.File.GetLastWriteTime(dllFile);
-                    DateTime templateCreateDateTime = System.IO.File.GetLastWriteTime(proxyTemplateFile);
+                    DateTime dllWriteTime = System.IO.File.GetLastWriteTime(dllFile);
+                    DateTime templateWriteTime = System.IO.File.GetLastWriteTime(proxyTemplateFile);
                     // Only a strictly older dll is rebuilt; equal timestamps keep the existing
                     // file.
-                    if (dllCreateDateTime < templateCreateDateTime)
+                    if (dllWriteTime < templateWriteTime)
                         bOutdated = true;
                 }
                 else
@@ -65,11 +64,7 @@ namespace Subassembly
                 sourceCodeStringValue = sourceCodeStringValue.Replace("%Version_Proxy%", "10.5.604.0");
 
                 //Compile assembly
-                string assembly1 = "System.Windows.Forms.dll";
-                string assembly2 = "Microsoft.CSharp.dll";
-                string assembly3 = "System.dll";
-
-                string[] assembliesReferenced = new string[] { assembly1, assembly2, assembly3 };
+                string[] assembliesReferenced = new string[] { "System.Windows.Forms.dll", "Microsoft.CSharp.dll", "System.dll" };
 
                 // The old dll is removed before compiling, so a failed compile leaves no stale dll
                 // behind.
@@ -91,10 +86,10 @@ namespace Subassembly
             try
             {
                 //Load the dll 
-                System.Reflection.Assembly subassemblyProxy = System.Reflection.Assembly.LoadFrom(dllFile);
+                System.Reflection.Assembly proxyAssembly = System.Reflection.Assembly.LoadFrom(dllFile);
                 // The type name must match the class name substituted into the template above, or
                 // GetType throws here.
-                Type type = subassemblyProxy.GetType("Autodesk.SubassemblyComposer.CivilRuntime.ECBG3074E41CFwDtTest", true);
+                Type type = proxyAssembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.ECBG3074E41CFwDtTest", true);
                 _DrawMethod = type.GetMethod("Draw");
                 _GetLogicalNamesMethod = type.GetMethod("GetLogicalNames");
                 _GetInputParametersMethod = type.GetMethod("GetInputParameters");
@@ -113,14 +108,11 @@ namespace Subassembly
             // The third argument turns on debug information; the output is written to
             // outputDLLPath.
             CompilerParameters compilerParms = new CompilerParameters(assembliesReferenced, outputDLLPath, true);
-            {
-                compilerParms.GenerateExecutable = false;
-            }
+            compilerParms.GenerateExecutable = false;
 
             using (Microsoft.CSharp.CSharpCodeProvider provider = new Microsoft.CSharp.CSharpCodeProvider())
             {
-                CompilerResults compilerResults;
-                compilerResults = provider.CompileAssemblyFromSource(compilerParms, sourceCodes);
+                CompilerResults compilerResults = provider.CompileAssemblyFromSource(compilerParms, sourceCodes);
 
                 if (compilerResults.Errors.HasErrors)
                 {
