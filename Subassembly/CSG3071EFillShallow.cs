@@ -23,8 +23,8 @@ namespace Subassembly
 
 		string codeBaseDir = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
 		string dllFile = Path.Combine(codeBaseDir, @"821fcb6676924d31a4215a27846df866_Proxy.dll");
-		string executingAssemblyDir = Path.GetDirectoryName(Application.ExecutablePath);
-		string codesTemplateFile = Path.Combine(executingAssemblyDir, @"ProxyDllTemplate.tpl");
+		string executableDir = Path.GetDirectoryName(Application.ExecutablePath);
+		string codesTemplateFile = Path.Combine(executableDir, @"ProxyDllTemplate.tpl");
 		bool generateDLL = false;
 
 		if (!File.Exists(dllFile))
@@ -40,8 +40,8 @@ namespace Subassembly
 				// Local write times are compared, so a template saved at the same instant as the
 				// DLL does not trigger a rebuild.
 				DateTime dllLastWrite = File.GetLastWriteTime(dllFile);
-				DateTime transformerLastWrite = File.GetLastWriteTime(codesTemplateFile);
-				if (dllLastWrite < transformerLastWrite)
+				DateTime templateLastWrite = File.GetLastWriteTime(codesTemplateFile);
+				if (dllLastWrite < templateLastWrite)
 				{
 					generateDLL = true;
 				}
@@ -65,10 +65,7 @@ namespace Subassembly
 				codes = codes.Replace("%Version_Proxy%", "10.5.604.0");
 
 				// The referenced assemblies
-				string assembly1 = "System.Windows.Forms.dll";
-				string assembly2	= "Microsoft.CSharp.dll";
-				string assembly3 = "System.dll";
-	string[] assemblies = new string[] { assembly1,	assembly2, assembly3 };
+				string[] assemblies = new string[] { "System.Windows.Forms.dll", "Microsoft.CSharp.dll", "System.dll" };
 				
 				// Delete existing file. If not, compiler may complain
 				if (File.Exists( dllFile))
@@ -116,14 +113,14 @@ namespace Subassembly
 		/// </summary>
 		static void CompileCodes(string sourceCodes, string[] assembliesReferenced, string outputDLLPath)
 		{
-			// The third argument keeps the compiled assembly in memory as well as writing it to
+			// The third argument asks for debug information in the assembly written to
 			// outputDLLPath.
 			CompilerParameters parameters = new CompilerParameters(assembliesReferenced, outputDLLPath, true);
-			parameters. GenerateExecutable = false;
+			parameters.GenerateExecutable = false;
 			using (Microsoft.CSharp.CSharpCodeProvider csharpProvider = new Microsoft.CSharp.CSharpCodeProvider())
 			{
 
-				CompilerResults results = csharpProvider.CompileAssemblyFromSource(parameters, new string[]{ sourceCodes});
+				CompilerResults results = csharpProvider.CompileAssemblyFromSource(parameters, sourceCodes);
 				if (results.Errors.HasErrors)
 				{
 					// Errors propagate out of the static constructor, so the class fails as a
