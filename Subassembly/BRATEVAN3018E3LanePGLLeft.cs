@@ -99,7 +99,7 @@ namespace Subassembly
             parameters.GenerateExecutable = false;
             using (CSharpCodeProvider provider = new CSharpCodeProvider())
             {
-                CompilerResults results = provider.CompileAssemblyFromSource(parameters, new string[] { sourceCodes });
+                CompilerResults results = provider.CompileAssemblyFromSource(parameters, sourceCodes);
                 if (results.Errors.HasErrors)
                 {
                     StringBuilder errors = new StringBuilder();
