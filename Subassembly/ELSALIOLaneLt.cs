@@ -37,8 +37,8 @@ namespace Subassembly
         {
             // The proxy DLL sits next to this assembly, while the template below is read from the
             // host executable's folder. The two can differ.
-            string applicationPath = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
-            string theProxyDllFilePath = Path.Combine(applicationPath, "ad88b071a0db45f3baf96d0f7db93661_Proxy.dll");
+            string assemblyDir = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
+            string theProxyDllFilePath = Path.Combine(assemblyDir, "ad88b071a0db45f3baf96d0f7db93661_Proxy.dll");
             string exeDir = Path.GetDirectoryName(Application.ExecutablePath);
             string templateFile = Path.Combine(exeDir, "ProxyDllTemplate.tpl");
 
@@ -131,9 +131,9 @@ namespace Subassembly
             // file, not only to memory.
             CompilerParameters objCompilerParameters = new CompilerParameters(assembliesReferenced, outputDLLPath, true);
             objCompilerParameters.GenerateExecutable = false;
-            using (Microsoft.CSharp.CSharpCodeProvider objCSharpCodePrivoder = new Microsoft.CSharp.CSharpCodeProvider())
+            using (Microsoft.CSharp.CSharpCodeProvider objCSharpCodeProvider = new Microsoft.CSharp.CSharpCodeProvider())
             {
-                CompilerResults cr = objCSharpCodePrivoder.CompileAssemblyFromSource(objCompilerParameters, sourceCodes);
+                CompilerResults cr = objCSharpCodeProvider.CompileAssemblyFromSource(objCompilerParameters, sourceCodes);
                 if (cr.Errors.HasErrors)
                 {
                     // Thrown from the static constructor, this surfaces as a
