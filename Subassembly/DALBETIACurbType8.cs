@@ -22,10 +22,10 @@ namespace Subassembly
             _GetInputParametersMethod = null;
             _GetOutputParametersMethod = null;
 
-            string runningPath = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
-            string dllFile = Path.Combine(runningPath, "0001938959f24a33866b1f9d17dba4e5_Proxy.dll");
-            string compilerRunningPath = Path.GetDirectoryName(Application.ExecutablePath);
-            string csTemplateFile = Path.Combine(compilerRunningPath, "ProxyDllTemplate.tpl");
+            string assemblyDir = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
+            string dllFile = Path.Combine(assemblyDir, "0001938959f24a33866b1f9d17dba4e5_Proxy.dll");
+            string executableDir = Path.GetDirectoryName(Application.ExecutablePath);
+            string csTemplateFile = Path.Combine(executableDir, "ProxyDllTemplate.tpl");
             bool isCompile = false;
             // With a library but no template there is nothing to rebuild from, so the library is
             // loaded as it stands.
@@ -34,10 +34,10 @@ namespace Subassembly
             else if (File.Exists(csTemplateFile))
             {
                 DateTime dllFileTime = File.GetLastWriteTime(dllFile);
-                DateTime csTemplatFileTime = File.GetLastWriteTime(csTemplateFile);
+                DateTime csTemplateFileTime = File.GetLastWriteTime(csTemplateFile);
                 // Rebuilds only when the template is strictly newer than the library; equal write
                 // times keep the existing library.
-                if (dllFileTime < csTemplatFileTime)
+                if (dllFileTime < csTemplateFileTime)
                     isCompile = true;
             }
 
