@@ -98,8 +98,8 @@ namespace Subassembly
         
         private static void CompileCodes(string sourceCodes, string[] assembliesReferenced, string outputDLLPath)
         {
-            // The third argument makes the compiler write the assembly to outputDLLPath instead of
-            // keeping it only in memory.
+            // The third argument asks for debug information; the assembly is written to
+            // outputDLLPath.
             CompilerParameters paras = new CompilerParameters(assembliesReferenced, outputDLLPath, true);
             paras.GenerateExecutable = false;
             
