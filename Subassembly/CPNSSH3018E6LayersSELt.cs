@@ -85,10 +85,10 @@ namespace Subassembly
         {
             try
             {
-                Assembly ProxyAssembly = Assembly.LoadFrom(dllFile);
+                Assembly proxyAssembly = Assembly.LoadFrom(dllFile);
                 // throwOnError makes a missing type raise here instead of yielding null. The catch
                 // below passes it on, along with any load or construction failure.
-                Type typeProxy = ProxyAssembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CPNSSH3018E6LayersSELt", throwOnError: true);
+                Type typeProxy = proxyAssembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CPNSSH3018E6LayersSELt", throwOnError: true);
 
                 _DrawMethod = typeProxy.GetMethod("Draw");
                 _GetLogicalNamesMethod = typeProxy.GetMethod("GetLogicalNames");
