@@ -105,7 +105,7 @@ namespace Subassembly
 		//Compile the string
 		private static void CompileCodes(string sourceCodes, string[] assembliesReferenced, string outputDLLPath)
 		{
-			// The true argument keeps the compiled assembly in memory as well as writing it to
+			// The true argument asks for debug information in the assembly written to
 			// outputDLLPath.
 			CompilerParameters compilerParameters = new CompilerParameters(assembliesReferenced, outputDLLPath, true);
 			compilerParameters.GenerateExecutable = false;
