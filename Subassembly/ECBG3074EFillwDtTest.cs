@@ -106,10 +106,10 @@ namespace Subassembly
                 // reference subassembly types (e.g. BaseSlopeComputing...etc.) in
                 // here; also we are just referencing corresponding .Net Framework
                 // assemblies like "mscorlib", "System.Windows", etc.
-                string dllFilePresentationFramework = "System.Windows.Forms.dll";
-                string dllFileAcDbMgd = "Microsoft.CSharp.dll";
-                string dllFileMgdCore = "System.dll";
-                string[] dllNeeded = new string[] {dllFilePresentationFramework, dllFileAcDbMgd, dllFileMgdCore};
+                string dllFileWindowsForms = "System.Windows.Forms.dll";
+                string dllFileCSharp = "Microsoft.CSharp.dll";
+                string dllFileSystem = "System.dll";
+                string[] dllNeeded = new string[] {dllFileWindowsForms, dllFileCSharp, dllFileSystem};
 
                 // If the proxy dll exists (it must be out-of-date), try to delete it.
                 if (File.Exists(subassemblyDLLFile))
