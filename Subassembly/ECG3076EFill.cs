@@ -22,8 +22,7 @@ namespace Subassembly
 
             // The DLL is kept beside this assembly, while the template is read from the host
             // program's folder.
-            string proxyTemplateFile = System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath);
-            proxyTemplateFile = System.IO.Path.Combine(proxyTemplateFile, "ProxyDllTemplate.tpl");
+            string proxyTemplateFile = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath), "ProxyDllTemplate.tpl");
             bool needToCreateProxyDll = false;
             if (!System.IO.File.Exists(proxyDllFile))
             {
