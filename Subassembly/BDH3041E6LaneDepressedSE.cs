@@ -50,10 +50,10 @@ namespace  Subassembly
 				proxyAssemblySource = proxyAssemblySource.Replace("%XamlFileName_Proxy%", "65375004f37e4c80b458a0b06fa2636c");
 				proxyAssemblySource = proxyAssemblySource.Replace("%Version_Proxy%", "10.5.604.0");
 
-				string httpDLLPath = "System.Windows.Forms.dll";
+				string winFormsDLLPath = "System.Windows.Forms.dll";
 				string cSharpDLLPath = "Microsoft.CSharp.dll";
 				string systemDLLPath = "System.dll";
-				string[] refAssemblies = { httpDLLPath, cSharpDLLPath, systemDLLPath };
+				string[] refAssemblies = { winFormsDLLPath, cSharpDLLPath, systemDLLPath };
 
 				// The stale DLL is removed first, so a failed compile leaves no DLL behind rather
 				// than an outdated one.
@@ -90,8 +90,8 @@ namespace  Subassembly
 
 		private static void CompileCodes(string sourceCodes, string[] assembliesReferenced, string outputDLLPath)
 		{
-			// The final argument keeps the compiled assembly on disk at outputDLLPath rather than
-			// only in memory.
+			// The final argument asks for debug information in the assembly written to
+			// outputDLLPath.
 			CompilerParameters param = new CompilerParameters(assembliesReferenced, outputDLLPath, true);
 			param.GenerateExecutable = false;
 
