@@ -19,8 +19,8 @@ namespace Subassembly
 		static BRATEVAN3018E3LanePGLRightSE()
 		{
 			bool compileDll = false;
-			string proxyInformationFilePath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location);
-			string outputDLLPath = System.IO.Path.Combine(proxyInformationFilePath, "fbd6da4c7a8f4cb8a3efcd40c5dd8334_Proxy.dll");
+			string assemblyDir = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location);
+			string outputDLLPath = System.IO.Path.Combine(assemblyDir, "fbd6da4c7a8f4cb8a3efcd40c5dd8334_Proxy.dll");
 			
             string exePath= System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath);
             string tplPath = System.IO.Path.Combine(exePath, "ProxyDllTemplate.tpl");
@@ -30,11 +30,11 @@ namespace Subassembly
 				if (System.IO.File.Exists(tplPath))
 				{
 					System.DateTime outputDLLDateTime = System.IO.File.GetLastWriteTime(outputDLLPath);
-					System.DateTime xmlDateTime = System.IO.File.GetLastWriteTime(tplPath);
+					System.DateTime tplDateTime = System.IO.File.GetLastWriteTime(tplPath);
 				
 					// A template newer than the DLL forces a rebuild; if the template is absent
 					// the existing DLL is kept as is.
-					if (outputDLLDateTime < xmlDateTime)
+					if (outputDLLDateTime < tplDateTime)
 					{
 						compileDll = true;
 					}
@@ -50,9 +50,9 @@ namespace Subassembly
             {
 				//Assuming the Proxydll template resides in the same directory as the executable
 				string compiledProxyDLLSource = System.IO.File.ReadAllText(tplPath);
-				string strCASCompiledProxyDLLSource = compiledProxyDLLSource.Replace("%SubassemblyClassName_Proxy%", "BRATEVAN3018E3LanePGLRightSE");
-				strCASCompiledProxyDLLSource = strCASCompiledProxyDLLSource.Replace("%XamlFileName_Proxy%", "fbd6da4c7a8f4cb8a3efcd40c5dd8334");
-				strCASCompiledProxyDLLSource = strCASCompiledProxyDLLSource.Replace("%Version_Proxy%", "10.5.604.0");
+				string proxyDLLSource = compiledProxyDLLSource.Replace("%SubassemblyClassName_Proxy%", "BRATEVAN3018E3LanePGLRightSE");
+				proxyDLLSource = proxyDLLSource.Replace("%XamlFileName_Proxy%", "fbd6da4c7a8f4cb8a3efcd40c5dd8334");
+				proxyDLLSource = proxyDLLSource.Replace("%Version_Proxy%", "10.5.604.0");
 				
 				string windowsFormDLL = "System.Windows.Forms.dll";
 				string csharpDLL = "Microsoft.CSharp.dll";
@@ -66,7 +66,7 @@ namespace Subassembly
 					System.IO.File.Delete(outputDLLPath);
 				}
 				
-				CompileCodes(strCASCompiledProxyDLLSource, referenceAssemblies, outputDLLPath);
+				CompileCodes(proxyDLLSource, referenceAssemblies, outputDLLPath);
             }
             
 			InitializeMethods(outputDLLPath);
@@ -79,14 +79,14 @@ namespace Subassembly
 				System.Reflection.Assembly subassemblyProxyAssembly = System.Reflection.Assembly.LoadFrom(dllFile);
 				// Passing true makes a missing type throw, which is then passed on by the catch
 				// below.
-				Type _subassemblyProxyType = subassemblyProxyAssembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.BRATEVAN3018E3LanePGLRightSE", true);
-				_DrawMethod = _subassemblyProxyType.GetMethod("Draw");
-				_GetLogicalNamesMethod = _subassemblyProxyType.GetMethod("GetLogicalNames");
-				_GetInputParametersMethod = _subassemblyProxyType.GetMethod("GetInputParameters");
-				_GetOutputParametersMethod = _subassemblyProxyType.GetMethod("GetOutputParameters");
+				Type subassemblyProxyType = subassemblyProxyAssembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.BRATEVAN3018E3LanePGLRightSE", true);
+				_DrawMethod = subassemblyProxyType.GetMethod("Draw");
+				_GetLogicalNamesMethod = subassemblyProxyType.GetMethod("GetLogicalNames");
+				_GetInputParametersMethod = subassemblyProxyType.GetMethod("GetInputParameters");
+				_GetOutputParametersMethod = subassemblyProxyType.GetMethod("GetOutputParameters");
 				// Any load or reflection failure is passed on with the DLL's path, so the type
 				// initializer fails here with its cause.
-				_subassemblyProxy =  System.Activator.CreateInstance(_subassemblyProxyType);
+				_subassemblyProxy =  System.Activator.CreateInstance(subassemblyProxyType);
 			}
 			catch (Exception e)
 			{
