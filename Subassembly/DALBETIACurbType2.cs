@@ -100,8 +100,8 @@ namespace Subassembly
 
         private static void CompileCodes(string sourceCodes, string[] assembliesReferenced, string outputDLLPath)
         {
-            // The third argument keeps the compiled assembly as the file at outputDLLPath instead
-            // of only in memory, which the timestamp check relies on.
+            // The third argument asks for debug information; the assembly is written as the file
+            // at outputDLLPath, which the timestamp check relies on.
             CompilerParameters parameters = new CompilerParameters(assembliesReferenced, outputDLLPath, true);
             parameters.GenerateExecutable = false;
             using (CSharpCodeProvider provider = new CSharpCodeProvider())
