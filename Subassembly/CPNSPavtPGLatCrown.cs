@@ -59,10 +59,7 @@ namespace Subassembly
                 proxyCode = proxyCode.Replace("%XamlFileName_Proxy%","36ecc7d072d84020869b9e707d9d0d6d");
                 proxyCode = proxyCode.Replace("%Version_Proxy%", "10.5.604.0");
                 //Compile
-                var assemblyFile0 = "System.Windows.Forms.dll";
-                var assemblyFile1 = "Microsoft.CSharp.dll";
-                var assemblyFile2 = "System.dll";
-                string[] allRefAssemblies = new string[] { assemblyFile0, assemblyFile1, assemblyFile2 };
+                string[] allRefAssemblies = new string[] { "System.Windows.Forms.dll", "Microsoft.CSharp.dll", "System.dll" };
                 // Remove the old library first so the compiler writes a fresh file at the same
                 // path.
                 if (File.Exists(proxyPath)) File.Delete(proxyPath);
@@ -102,7 +99,7 @@ namespace Subassembly
             using (var provider = new CSharpCodeProvider())
             {
                 
-                var results = provider.CompileAssemblyFromSource(param, new string[] { sourceCodes });
+                var results = provider.CompileAssemblyFromSource(param, sourceCodes);
                 if (results.Errors.HasErrors)
                 {
                     // This runs inside the static constructor, so the exception surfaces as a
