@@ -25,8 +25,8 @@ namespace Subassembly
             _GetLogicalNamesMethod = null;
             _GetInputParametersMethod = null;
             _GetOutputParametersMethod = null;
-            string exeFileFolder = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
-            string dllFile = Path.Combine(exeFileFolder, "225199830a2a46769e478501aeed4091_Proxy.dll");
+            string assemblyFolder = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
+            string dllFile = Path.Combine(assemblyFolder, "225199830a2a46769e478501aeed4091_Proxy.dll");
             string programFolder = Path.GetDirectoryName(Application.ExecutablePath);
             string codeFile = Path.Combine(programFolder, "ProxyDllTemplate.tpl");
             Boolean compileDLLNeeded = false;
@@ -44,7 +44,7 @@ namespace Subassembly
                     DateTime lastCodeFileTime = File.GetLastWriteTime(codeFile);
                     // Rebuild only when the template's write time is strictly newer than the
                     // DLL's. Equal times keep the existing DLL.
-                    if((lastDLLFileTime < lastCodeFileTime))
+                    if(lastDLLFileTime < lastCodeFileTime)
                     {
                         compileDLLNeeded = true;
                     }
@@ -113,7 +113,7 @@ namespace Subassembly
             // Invoke compilation of the source file.
             using (Microsoft.CSharp.CSharpCodeProvider cSharpCodeProvider = new Microsoft.CSharp.CSharpCodeProvider())
             {
-                System.CodeDom.Compiler.CompilerResults cr = cSharpCodeProvider.CompileAssemblyFromSource(cp, new string[] { sourceCodes });
+                System.CodeDom.Compiler.CompilerResults cr = cSharpCodeProvider.CompileAssemblyFromSource(cp, sourceCodes);
 
                 if (cr.Errors.HasErrors)
                 {
