@@ -75,21 +75,21 @@ namespace Subassembly
             try
             {
                 // load the compiled assembly
-                System.Reflection.Assembly assembly1 = System.Reflection.Assembly.LoadFrom(dllFile);
+                System.Reflection.Assembly proxyAssembly = System.Reflection.Assembly.LoadFrom(dllFile);
 
                 // get the runtime type for the subassembly class
-                Type type1 = assembly1.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CCZF41FS41BSDWLess430710E", true);
+                Type proxyType = proxyAssembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.CCZF41FS41BSDWLess430710E", true);
 
                 // get MethodInfo objects
-                _DrawMethod = type1.GetMethod("Draw");
+                _DrawMethod = proxyType.GetMethod("Draw");
                 // GetMethod returns null when the name is absent, which only surfaces later as a
                 // failure in the matching public call.
-                _GetLogicalNamesMethod = type1.GetMethod("GetLogicalNames");
-                _GetInputParametersMethod = type1.GetMethod("GetInputParameters");
-                _GetOutputParametersMethod = type1.GetMethod("GetOutputParameters");
+                _GetLogicalNamesMethod = proxyType.GetMethod("GetLogicalNames");
+                _GetInputParametersMethod = proxyType.GetMethod("GetInputParameters");
+                _GetOutputParametersMethod = proxyType.GetMethod("GetOutputParameters");
 
                 // create instance
-                _subassemblyProxy = Activator.CreateInstance(type1);
+                _subassemblyProxy = Activator.CreateInstance(proxyType);
             }
             catch (System.Exception e)
             {
@@ -100,12 +100,12 @@ namespace Subassembly
         private static void CompileCodes(string sourceCodes, string[] assembliesReferenced, string outputDLLPath)
         {
             // The third argument asks the compiler to generate debug information.
-            System.CodeDom.Compiler.CompilerParameters params1 = new System.CodeDom.Compiler.CompilerParameters(assembliesReferenced, outputDLLPath, true);
-            params1.GenerateExecutable = false;
+            System.CodeDom.Compiler.CompilerParameters parameters = new System.CodeDom.Compiler.CompilerParameters(assembliesReferenced, outputDLLPath, true);
+            parameters.GenerateExecutable = false;
             Microsoft.CSharp.CSharpCodeProvider csharpCompiler = new Microsoft.CSharp.CSharpCodeProvider();
             try
             {
-                System.CodeDom.Compiler.CompilerResults compileRes = csharpCompiler.CompileAssemblyFromSource(params1, sourceCodes);
+                System.CodeDom.Compiler.CompilerResults compileRes = csharpCompiler.CompileAssemblyFromSource(parameters, sourceCodes);
                 if (compileRes.Errors.HasErrors)
                 {
                     // The exception escapes the static constructor, so the type becomes unusable
@@ -115,7 +115,7 @@ namespace Subassembly
             }
             finally
             {
-                if (csharpCompiler != null) ((IDisposable)csharpCompiler).Dispose();
+                if (csharpCompiler != null) csharpCompiler.Dispose();
             }
         }
 
