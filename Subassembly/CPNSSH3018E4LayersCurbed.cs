@@ -49,10 +49,10 @@ namespace Subassembly
                 sourceCodes = sourceCodes.Replace("%XamlFileName_Proxy%", "2660aead31f4424d852e2d28bc9a7ffd");
                 sourceCodes = sourceCodes.Replace("%Version_Proxy%", "10.5.604.0");
 
-                string frameworkDLLFile = "System.Windows.Forms.dll";
+                string winFormsDLLFile = "System.Windows.Forms.dll";
                 string microsoftCSharpDLLFile = "Microsoft.CSharp.dll";
                 string systemDLLFile = "System.dll";
-                string[] assembliesReferenced = new string[3]{frameworkDLLFile, microsoftCSharpDLLFile, systemDLLFile};
+                string[] assembliesReferenced = new string[3]{winFormsDLLFile, microsoftCSharpDLLFile, systemDLLFile};
 
                 // The old file is deleted first so that a failed compile leaves no library to
                 // load.
@@ -98,7 +98,7 @@ namespace Subassembly
             parms.GenerateExecutable = false;
             using (Microsoft.CSharp.CSharpCodeProvider csc = new Microsoft.CSharp.CSharpCodeProvider())
             {
-                var compileRes = csc.CompileAssemblyFromSource(parms, new string[] { sourceCodes });
+                var compileRes = csc.CompileAssemblyFromSource(parms, sourceCodes);
                 if (compileRes.Errors.HasErrors)
                 {
                     // This exception escapes the static constructor, so the type fails to
