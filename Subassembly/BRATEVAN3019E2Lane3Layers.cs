@@ -23,11 +23,10 @@ internal class BRATEVAN3019E2Lane3Layers
   {
     // The proxy DLL sits beside this assembly, while the template is looked up beside the host
     // executable, so the two may live in different folders.
-    string strExecutableDir = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location);
-    string strProxyDLLFile = Path.Combine(strExecutableDir, "bb0398bb01634b13b6b3d6a88168a7f9_Proxy.dll"); // the proxy dll
+    string strAssemblyDir = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location);
+    string strProxyDLLFile = Path.Combine(strAssemblyDir, "bb0398bb01634b13b6b3d6a88168a7f9_Proxy.dll"); // the proxy dll
 
-    string strProxyTemplateFile = Path.GetDirectoryName(Application.ExecutablePath);
-    strProxyTemplateFile = Path.Combine(strProxyTemplateFile, "ProxyDllTemplate.tpl"); // proxy template file
+    string strProxyTemplateFile = Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "ProxyDllTemplate.tpl"); // proxy template file
 
     //Check if dll needs to be regenerated
     Boolean regenerateDll = false;
@@ -58,14 +57,7 @@ internal class BRATEVAN3019E2Lane3Layers
       strProxyCodes = strProxyCodes.Replace("%XamlFileName_Proxy%", "bb0398bb01634b13b6b3d6a88168a7f9");
       strProxyCodes = strProxyCodes.Replace("%Version_Proxy%", "10.5.604.0");
 
-      String strCompiledDLLPath = "System.Windows.Forms.dll";
-      String strCompiledDLLPath1 = "Microsoft.CSharp.dll";
-      String strCompiledDLLPath2 = "System.dll";
-
-      String[] strAssembliesReferenced = new String[3];
-      strAssembliesReferenced[0] = strCompiledDLLPath;
-      strAssembliesReferenced[1] = strCompiledDLLPath1;
-      strAssembliesReferenced[2] = strCompiledDLLPath2;
+      String[] strAssembliesReferenced = new String[] { "System.Windows.Forms.dll", "Microsoft.CSharp.dll", "System.dll" };
       // Delete first so that a failed compile leaves no stale DLL to be loaded.
       if (File.Exists(strProxyDLLFile))
         File.Delete(strProxyDLLFile);// delete the existing proxy dll
