@@ -104,7 +104,7 @@ namespace Subassembly
 
             using (CSharpCodeProvider provider = new CSharpCodeProvider())
             {
-                CompilerResults results = provider.CompileAssemblyFromSource(compilerParameters, new string[] { sourceCodes });
+                CompilerResults results = provider.CompileAssemblyFromSource(compilerParameters, sourceCodes);
                 if (results.Errors.HasErrors)
                 {
                     StringBuilder errorMessages = new StringBuilder();
