@@ -58,10 +58,10 @@ namespace Subassembly
                 proxyCodes = proxyCodes.Replace("%XamlFileName_Proxy%", "e427af46e09f4f919dabf32584b07918");
                 proxyCodes = proxyCodes.Replace("%Version_Proxy%", "10.5.604.0");
 
-                string assemblyDotNet = "System.Windows.Forms.dll";
+                string assemblyWinForms = "System.Windows.Forms.dll";
                 string assemblyCSharp = "Microsoft.CSharp.dll";
                 string assemblySystem = "System.dll";
-                string[] assembliesReferenced = { assemblyDotNet, assemblyCSharp, assemblySystem };
+                string[] assembliesReferenced = { assemblyWinForms, assemblyCSharp, assemblySystem };
 
                 // The old DLL is removed first; if compilation then fails, no proxy remains and
                 // the next load rebuilds it.
@@ -101,12 +101,12 @@ namespace Subassembly
             CompilerParameters objCompilerParameters = new CompilerParameters(assembliesReferenced, outputDLLPath, true);
             objCompilerParameters.GenerateExecutable = false;
 
-            using (CSharpCodeProvider objCSharpCodePrivoder = new CSharpCodeProvider())
+            using (CSharpCodeProvider objCSharpCodeProvider = new CSharpCodeProvider())
             {
-                CompilerResults cr = objCSharpCodePrivoder.CompileAssemblyFromSource(objCompilerParameters, sourceCodes);
+                CompilerResults cr = objCSharpCodeProvider.CompileAssemblyFromSource(objCompilerParameters, sourceCodes);
                 if (cr.Errors.HasErrors)
                 {
-                    // Appends the error collection's ToString, not the individual messages.
+                    // Appends each compiler error on a line of its own.
                     throw new System.ApplicationException("Failed to compile assembly from source!" + string.Join(System.Environment.NewLine, System.Linq.Enumerable.Cast<object>(cr.Errors)));
                 }
             }
