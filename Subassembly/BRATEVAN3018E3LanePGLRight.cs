@@ -39,11 +39,11 @@ namespace Subassembly
             string templateFilePath = Path.Combine(ACCFolderPath, "ProxyDllTemplate.tpl");
 
             //Check in case we need to write the file down
-            bool needTowriteDLLFile = false;
+            bool needToWriteDLLFile = false;
 
             if (!File.Exists(SAProxyDllPath))
             {
-                needTowriteDLLFile = true;
+                needToWriteDLLFile = true;
             }
             else
             {
@@ -58,7 +58,7 @@ namespace Subassembly
                     // A rebuild happens only when the DLL is strictly older than the template;
                     // equal write times keep the existing DLL.
                     if (dllWriteTime < templateFileWriteTime)
-                        needTowriteDLLFile = true;
+                        needToWriteDLLFile = true;
                 }
                 else
                 {
@@ -66,7 +66,7 @@ namespace Subassembly
                 }
             }
 
-            if (needTowriteDLLFile)
+            if (needToWriteDLLFile)
             {
                 //Read the file into a string
                 string fileContent = File.ReadAllText(templateFilePath);
