@@ -107,14 +107,14 @@ namespace Subassembly
 
         private static void CompileCodes(string sourceCodes, string[] assembliesReferenced, string outputDLLPath)
         {
-            // The third argument keeps the compiled assembly on disk at outputDLLPath rather than
-            // only in memory.
+            // The third argument asks for debug information in the assembly written to
+            // outputDLLPath.
             CompilerParameters parameters = new CompilerParameters(assembliesReferenced, outputDLLPath, true);
             parameters.GenerateExecutable = false;
 
             using (CSharpCodeProvider provider = new CSharpCodeProvider())
             {
-                CompilerResults results = provider.CompileAssemblyFromSource(parameters, new string[] { sourceCodes });
+                CompilerResults results = provider.CompileAssemblyFromSource(parameters, sourceCodes);
                 if (results.Errors.HasErrors)
                 {
                     // This throws from the static constructor, so the type fails with
