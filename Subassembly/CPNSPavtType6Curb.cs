@@ -19,13 +19,12 @@ namespace Subassembly
 
     static CPNSPavtType6Curb()
     {
-      string xmlDir = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
-      string dllFile = Path.Combine(xmlDir, "04308c8607be468493b0cd76835a0ef6_Proxy.dll");
+      string dllDir = Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location);
+      string dllFile = Path.Combine(dllDir, "04308c8607be468493b0cd76835a0ef6_Proxy.dll");
 
       // The template is looked up beside the host executable, while the library lives beside this
       // assembly; the two folders can differ.
-      string proxyTemplateFile = Path.GetDirectoryName(Application.ExecutablePath);
-      proxyTemplateFile = Path.Combine(proxyTemplateFile, "ProxyDllTemplate.tpl");
+      string proxyTemplateFile = Path.Combine(Path.GetDirectoryName(Application.ExecutablePath), "ProxyDllTemplate.tpl");
 
       // Rebuilds when the library is missing, or when the template exists and was written after
       // the library. An existing library is loaded as is when no template sits beside the host
@@ -76,8 +75,7 @@ namespace Subassembly
 
     private static void CompileCodes(string sourceCodes, string[] assembliesReferenced, string outputDLLPath)
     {
-      // The true argument asks for the compiled assembly to be written to outputDLLPath rather
-      // than held only in memory.
+      // The true argument asks for debug information in the assembly written to outputDLLPath.
       System.CodeDom.Compiler.CompilerParameters compilerParameters =
           new System.CodeDom.Compiler.CompilerParameters(assembliesReferenced, outputDLLPath, true);
       compilerParameters.GenerateExecutable = false;
