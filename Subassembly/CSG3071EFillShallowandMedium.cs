@@ -15,13 +15,13 @@ namespace Subassembly
 
         static CSG3071EFillShallowandMedium()
         {
-            // The rebuilt helper library goes beside this assembly, while the template at line 26
-            // is looked up beside the host executable.
+            // The rebuilt helper library goes beside this assembly, while the template is looked
+            // up beside the host executable.
             string curAsmPath = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location);
             string dllTargetPath = Path.Combine(curAsmPath, "7a3f19a15d494f29b40ea2127fc99396" + "_Proxy.dll");
 
-            string assemblyPath = Path.GetDirectoryName(Application.ExecutablePath);
-            string templatePath = Path.Combine(assemblyPath, "ProxyDllTemplate.tpl");
+            string executableDir = Path.GetDirectoryName(Application.ExecutablePath);
+            string templatePath = Path.Combine(executableDir, "ProxyDllTemplate.tpl");
 
             bool needRecreateDll = false;
             if (!File.Exists(dllTargetPath))
@@ -42,8 +42,8 @@ namespace Subassembly
             {
                 // Get source codes from template
                 string templateFileContents = File.ReadAllText(templatePath);
-                // The class-name placeholder must receive the same name that line 72 looks up, or
-                // loading will find no type.
+                // The class-name placeholder must receive the same name that InitializeMethods
+                // looks up, or loading will find no type.
                 string sourceCodes = templateFileContents.Replace("%SubassemblyClassName_Proxy%", "CSG3071EFillShallowandMedium").Replace("%XamlFileName_Proxy%", "7a3f19a15d494f29b40ea2127fc99396").Replace("%Version_Proxy%", "10.5.604.0");
 
                 // Prepare referenced assemblies
