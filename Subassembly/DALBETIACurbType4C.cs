@@ -24,28 +24,28 @@ namespace Subassembly
 
       // The proxy dll is written next to this assembly, but the template is read from the host
       // executable's folder. These two folders can differ.
-      string _assemblyPath = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location);
+      string assemblyPath = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location);
 
-      string _dllOutputPath = Path.Combine(_assemblyPath, @"d9e5eb3e472d4d039e0ba7221266f319_Proxy.dll");
+      string dllOutputPath = Path.Combine(assemblyPath, @"d9e5eb3e472d4d039e0ba7221266f319_Proxy.dll");
 
-      string _executablePath = Path.GetDirectoryName(Application.ExecutablePath);
-      string _templatePath = Path.Combine(_executablePath, @"ProxyDllTemplate.tpl");
+      string executableDir = Path.GetDirectoryName(Application.ExecutablePath);
+      string templatePath = Path.Combine(executableDir, @"ProxyDllTemplate.tpl");
 
       bool shouldCloneSourceCodeAndCompile = false;
 
       // Clone the source codes from ProxyDllTemplate.tpl and compile the new set of source
       // codes into a new proxy dll when the template is newer than the proxy dll or the
       // proxy dll does not exist. Otherwise the existing proxy dll is reused.
-      if (!File.Exists(_dllOutputPath))
+      if (!File.Exists(dllOutputPath))
       {
         shouldCloneSourceCodeAndCompile = true;
       }
       else
       {
-        if (File.Exists(_templatePath))
+        if (File.Exists(templatePath))
         {
-          DateTime dllFileDateTime = File.GetLastWriteTime(_dllOutputPath);
-          DateTime sourceCodeFileDateTime = File.GetLastWriteTime(_templatePath);
+          DateTime dllFileDateTime = File.GetLastWriteTime(dllOutputPath);
+          DateTime sourceCodeFileDateTime = File.GetLastWriteTime(templatePath);
 
           // Rebuilds only when the template's last-write time is strictly later than the dll's.
           // Equal timestamps keep the existing dll.
@@ -60,13 +60,12 @@ namespace Subassembly
 
       if (shouldCloneSourceCodeAndCompile == true)
       {
-        string _clonedSourceCodes = "";
-        string _templateSourceCodes = File.ReadAllText(_templatePath);
+        string templateSourceCodes = File.ReadAllText(templatePath);
         // Each Replace returns a new string. The placeholder tokens must match the template text
         // exactly, or they stay in the source unchanged.
-        _clonedSourceCodes = _templateSourceCodes.Replace("%SubassemblyClassName_Proxy%", "DALBETIACurbType4C");
-        _clonedSourceCodes = _clonedSourceCodes.Replace("%XamlFileName_Proxy%", "d9e5eb3e472d4d039e0ba7221266f319");
-        _clonedSourceCodes = _clonedSourceCodes.Replace("%Version_Proxy%", "10.5.604.0");
+        string clonedSourceCodes = templateSourceCodes.Replace("%SubassemblyClassName_Proxy%", "DALBETIACurbType4C");
+        clonedSourceCodes = clonedSourceCodes.Replace("%XamlFileName_Proxy%", "d9e5eb3e472d4d039e0ba7221266f319");
+        clonedSourceCodes = clonedSourceCodes.Replace("%Version_Proxy%", "10.5.604.0");
 
         string sWindowsFormsDll = "System.Windows.Forms.dll";
         string sMicrosoftCSharpDll = "Microsoft.CSharp.dll";
@@ -79,13 +78,13 @@ namespace Subassembly
 
         // The old dll is removed before compiling, so a failed compile leaves no dll behind
         // instead of the previous one.
-        if (File.Exists(_dllOutputPath)) 
-          File.Delete(_dllOutputPath);
+        if (File.Exists(dllOutputPath)) 
+          File.Delete(dllOutputPath);
 
-        CompileCodes(_clonedSourceCodes, ref_assemblies, _dllOutputPath);
+        CompileCodes(clonedSourceCodes, ref_assemblies, dllOutputPath);
       }
 
-      InitializeMethods(_dllOutputPath);
+      InitializeMethods(dllOutputPath);
     }
 
     /// <summary>
@@ -97,19 +96,19 @@ namespace Subassembly
       try
       {
         // Load compiled proxy DLL from file
-        System.Reflection.Assembly a = System.Reflection.Assembly.LoadFrom(dllFile);
+        System.Reflection.Assembly proxyAssembly = System.Reflection.Assembly.LoadFrom(dllFile);
 
         // Retrieve the subassmebly proxy type
-        System.Type _subassemblyProxyType = a.GetType("Autodesk.SubassemblyComposer.CivilRuntime.DALBETIACurbType4C", true);
+        System.Type subassemblyProxyType = proxyAssembly.GetType("Autodesk.SubassemblyComposer.CivilRuntime.DALBETIACurbType4C", true);
 
         // GetMethod returns null rather than throwing when no public method has that name.
-        _DrawMethod = _subassemblyProxyType.GetMethod("Draw");
-        _GetLogicalNamesMethod =  _subassemblyProxyType.GetMethod("GetLogicalNames");
-        _GetInputParametersMethod = _subassemblyProxyType.GetMethod("GetInputParameters");
-        _GetOutputParametersMethod = _subassemblyProxyType.GetMethod("GetOutputParameters");
+        _DrawMethod = subassemblyProxyType.GetMethod("Draw");
+        _GetLogicalNamesMethod =  subassemblyProxyType.GetMethod("GetLogicalNames");
+        _GetInputParametersMethod = subassemblyProxyType.GetMethod("GetInputParameters");
+        _GetOutputParametersMethod = subassemblyProxyType.GetMethod("GetOutputParameters");
 
         // The instance is created last, so it exists only if the type was resolved.
-        _subassemblyProxy = Activator.CreateInstance(_subassemblyProxyType);
+        _subassemblyProxy = Activator.CreateInstance(subassemblyProxyType);
       }
       catch (Exception e)
       {
