@@ -50,11 +50,11 @@ namespace Subassembly
             {
                 if (System.IO.File.Exists(templateFile))
                 {
-                    System.DateTime dllFileCreationTime = System.IO.File.GetLastWriteTime(dllFile);
+                    System.DateTime dllFileLastWriteTime = System.IO.File.GetLastWriteTime(dllFile);
                     System.DateTime templateFileLastWriteTime = System.IO.File.GetLastWriteTime(templateFile);
                     // Last-write times are compared, so even a template touched without edits
                     // forces a rebuild; equal times keep the existing library.
-                    if (dllFileCreationTime < templateFileLastWriteTime)
+                    if (dllFileLastWriteTime < templateFileLastWriteTime)
                         needRebuild = true;
                 }
                 else
@@ -131,8 +131,7 @@ namespace Subassembly
         #endregion
         #region Public Methods
         /// <summary>
-        /// Each call throws if initialization did not complete, because the method fields stay
-        /// null.
+        /// Each call throws if the proxy has no such method, because its method field stays null.
         /// </summary>
         public void Draw()
         {
