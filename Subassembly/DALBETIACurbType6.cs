@@ -58,10 +58,7 @@ namespace Subassembly
                 sourceCodes = sourceCodes.Replace("%SubassemblyClassName_Proxy%", "DALBETIACurbType6");
                 sourceCodes = sourceCodes.Replace("%XamlFileName_Proxy%", "d0a87045b5574cbdb96a6ad975f60edd");
                 sourceCodes = sourceCodes.Replace("%Version_Proxy%", "10.5.604.0");
-                string assemblyReferenced_0 = "System.Windows.Forms.dll";
-				string assemblyReferenced_1 = "Microsoft.CSharp.dll";
-				string assemblyReferenced_2 = "System.dll";
-				string[] assembliesReferenced = {assemblyReferenced_0, assemblyReferenced_1, assemblyReferenced_2}; 
+				string[] assembliesReferenced = { "System.Windows.Forms.dll", "Microsoft.CSharp.dll", "System.dll" };
 				// The old library is deleted first so the compiler can write a fresh file at the
 				// same path.
 				if (File.Exists(subassemblyProxyDLLPath))
@@ -93,7 +90,7 @@ namespace Subassembly
 
 		private static void CompileCodes(string sourceCodes, string[] assembliesReferenced, string outputDLLPath)
 		{
-			// Last argument true means the library is built in memory as well as written to
+			// Last argument true asks for debug information in the library written to
 			// outputDLLPath.
 			CompilerParameters compilerParameters = new CompilerParameters(assembliesReferenced, outputDLLPath, true);
 			compilerParameters.GenerateExecutable = false;
@@ -111,8 +108,7 @@ namespace Subassembly
 		
 		public void Draw()
 		{
-			// Calls only work after InitializeMethods succeeded; otherwise the null MethodInfo
-			// throws.
+			// A method the proxy does not have leaves its MethodInfo null, and the call throws.
 			_DrawMethod.Invoke(_subassemblyProxy, null);
 		}
 		public void GetLogicalNames()
