@@ -1,0 +1,26 @@
+namespace AecXBase
+{
+    using System.Runtime.InteropServices;
+    using System;
+    using System.Runtime.CompilerServices;
+    using AXDBLib;
+
+    [TypeLibType((short) 2), Guid("E8BFE390-BF69-431B-9153-1FF0DEF8F613"), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), ClassInterface((short) 0), ComImport]
+    public class AecAnchorEntToLayoutCellClass : IAecAnchorEntToLayoutCell, AecAnchorEntToLayoutCell, IAcadObjectEvents_Event
+    {
+        [DispId(0x402), MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void GetXData([In, MarshalAs(UnmanagedType.BStr)] string AppName, [MarshalAs(UnmanagedType.Struct)] out object XDataType, [MarshalAs(UnmanagedType.Struct)] out object XDataValue);
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x13901)]
+        public virtual extern void AttachEntity([In, MarshalAs(UnmanagedType.Interface)] AecGeo AecGeo);
+        [DispId(0x403), MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void SetXData([In, MarshalAs(UnmanagedType.Struct)] object XDataType, [In, MarshalAs(UnmanagedType.Struct)] object XDataValue);
+        [DispId(0x404), MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void Delete();
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x409)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        public virtual extern AcadDictionary GetExtensionDictionary();
+        [MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc(0x40), DispId(0x475)]
+        public virtual extern void Erase();
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
+    }
+}

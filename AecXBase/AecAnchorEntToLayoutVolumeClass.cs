@@ -1,0 +1,27 @@
+namespace AecXBase
+{
+    using System;
+    using System.Runtime.CompilerServices;
+    using System.Runtime.InteropServices;
+    using AXDBLib;
+
+    [ComImport, Guid("E8BFE392-BF69-431B-9153-1FF0DEF8F613"), TypeLibType((short) 2), ClassInterface(ClassInterfaceType.None)]
+    [ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0")]
+    public class AecAnchorEntToLayoutVolumeClass : IAecAnchorEntToLayoutVolume, AecAnchorEntToLayoutVolume, IAcadObjectEvents_Event
+    {
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x13901)]
+        public extern virtual void AttachEntity([In, MarshalAs(UnmanagedType.Interface)] AecGeo AecGeo);
+        [DispId(0x404), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public extern virtual void Delete();
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x402)]
+        public extern virtual void GetXData([In, MarshalAs(UnmanagedType.BStr)] string AppName, [Out, MarshalAs(UnmanagedType.Struct)] out object XDataType, [Out, MarshalAs(UnmanagedType.Struct)] out object XDataValue);
+        [DispId(0x409), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        public extern virtual AcadDictionary GetExtensionDictionary();
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc((short) 0x40), DispId(0x475)]
+        public extern virtual void Erase();
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x403)]
+        public extern virtual void SetXData([In, MarshalAs(UnmanagedType.Struct)] object XDataType, [In, MarshalAs(UnmanagedType.Struct)] object XDataValue);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
+    }
+}

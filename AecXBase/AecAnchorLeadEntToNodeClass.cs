@@ -1,0 +1,26 @@
+namespace AecXBase
+{
+    using System;
+    using System.Runtime.CompilerServices;
+    using System.Runtime.InteropServices;
+    using AXDBLib;
+
+    [ComImport, ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), Guid("E8BFE38E-BF69-431B-9153-1FF0DEF8F613"), TypeLibType((short) 2)]
+    public class AecAnchorLeadEntToNodeClass : IAecAnchorLeadEntToNode, AecAnchorLeadEntToNode, IAcadObjectEvents_Event
+    {
+        [DispId(0x403), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public extern virtual void SetXData([In, MarshalAs(UnmanagedType.Struct)] object XDataType, [In, MarshalAs(UnmanagedType.Struct)] object XDataValue);
+        [DispId(0x404), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public extern virtual void Delete();
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x409)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        public extern virtual AcadDictionary GetExtensionDictionary();
+        [DispId(0x475), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc((short) 0x40)]
+        public extern virtual void Erase();
+        [DispId(0x13901), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public extern virtual void AttachEntity([In, MarshalAs(UnmanagedType.Interface)] AecGeo AecGeo);
+        [DispId(0x402), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        public extern virtual void GetXData([In, MarshalAs(UnmanagedType.BStr)] string AppName, [Out, MarshalAs(UnmanagedType.Struct)] out object XDataType, [Out, MarshalAs(UnmanagedType.Struct)] out object XDataValue);
+        public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
+    }
+}
