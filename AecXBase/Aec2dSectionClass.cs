@@ -5,7 +5,7 @@ namespace AecXBase
     using System.Runtime.CompilerServices;
     using AXDBLib;
 
-    [ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), TypeLibType((short) 2), ClassInterface((short) 0), Guid("E8BFE396-BF69-431B-9153-1FF0DEF8F613"), ComImport]
+    [ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None), Guid("E8BFE396-BF69-431B-9153-1FF0DEF8F613"), ComImport]
     public class Aec2dSectionClass : IAec2dSection, Aec2dSection, IAcadObjectEvents_Event
     {
         [DispId(0x402), MethodImpl(MethodImplOptions.InternalCall)]
@@ -17,7 +17,7 @@ namespace AecXBase
         public virtual extern void SetXData([In, MarshalAs(UnmanagedType.Struct)] object XDataType, [In, MarshalAs(UnmanagedType.Struct)] object XDataValue);
         [DispId(0x404), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void Delete();
-        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x475), TypeLibFunc(0x40)]
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x475), TypeLibFunc(TypeLibFuncFlags.FHidden)]
         public virtual extern void Erase();
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x505)]
         [return: MarshalAs(UnmanagedType.Struct)]

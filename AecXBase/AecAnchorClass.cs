@@ -5,7 +5,7 @@ namespace AecXBase
     using System.Runtime.CompilerServices;
     using AXDBLib;
 
-    [TypeLibType((short) 2), Guid("E8BFE384-BF69-431B-9153-1FF0DEF8F613"), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), ClassInterface((short) 0), ComImport]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("E8BFE384-BF69-431B-9153-1FF0DEF8F613"), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), ClassInterface(ClassInterfaceType.None), ComImport]
     public class AecAnchorClass : IAecAnchor, AecAnchor, IAcadObjectEvents_Event
     {
         [DispId(0x402), MethodImpl(MethodImplOptions.InternalCall)]
@@ -17,7 +17,7 @@ namespace AecXBase
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x409)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AcadDictionary GetExtensionDictionary();
-        [DispId(0x475), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc(0x40)]
+        [DispId(0x475), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FHidden)]
         public virtual extern void Erase();
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x13901)]
         public virtual extern void AttachEntity([In, MarshalAs(UnmanagedType.Interface)] AecGeo AecGeo);

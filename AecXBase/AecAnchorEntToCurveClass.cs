@@ -5,7 +5,7 @@ namespace AecXBase
     using System.Runtime.CompilerServices;
     using AXDBLib;
 
-    [ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), ClassInterface((short) 0), TypeLibType((short) 2), Guid("E8BFE388-BF69-431B-9153-1FF0DEF8F613"), ComImport]
+    [ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("E8BFE388-BF69-431B-9153-1FF0DEF8F613"), ComImport]
     public class AecAnchorEntToCurveClass : IAecAnchorEntToCurve, AecAnchorEntToCurve, IAcadObjectEvents_Event
     {
         [DispId(0x402), MethodImpl(MethodImplOptions.InternalCall)]
@@ -17,7 +17,7 @@ namespace AecXBase
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x409)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AcadDictionary GetExtensionDictionary();
-        [TypeLibFunc(0x40), DispId(0x475), MethodImpl(MethodImplOptions.InternalCall)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(0x475), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void Erase();
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x13901)]
         public virtual extern void AttachEntity([In, MarshalAs(UnmanagedType.Interface)] AecGeo AecGeo);

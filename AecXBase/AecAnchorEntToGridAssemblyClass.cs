@@ -5,7 +5,7 @@ namespace AecXBase
     using System.Runtime.CompilerServices;
     using AXDBLib;
 
-    [Guid("E8BFE38A-BF69-431B-9153-1FF0DEF8F613"), TypeLibType((short) 2), ClassInterface((short) 0), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), ComImport]
+    [Guid("E8BFE38A-BF69-431B-9153-1FF0DEF8F613"), TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), ComImport]
     public class AecAnchorEntToGridAssemblyClass : IAecAnchorEntToGridAssembly, AecAnchorEntToGridAssembly, IAcadObjectEvents_Event
     {
         [DispId(0x402), MethodImpl(MethodImplOptions.InternalCall)]
@@ -17,7 +17,7 @@ namespace AecXBase
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x409)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AcadDictionary GetExtensionDictionary();
-        [TypeLibFunc(0x40), DispId(0x475), MethodImpl(MethodImplOptions.InternalCall)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(0x475), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void Erase();
         [DispId(0x13901), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void AttachEntity([In, MarshalAs(UnmanagedType.Interface)] AecGeo AecGeo);

@@ -5,7 +5,7 @@ namespace AecXBase
     using System.Runtime.InteropServices;
     using AXDBLib;
 
-    [ComImport, TypeLibType((short) 2), Guid("E8BFE38C-BF69-431B-9153-1FF0DEF8F613"), ClassInterface(ClassInterfaceType.None)]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("E8BFE38C-BF69-431B-9153-1FF0DEF8F613"), ClassInterface(ClassInterfaceType.None)]
     [ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0")]
     public class AecAnchorEntToLayoutNodeClass : IAecAnchorEntToLayoutNode, AecAnchorEntToLayoutNode, IAcadObjectEvents_Event
     {
@@ -18,7 +18,7 @@ namespace AecXBase
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x409)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public extern virtual AcadDictionary GetExtensionDictionary();
-        [DispId(0x475), TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [DispId(0x475), TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public extern virtual void Erase();
         [DispId(0x403), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public extern virtual void SetXData([In, MarshalAs(UnmanagedType.Struct)] object XDataType, [In, MarshalAs(UnmanagedType.Struct)] object XDataValue);

@@ -5,7 +5,7 @@ namespace AecXBase
     using System.Runtime.InteropServices;
     using AXDBLib;
 
-    [ComImport, ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), Guid("E8BFE38E-BF69-431B-9153-1FF0DEF8F613"), TypeLibType((short) 2)]
+    [ComImport, ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), Guid("E8BFE38E-BF69-431B-9153-1FF0DEF8F613"), TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class AecAnchorLeadEntToNodeClass : IAecAnchorLeadEntToNode, AecAnchorLeadEntToNode, IAcadObjectEvents_Event
     {
         [DispId(0x403), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
@@ -15,7 +15,7 @@ namespace AecXBase
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x409)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public extern virtual AcadDictionary GetExtensionDictionary();
-        [DispId(0x475), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc((short) 0x40)]
+        [DispId(0x475), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc(TypeLibFuncFlags.FHidden)]
         public extern virtual void Erase();
         [DispId(0x13901), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public extern virtual void AttachEntity([In, MarshalAs(UnmanagedType.Interface)] AecGeo AecGeo);

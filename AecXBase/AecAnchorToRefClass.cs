@@ -5,7 +5,7 @@ namespace AecXBase
     using System.Runtime.InteropServices;
     using AXDBLib;
 
-    [ComImport, Guid("E8BFE386-BF69-431B-9153-1FF0DEF8F613"), ClassInterface(ClassInterfaceType.None), TypeLibType((short) 2), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0")]
+    [ComImport, Guid("E8BFE386-BF69-431B-9153-1FF0DEF8F613"), ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0")]
     public class AecAnchorToRefClass : IAecAnchorToRef, AecAnchorToRef, IAcadObjectEvents_Event
     {
         [DispId(0x403), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
@@ -17,7 +17,7 @@ namespace AecXBase
         public extern virtual AcadDictionary GetExtensionDictionary();
         [DispId(0x404), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public extern virtual void Delete();
-        [DispId(0x475), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc((short) 0x40)]
+        [DispId(0x475), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc(TypeLibFuncFlags.FHidden)]
         public extern virtual void Erase();
         [DispId(0x13901), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public extern virtual void AttachEntity([In, MarshalAs(UnmanagedType.Interface)] AecGeo AecGeo);

@@ -5,7 +5,7 @@ namespace AecXBase
     using System.Runtime.InteropServices;
     using AXDBLib;
 
-    [ComImport, TypeLibType((short) 2), Guid("E8BFE32E-BF69-431B-9153-1FF0DEF8F613"), ClassInterface(ClassInterfaceType.None)]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("E8BFE32E-BF69-431B-9153-1FF0DEF8F613"), ClassInterface(ClassInterfaceType.None)]
     public class AecBaseDatabaseClass : IAecBaseDatabase, AecBaseDatabase
     {
         [DispId(0x12), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
@@ -20,7 +20,7 @@ namespace AecXBase
         [DispId(0x13), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [return: MarshalAs(UnmanagedType.IDispatch)]
         public extern virtual object ObjectIdToObject([In, ComAliasName("AXDBLib.LONG_PTR")] long ObjectID);
-        [TypeLibFunc((short) 0x400), DispId(0x10600), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), DispId(0x10600), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public extern virtual void Init([In, MarshalAs(UnmanagedType.Interface)] AcadDatabase AcadDatabaseObject);
     }
 }

@@ -5,10 +5,10 @@ namespace AecXBase
     using System.Runtime.InteropServices;
     using AXDBLib;
 
-    [ComImport, ClassInterface(ClassInterfaceType.None), TypeLibType((short) 2), Guid("E8BFE36C-BF69-431B-9153-1FF0DEF8F613")]
+    [ComImport, ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("E8BFE36C-BF69-431B-9153-1FF0DEF8F613")]
     public class AecBaseDatabasePreferencesClass : IAecBaseDatabasePreferences, AecBaseDatabasePreferences
     {
-        [DispId(0x12100), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc((short) 0x400)]
+        [DispId(0x12100), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         public extern virtual void Init([In, MarshalAs(UnmanagedType.Interface)] AcadDatabase AcadDatabaseObject);
         [DispId(0x1221c), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public extern virtual double ConvertToCurrentVolumeDisplay([In] double Volume);

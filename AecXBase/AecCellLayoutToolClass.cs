@@ -9,7 +9,7 @@ namespace AecXBase
     [ClassInterface(ClassInterfaceType.None)]
     [ComSourceInterfaces(typeof(IAcadObjectEvents))]
     [Guid("E8BFE31A-BF69-431B-9153-1FF0DEF8F613")]
-    [TypeLibType(2)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ComImport()]
     public class AecCellLayoutToolClass : IAecCellLayoutTool, AecCellLayoutTool, IAcadObjectEvents_Event
     {
@@ -28,7 +28,7 @@ namespace AecXBase
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AcadDictionary GetExtensionDictionary();
-        [TypeLibFunc(0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(0x475)]
         public virtual extern void Erase();

@@ -7,7 +7,7 @@ namespace AecXBase
     
     
     [ClassInterface(ClassInterfaceType.None)]
-    [TypeLibType(2)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [Guid("E8BFE322-BF69-431B-9153-1FF0DEF8F613")]
     [ComSourceInterfaces(typeof(IAcadObjectEvents))]
     [ComImport()]
@@ -28,7 +28,7 @@ namespace AecXBase
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AcadDictionary GetExtensionDictionary();
-        [TypeLibFunc(0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(0x475)]
         public virtual extern void Erase();

@@ -6,13 +6,13 @@ namespace AecXBase
     using System.Runtime.CompilerServices;
     using System.Runtime.InteropServices;
 
-    [ComImport, ClassInterface((short) 0), TypeLibType((short) 2), Guid("E8BFE3AA-BF69-431B-9153-1FF0DEF8F613"), DefaultMember("Item")]
+    [ComImport, ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("E8BFE3AA-BF69-431B-9153-1FF0DEF8F613"), DefaultMember("Item")]
     public class AecDisplayRepresentationsClass : IAecDisplayRepresentations, AecDisplayRepresentations, IEnumerable
     {
-        [MethodImpl(MethodImplOptions.InternalCall), DispId(0), TypeLibFunc((short) 0x400)]
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AecDisplayRepresentation Item([MarshalAs(UnmanagedType.Struct), In] object Index);
-        [TypeLibFunc((short) 0x400), DispId(-4), MethodImpl(MethodImplOptions.InternalCall)]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), DispId(-4), MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         public virtual extern IEnumerator GetEnumerator();
         [DispId(0x14502), MethodImpl(MethodImplOptions.InternalCall)]

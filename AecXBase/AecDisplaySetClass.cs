@@ -5,7 +5,7 @@ namespace AecXBase
     using System.Runtime.CompilerServices;
     using System.Runtime.InteropServices;
 
-    [ComImport, Guid("E8BFE3A4-BF69-431B-9153-1FF0DEF8F613"), ClassInterface((short) 0), TypeLibType((short) 2), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0")]
+    [ComImport, Guid("E8BFE3A4-BF69-431B-9153-1FF0DEF8F613"), ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0")]
     public class AecDisplaySetClass : IAecDisplaySet, AecDisplaySet, IAcadObjectEvents_Event
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x402)]
@@ -17,7 +17,7 @@ namespace AecXBase
         [DispId(0x409), MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AcadDictionary GetExtensionDictionary();
-        [TypeLibFunc((short) 0x40), DispId(0x475), MethodImpl(MethodImplOptions.InternalCall)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(0x475), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void Erase();
         public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }

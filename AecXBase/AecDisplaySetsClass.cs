@@ -6,7 +6,7 @@ namespace AecXBase
     using System.Runtime.CompilerServices;
     using System.Runtime.InteropServices;
 
-    [ComImport, TypeLibType((short) 2), ClassInterface((short) 0), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), Guid("E8BFE3A6-BF69-431B-9153-1FF0DEF8F613")]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), Guid("E8BFE3A6-BF69-431B-9153-1FF0DEF8F613")]
     public class AecDisplaySetsClass : IAecDisplaySets, AecDisplaySets, IAcadObjectEvents_Event
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x402)]
@@ -18,9 +18,9 @@ namespace AecXBase
         [DispId(0x409), MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AcadDictionary GetExtensionDictionary();
-        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x475), TypeLibFunc((short) 0x40)]
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x475), TypeLibFunc(TypeLibFuncFlags.FHidden)]
         public virtual extern void Erase();
-        [TypeLibFunc((short) 0x400), DispId(-4), MethodImpl(MethodImplOptions.InternalCall)]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), DispId(-4), MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         public virtual extern IEnumerator GetEnumerator();
         [DispId(0x10b01), MethodImpl(MethodImplOptions.InternalCall)]
@@ -29,13 +29,13 @@ namespace AecXBase
         public virtual extern bool Has([MarshalAs(UnmanagedType.BStr), In] string Name);
         [DispId(0x10b03), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void Rename([MarshalAs(UnmanagedType.BStr), In] string OrigName, [MarshalAs(UnmanagedType.BStr), In] string NewName);
-        [DispId(0), TypeLibFunc((short) 0x400), MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(0), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AecDisplaySet Item([MarshalAs(UnmanagedType.Struct), In] object Index);
-        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x14300), TypeLibFunc((short) 0x400)]
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x14300), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AecDisplaySet Add([MarshalAs(UnmanagedType.BStr), In] string Name);
-        [TypeLibFunc((short) 0x400), MethodImpl(MethodImplOptions.InternalCall), DispId(0x14301)]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), MethodImpl(MethodImplOptions.InternalCall), DispId(0x14301)]
         public virtual extern void Import([MarshalAs(UnmanagedType.BStr), In] string Filename, [MarshalAs(UnmanagedType.BStr), In] string DisplaySetName);
         public virtual extern event IAcadObjectEvents_ModifiedEventHandler Modified;
     }

@@ -7,7 +7,7 @@ namespace AecXBase
     using System.Reflection;
     using AXDBLib;
 
-    [TypeLibType(((short)(2)))]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [Guid("E8BFE3C4-BF69-431B-9153-1FF0DEF8F613")]
     [ClassInterface(ClassInterfaceType.None)]
     [ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neut" +
@@ -18,7 +18,7 @@ namespace AecXBase
         
         [DispId(1141)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [TypeLibFunc(((short)(0x40)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         public virtual extern void Erase();
         
         [DispId(1033)]

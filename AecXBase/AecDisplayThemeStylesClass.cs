@@ -7,7 +7,7 @@ namespace AecXBase
     using System.Reflection;
     using AXDBLib;
 
-    [TypeLibType(((short)(2)))]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [Guid("E8BFE3C8-BF69-431B-9153-1FF0DEF8F613")]
     [DefaultMember("Item")]
     [ClassInterface(ClassInterfaceType.None)]
@@ -19,7 +19,7 @@ namespace AecXBase
         
         [DispId(1141)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [TypeLibFunc(((short)(0x40)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         public virtual extern void Erase();
         
         [DispId(1033)]
@@ -33,13 +33,13 @@ namespace AecXBase
         
         [DispId(0)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [TypeLibFunc(((short)(0x400)))]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AecDisplayThemeStyle Item([In()] [MarshalAs(UnmanagedType.Struct)] object Index);
 
         [DispId(-4)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [TypeLibFunc(((short)(0x400)))]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler" +
             ", CustomMarshalers, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d" +
             "50a3a")]
@@ -55,7 +55,7 @@ namespace AecXBase
         
         [DispId(87296)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [TypeLibFunc(((short)(0x400)))]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AecDisplayThemeStyle Add([In()] [MarshalAs(UnmanagedType.BStr)] string Name);
         

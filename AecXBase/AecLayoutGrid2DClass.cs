@@ -12,7 +12,7 @@ namespace AecXBase
     /// <summary>
     /// Class AecLayoutGrid2DClass
     /// </summary>
-    [ComImport, TypeLibType((short) 2), Guid("E8BFE31C-BF69-431B-9153-1FF0DEF8F613"), ClassInterface((short) 0), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0")]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("E8BFE31C-BF69-431B-9153-1FF0DEF8F613"), ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0")]
     public class AecLayoutGrid2DClass : IAecLayoutGrid2D, AecLayoutGrid2D, IAcadObjectEvents_Event
     {
         // Methods
@@ -40,7 +40,7 @@ namespace AecXBase
         /// <summary>
         /// Erase method.
         /// </summary>
-        [TypeLibFunc(0x40), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x475)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(0x475)]
         public virtual extern void Erase();
         /// <summary>
         /// ArrayPolar method.

@@ -12,20 +12,20 @@ namespace AecXBase
     /// <summary>
     /// Class AecLayoutGrid2DNodesClass
     /// </summary>
-    [ComImport, Guid("E8BFE350-BF69-431B-9153-1FF0DEF8F613"), TypeLibType((short) 2), ClassInterface((short) 0), DefaultMember("Item")]
+    [ComImport, Guid("E8BFE350-BF69-431B-9153-1FF0DEF8F613"), TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None), DefaultMember("Item")]
     public class AecLayoutGrid2DNodesClass : IAecLayoutGrid2DNodes, AecLayoutGrid2DNodes
     {
         // Methods
         /// <summary>
         /// Item method.
         /// </summary>
-        [TypeLibFunc(0x400), DispId(0), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), DispId(0), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AecLayoutNode Item([In, MarshalAs(UnmanagedType.Struct)] object Index);
         /// <summary>
         /// GetEnumerator method.
         /// </summary>
-        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc(0x400), DispId(-4)]
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), DispId(-4)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalTypeRef=typeof(EnumeratorToEnumVariantMarshaler))]
         public virtual extern IEnumerator GetEnumerator();
     }

@@ -12,20 +12,20 @@ namespace AecXBase
     /// <summary>
     /// Class AecLayoutGrid2DXNodesClass
     /// </summary>
-    [ComImport, ClassInterface((short) 0), TypeLibType((short) 2), Guid("E8BFE354-BF69-431B-9153-1FF0DEF8F613"), DefaultMember("Item")]
+    [ComImport, ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("E8BFE354-BF69-431B-9153-1FF0DEF8F613"), DefaultMember("Item")]
     public class AecLayoutGrid2DXNodesClass : IAecLayoutGrid2DXNodes, AecLayoutGrid2DXNodes
     {
         // Methods
         /// <summary>
         /// Item method.
         /// </summary>
-        [DispId(0), TypeLibFunc(0x400), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [DispId(0), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AecLayoutNode Item([In, MarshalAs(UnmanagedType.Struct)] object Index);
         /// <summary>
         /// GetEnumerator method.
         /// </summary>
-        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc(0x400), DispId(-4)]
+        [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), DispId(-4)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalTypeRef=typeof(EnumeratorToEnumVariantMarshaler))]
         public virtual extern IEnumerator GetEnumerator();
     }

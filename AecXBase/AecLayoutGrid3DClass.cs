@@ -12,7 +12,7 @@ namespace AecXBase
     /// <summary>
     /// Class AecLayoutGrid3DClass
     /// </summary>
-    [ComImport, Guid("E8BFE320-BF69-431B-9153-1FF0DEF8F613"), ClassInterface((short) 0), TypeLibType((short) 2), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0")]
+    [ComImport, Guid("E8BFE320-BF69-431B-9153-1FF0DEF8F613"), ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0")]
     public class AecLayoutGrid3DClass : IAecLayoutGrid3D, AecLayoutGrid3D, IAcadObjectEvents_Event
     {
         // Methods
@@ -40,7 +40,7 @@ namespace AecXBase
         /// <summary>
         /// Erase method.
         /// </summary>
-        [TypeLibFunc(0x40), DispId(0x475), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(0x475), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern void Erase();
         /// <summary>
         /// ArrayPolar method.

@@ -5,17 +5,17 @@ using System;
 
 namespace AecXBase
 {
-    [ClassInterface((short)0), Guid("E8BFE360-BF69-431B-9153-1FF0DEF8F613")]
-    [DefaultMember("Item"), TypeLibType((short)2)]
+    [ClassInterface(ClassInterfaceType.None), Guid("E8BFE360-BF69-431B-9153-1FF0DEF8F613")]
+    [DefaultMember("Item"), TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ComImport()]
     
     public class AecLayoutGrid3DXNodesClass : IAecLayoutGrid3DXNodes, AecLayoutGrid3DXNodes
     {
         [return: MarshalAs(UnmanagedType.Interface)]
-        [DispId(0), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short)0x400)]
+        [DispId(0), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         public virtual extern AecLayoutNode Item([In][MarshalAs(UnmanagedType.Struct)] object Index);
 
-        [DispId(-4), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short)0x400)]
+        [DispId(-4), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a"
             )] 
         public virtual extern System.Collections.IEnumerator GetEnumerator();

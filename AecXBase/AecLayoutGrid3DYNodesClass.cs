@@ -5,18 +5,18 @@ using System;
 
 namespace AecXBase
 {
-    [ClassInterface((short)0), Guid("E8BFE364-BF69-431B-9153-1FF0DEF8F613"), 
-     TypeLibType((short)2)]
+    [ClassInterface(ClassInterfaceType.None), Guid("E8BFE364-BF69-431B-9153-1FF0DEF8F613"), 
+     TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [DefaultMember("Item")]
     [ComImport()]
     public class AecLayoutGrid3DYNodesClass : IAecLayoutGrid3DYNodes, AecLayoutGrid3DYNodes
     {
         [return: MarshalAs(UnmanagedType.Interface)]
         [DispId(0), MethodImpl(MethodImplOptions.InternalCall),
-        TypeLibFunc((short)0x400)]
+        TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         public virtual extern AecLayoutNode Item([In][MarshalAs(UnmanagedType.Struct)] object Index);
 
-        [DispId(-4), TypeLibFunc((short)0x400), MethodImpl(MethodImplOptions.InternalCall)]
+        [DispId(-4), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a"
             )]
         public virtual extern System.Collections.IEnumerator GetEnumerator();

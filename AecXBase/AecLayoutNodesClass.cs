@@ -5,15 +5,15 @@ using System;
 
 namespace AecXBase
 {
-    [TypeLibType((short)2), DefaultMember("Item"), ClassInterface((short)0), Guid("E8BFE34C-BF69-431B-9153-1FF0DEF8F613")]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate), DefaultMember("Item"), ClassInterface(ClassInterfaceType.None), Guid("E8BFE34C-BF69-431B-9153-1FF0DEF8F613")]
     [ComImport()]
     public class AecLayoutNodesClass : IAecLayoutNodes, AecLayoutNodes, System.Collections.IEnumerable
     {
         [return: MarshalAs(UnmanagedType.Interface)]
-        [DispId(0), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short)0x400)]
+        [DispId(0), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         public virtual extern AecLayoutNode Item([In][MarshalAs(UnmanagedType.Struct)] object Index);
         
-        [DispId(-4), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short)0x400)]
+        [DispId(-4), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a"
             )]
         public virtual extern System.Collections.IEnumerator GetEnumerator();

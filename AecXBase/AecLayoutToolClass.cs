@@ -6,8 +6,8 @@ using System;
 namespace AecXBase
 {
     [ComImport(), ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), 
-    ClassInterface((short)0), Guid("E8BFE314-BF69-431B-9153-1FF0DEF8F613")]
-    [TypeLibType((short)2)]
+    ClassInterface(ClassInterfaceType.None), Guid("E8BFE314-BF69-431B-9153-1FF0DEF8F613")]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class AecLayoutToolClass : IAecLayoutTool, AecLayoutTool, IAcadObjectEvents_Event
     {
         [DispId(0x402), MethodImpl(MethodImplOptions.InternalCall)]
@@ -24,7 +24,7 @@ namespace AecXBase
         [DispId(0x409), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern AXDBLib.AcadDictionary GetExtensionDictionary();
         
-        [DispId(0x475), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short)0x40)]
+        [DispId(0x475), MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FHidden)]
         public virtual extern void Erase();
         
 

@@ -2,7 +2,7 @@
 
 namespace AecXBase
 {
-    [global::System.Runtime.InteropServices.TypeLibType(((short)(2)))]
+    [global::System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [global::System.Runtime.InteropServices.Guid("E8BFE312-BF69-431B-9153-1FF0DEF8F613")]
     [global::System.Runtime.InteropServices.ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, Pub" +
         "licKeyToken=null\0\0")]
@@ -29,7 +29,7 @@ namespace AecXBase
         public virtual extern AXDBLib.AcadDictionary GetExtensionDictionary();
         
         [global::System.Runtime.InteropServices.DispId(1141)]
-        [global::System.Runtime.InteropServices.TypeLibFunc(((short)(64)))]
+        [global::System.Runtime.InteropServices.TypeLibFunc(System.Runtime.InteropServices.TypeLibFuncFlags.FHidden)]
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         public virtual extern void Erase();
         

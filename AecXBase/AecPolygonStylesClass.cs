@@ -11,7 +11,7 @@ namespace AecXBase
   [ClassInterfaceAttribute(ClassInterfaceType.None)]
   [ComSourceInterfacesAttribute("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral" +
     ", PublicKeyToken=null\0\0")]
-  [TypeLibTypeAttribute(((short)(2)))]
+  [TypeLibTypeAttribute(TypeLibTypeFlags.FCanCreate)]
   [DefaultMemberAttribute("Item")]
   public class AecPolygonStylesClass : IAecPolygonStyles, AecPolygonStyles, IAcadObjectEvents_Event
   {
@@ -33,12 +33,12 @@ namespace AecXBase
     [return: MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)]
     public virtual extern AXDBLib.AcadDictionary GetExtensionDictionary();
     
-    [TypeLibFuncAttribute(((short)(0x0040)))]
+    [TypeLibFuncAttribute(TypeLibFuncFlags.FHidden)]
     [DispIdAttribute(1141)]
     [MethodImplAttribute(MethodImplOptions.InternalCall)]
     public virtual extern void Erase();
     
-    [TypeLibFuncAttribute(((short)(0x0400)))]
+    [TypeLibFuncAttribute(TypeLibFuncFlags.FNonBrowsable)]
     [DispIdAttribute(-4)]
     [MethodImplAttribute(MethodImplOptions.InternalCall)]
     [return: MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, C" +
@@ -58,13 +58,13 @@ namespace AecXBase
     [MethodImplAttribute(MethodImplOptions.InternalCall)]
     public virtual extern void Rename([InAttribute()] [MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string OrigName, [InAttribute()] [MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.BStr)] string NewName);
     
-    [TypeLibFuncAttribute(((short)(0x0400)))]
+    [TypeLibFuncAttribute(TypeLibFuncFlags.FNonBrowsable)]
     [DispIdAttribute(0)]
     [MethodImplAttribute(MethodImplOptions.InternalCall)]
     [return: MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)]
     public virtual extern AecPolygonStyle Item([InAttribute()] [MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Struct)] object Index);
     
-    [TypeLibFuncAttribute(((short)(0x0400)))]
+    [TypeLibFuncAttribute(TypeLibFuncFlags.FNonBrowsable)]
     [DispIdAttribute(79953)]
     [MethodImplAttribute(MethodImplOptions.InternalCall)]
     [return: MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)]

@@ -7,7 +7,7 @@ namespace AecXBase
   [ComImportAttribute()]
   [GuidAttribute("E8BFE344-BF69-431B-9153-1FF0DEF8F613")]
   [ClassInterfaceAttribute(ClassInterfaceType.None)]
-  [TypeLibTypeAttribute(((short)(2)))]
+  [TypeLibTypeAttribute(TypeLibTypeFlags.FCanCreate)]
   public class AecProfileClass : IAecProfile, AecProfile
   {
     

@@ -10,7 +10,7 @@ namespace AecXBase
   [ClassInterfaceAttribute(ClassInterfaceType.None)]
   [ComSourceInterfacesAttribute("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral" +
     ", PublicKeyToken=null\0\0")]
-  [TypeLibTypeAttribute(((short)(2)))]
+  [TypeLibTypeAttribute(TypeLibTypeFlags.FCanCreate)]
   public class AecProfileStyleClass : IAecProfileStyle, AecProfileStyle, IAcadObjectEvents_Event
   {
     
@@ -31,7 +31,7 @@ namespace AecXBase
     [return: MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)]
     public virtual extern AXDBLib.AcadDictionary GetExtensionDictionary();
     
-    [TypeLibFuncAttribute(((short)(0x0040)))]
+    [TypeLibFuncAttribute(TypeLibFuncFlags.FHidden)]
     [DispIdAttribute(1141)]
     [MethodImplAttribute(MethodImplOptions.InternalCall)]
     public virtual extern void Erase();

@@ -5,7 +5,7 @@ namespace AecXBase
     using System.Runtime.InteropServices.CustomMarshalers;
     using System;
 
-    [ClassInterface((short)0), Guid("E8BFE340-BF69-431B-9153-1FF0DEF8F613"), TypeLibType((short)2), ComImport]
+    [ClassInterface(ClassInterfaceType.None), Guid("E8BFE340-BF69-431B-9153-1FF0DEF8F613"), TypeLibType(TypeLibTypeFlags.FCanCreate), ComImport]
     public class AecRingClass : IAecRing, AecRing
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x13504)]

@@ -7,13 +7,13 @@ namespace AecXBase
     using System.Collections;
     using System;
 
-    [ClassInterface((short)0), DefaultMember("Item"), TypeLibType((short)2), Guid("E8BFE342-BF69-431B-9153-1FF0DEF8F613"), ComImport]
+    [ClassInterface(ClassInterfaceType.None), DefaultMember("Item"), TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("E8BFE342-BF69-431B-9153-1FF0DEF8F613"), ComImport]
     public class AecRingsClass : IAecRings, AecRings, IEnumerable
     {
-        [MethodImpl(MethodImplOptions.InternalCall), DispId(0), TypeLibFunc((short)0x400)]
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AecRing Item([In, MarshalAs(UnmanagedType.Struct)] object Index);
-        [TypeLibFunc((short)0x400), DispId(-4), MethodImpl(MethodImplOptions.InternalCall)]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), DispId(-4), MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType=
             "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         public virtual extern IEnumerator GetEnumerator();

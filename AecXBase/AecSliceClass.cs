@@ -6,7 +6,7 @@ namespace AecXBase
     using AXDBLib;
     using System;
 
-    [ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), ClassInterface((short)0), TypeLibType((short)2), Guid("E8BFE316-BF69-431B-9153-1FF0DEF8F613"), ComImport]
+    [ComSourceInterfaces("AXDBLib.IAcadObjectEvents, Interop.AXDBLib, Version=1.0.0.0, Culture=neutral, PublicKeyToken=null\0\0"), ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate), Guid("E8BFE316-BF69-431B-9153-1FF0DEF8F613"), ComImport]
     public class AecSliceClass : IAecSlice, AecSlice, IAcadObjectEvents_Event
     {
         [DispId(0x402), MethodImpl(MethodImplOptions.InternalCall)]
@@ -18,7 +18,7 @@ namespace AecXBase
         [return: MarshalAs(UnmanagedType.Interface)]
         [DispId(0x409), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern AcadDictionary GetExtensionDictionary();
-        [MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc((short)0x40), DispId(0x475)]
+        [MethodImpl(MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(0x475)]
         public virtual extern void Erase();
         [return: MarshalAs(UnmanagedType.Struct)]
         [DispId(0x505), MethodImpl(MethodImplOptions.InternalCall)]

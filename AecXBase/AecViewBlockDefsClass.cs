@@ -8,13 +8,13 @@ namespace AecXBase
     using System.Collections;
     using System;
 
-    [ClassInterface((short)0), TypeLibType((short)2), DefaultMember("Item"), Guid("E8BFE3BC-BF69-431B-9153-1FF0DEF8F613"), ComImport]
+    [ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate), DefaultMember("Item"), Guid("E8BFE3BC-BF69-431B-9153-1FF0DEF8F613"), ComImport]
     public class AecViewBlockDefsClass : IAecViewBlockDefs, AecViewBlockDefs, IEnumerable
     {
-        [TypeLibFunc((short)0x400), MethodImpl(MethodImplOptions.InternalCall), DispId(0)]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable), MethodImpl(MethodImplOptions.InternalCall), DispId(0)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AecViewBlockDef Item([In, MarshalAs(UnmanagedType.Struct)] object Index);
-        [MethodImpl(MethodImplOptions.InternalCall), DispId(-4), TypeLibFunc((short)0x400)]
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(-4), TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType=
             "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         public virtual extern IEnumerator GetEnumerator();

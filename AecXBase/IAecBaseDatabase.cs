@@ -4,7 +4,7 @@ namespace AecXBase {
 
     [System.Runtime.InteropServices.ComImportAttribute()]
     [System.Runtime.InteropServices.GuidAttribute("E8BFE32D-BF69-431B-9153-1FF0DEF8F613")]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4160)))]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable | System.Runtime.InteropServices.TypeLibTypeFlags.FDual)]
     public interface IAecBaseDatabase : IAecDatabase {
         
         [System.Runtime.InteropServices.DispIdAttribute(4)]
@@ -47,7 +47,7 @@ namespace AecXBase {
                     [System.Runtime.InteropServices.InAttribute()]
                     int ObjectID);
         
-        [System.Runtime.InteropServices.TypeLibFuncAttribute(((short)(1024)))]
+        [System.Runtime.InteropServices.TypeLibFuncAttribute(System.Runtime.InteropServices.TypeLibFuncFlags.FNonBrowsable)]
         [System.Runtime.InteropServices.DispIdAttribute(67072)]
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         void Init(

@@ -5,7 +5,7 @@ using System.Runtime.InteropServices;
 namespace AecXBase
 {
     [Guid("E8BFE323-BF69-431B-9153-1FF0DEF8F613")]
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [ComImport]
     public interface IAecClipVolRes : IAecGeo
     {
@@ -28,7 +28,7 @@ namespace AecXBase
 
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(1141)]
-        [TypeLibFunc(64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         void Erase();
 
         [MethodImpl(MethodImplOptions.InternalCall)]

@@ -5,7 +5,7 @@ using System.Runtime.InteropServices;
 namespace AecXBase
 {
     [Guid("E8BFE333-BF69-431B-9153-1FF0DEF8F613")]
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [ComImport]
     public interface IAecDatabase : AXDBLib.IAcadDatabase
     {
@@ -31,7 +31,7 @@ namespace AecXBase
 
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(67072)]
-        [TypeLibFunc(1024)]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         void Init([In][MarshalAs(UnmanagedType.Interface)] AXDBLib.AcadDatabase AcadDatabaseObject);
     }
 }

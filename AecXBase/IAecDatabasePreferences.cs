@@ -5,13 +5,13 @@ using System.Runtime.InteropServices;
 namespace AecXBase
 {
     [Guid("E8BFE369-BF69-431B-9153-1FF0DEF8F613")]
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [ComImport]
     public interface IAecDatabasePreferences : AXDBLib.IAcadDatabasePreferences
     {
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(73984)]
-        [TypeLibFunc(1024)]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         void Init([In][MarshalAs(UnmanagedType.Interface)] AXDBLib.AcadDatabase AcadDatabaseObject);
     }
 }

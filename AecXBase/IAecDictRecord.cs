@@ -4,7 +4,7 @@ using System.Runtime.InteropServices;
 
 namespace AecXBase
 {
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("E8BFE325-BF69-431B-9153-1FF0DEF8F613")]
     [ComImport]
     public interface IAecDictRecord : IAecObject
@@ -27,7 +27,7 @@ namespace AecXBase
         AXDBLib.AcadDictionary GetExtensionDictionary();
 
         [DispId(1141)]
-        [TypeLibFunc(64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Erase();
     }

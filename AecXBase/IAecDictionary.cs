@@ -5,7 +5,7 @@ using System.Runtime.InteropServices;
 
 namespace AecXBase
 {
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("E8BFE32B-BF69-431B-9153-1FF0DEF8F613")]
     [ComImport]
     public interface IAecDictionary : AXDBLib.IAcadObject, IEnumerable
@@ -28,12 +28,12 @@ namespace AecXBase
         AXDBLib.AcadDictionary GetExtensionDictionary();
 
         [DispId(1141)]
-        [TypeLibFunc(64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Erase();
 
         [MethodImpl(MethodImplOptions.InternalCall)]
-        [TypeLibFunc(1024)]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [DispId(-4)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         IEnumerator GetEnumerator();

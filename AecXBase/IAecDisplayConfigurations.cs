@@ -5,7 +5,7 @@ using System.Runtime.InteropServices;
 namespace AecXBase
 {
     [ComImport]
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("E8BFE3A3-BF69-431B-9153-1FF0DEF8F613")]
     public interface IAecDisplayConfigurations : IAecDictionary
     {
@@ -26,13 +26,13 @@ namespace AecXBase
         [return: MarshalAs(UnmanagedType.Interface)]
         AXDBLib.AcadDictionary GetExtensionDictionary();
 
-        [TypeLibFunc(64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [DispId(1141)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Erase();
 
         [DispId(-4)]
-        [TypeLibFunc(1024)]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         IEnumerator GetEnumerator();
@@ -50,7 +50,7 @@ namespace AecXBase
         void Rename([In][MarshalAs(UnmanagedType.BStr)] string OrigName, [In][MarshalAs(UnmanagedType.BStr)] string NewName);
 
         [MethodImpl(MethodImplOptions.InternalCall)]
-        [TypeLibFunc(1024)]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [DispId(0)]
         [return: MarshalAs(UnmanagedType.Interface)]
         AecDisplayConfiguration Item([In][MarshalAs(UnmanagedType.Struct)] object Index);
@@ -58,11 +58,11 @@ namespace AecXBase
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(82176)]
         [return: MarshalAs(UnmanagedType.Interface)]
-        [TypeLibFunc(1024)]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         AecDisplayConfiguration Add([In][MarshalAs(UnmanagedType.BStr)] string Name);
 
         [MethodImpl(MethodImplOptions.InternalCall)]
-        [TypeLibFunc(1024)]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [DispId(82177)]
         void Import([In][MarshalAs(UnmanagedType.BStr)] string Filename, [In][MarshalAs(UnmanagedType.BStr)] string DisplayConfigurationName);
     }

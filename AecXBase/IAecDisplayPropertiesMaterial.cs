@@ -4,7 +4,7 @@ namespace AecXBase
     using System.Runtime.CompilerServices;
     using System.Runtime.InteropServices;
 
-    [ComImport, Guid("E8BFE3B7-BF69-431B-9153-1FF0DEF8F613"), TypeLibType(0x1040)]
+    [ComImport, Guid("E8BFE3B7-BF69-431B-9153-1FF0DEF8F613"), TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IAecDisplayPropertiesMaterial : IAecDisplayProperties
     {
         [DispId(0x402), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
@@ -16,7 +16,7 @@ namespace AecXBase
         [return: MarshalAs(UnmanagedType.Interface)]
         [DispId(0x409), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         AXDBLib.AcadDictionary GetExtensionDictionary();
-        [DispId(0x475), TypeLibFunc(0x40), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [DispId(0x475), TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void Erase();
     }
 }

@@ -6,7 +6,7 @@ using System.Runtime.InteropServices;
 namespace AecXBase
 {
     [Guid("E8BFE3C5-BF69-431B-9153-1FF0DEF8F613")]
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [ComImport]
     public interface IAecDisplayThemeStyle : IAecDictRecord
     {
@@ -28,7 +28,7 @@ namespace AecXBase
         global::AXDBLib.AcadDictionary GetExtensionDictionary();
 
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
-        [TypeLibFunc(64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [DispId(1141)]
         void Erase();
     }

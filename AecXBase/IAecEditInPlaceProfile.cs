@@ -8,7 +8,7 @@ namespace AecXBase
 {
     [Guid("E8BFE393-BF69-431B-9153-1FF0DEF8F613")]
     [ComImport]
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IAecEditInPlaceProfile : IAecGeo
     {
         [DispId(1026)]
@@ -29,7 +29,7 @@ namespace AecXBase
         AcadDictionary GetExtensionDictionary();
 
         [DispId(1141)]
-        [TypeLibFunc(64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
         void Erase();
 

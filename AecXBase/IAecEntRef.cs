@@ -6,7 +6,7 @@ using AXDBLib;
 
 namespace AecXBase
 {
-    [TypeLibType(4160)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     [Guid("E8BFE30D-BF69-431B-9153-1FF0DEF8F613")]
     [ComImport]
     public interface IAecEntRef : IAecBlockRef
@@ -29,7 +29,7 @@ namespace AecXBase
         AcadDictionary GetExtensionDictionary();
 
         [DispId(1141)]
-        [TypeLibFunc(64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
         void Erase();
 

@@ -10,7 +10,7 @@ namespace AecXBase
     
     [Guid("E8BFE377-BF69-431B-9153-1FF0DEF8F613")]
     [ComImport()]
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IAecLayerKeyStyle : IAecDictRecord
     {
         
@@ -33,18 +33,18 @@ namespace AecXBase
         AcadDictionary GetExtensionDictionary();
         
         [DispId(1141)]
-        [TypeLibFunc(((short)(64)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Erase();
         
         [DispId(75776)]
-        [TypeLibFunc(((short)(1024)))]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.BStr)]
         string ExpandKey([In(), MarshalAs(UnmanagedType.BStr)] string Key);
         
         [DispId(75777)]
-        [TypeLibFunc(((short)(1024)))]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         AcadLayer GenerateLayer([In(), MarshalAs(UnmanagedType.BStr)] string Key);

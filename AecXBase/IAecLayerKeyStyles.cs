@@ -13,7 +13,7 @@ namespace AecXBase
     [Guid("E8BFE379-BF69-431B-9153-1FF0DEF8F613")]
     [ComImport()]
     [DefaultMember("Item")]
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IAecLayerKeyStyles : IAecDictionary
     {
         
@@ -36,12 +36,12 @@ namespace AecXBase
         AcadDictionary GetExtensionDictionary();
         
         [DispId(1141)]
-        [TypeLibFunc(((short)(64)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Erase();
         
         [DispId(-4)]
-        [TypeLibFunc(((short)(1024)))]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAsAttribute(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, C" +
             "ustomMarshalers, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3" +
@@ -61,13 +61,13 @@ namespace AecXBase
         void Rename([In(), MarshalAs(UnmanagedType.BStr)] string OrigName, [In(), MarshalAs(UnmanagedType.BStr)] string NewName);
         
         [DispId(0)]
-        [TypeLibFunc(((short)(1024)))]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         AecLayerKeyStyle Item([MarshalAs(UnmanagedType.Struct), In()] object Index);
         
         [DispId(75520)]
-        [TypeLibFunc(((short)(1024)))]
+        [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         AecLayerKeyStyle Add([In(), MarshalAs(UnmanagedType.BStr)] string Name);

@@ -10,7 +10,7 @@ namespace AecXBase
     
     [Guid("E8BFE317-BF69-431B-9153-1FF0DEF8F613")]
     [ComImport()]
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
     public interface IAecLayoutCurve : IAecLayoutTool
     {
         
@@ -33,7 +33,7 @@ namespace AecXBase
         AcadDictionary GetExtensionDictionary();
         
         [DispId(1141)]
-        [TypeLibFunc(((short)(64)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Erase();
         

@@ -6,7 +6,7 @@ using AXDBLib;
 namespace AecXBase
 {
 	[Guid("E8BFE31B-BF69-431B-9153-1FF0DEF8F613")]
-	[TypeLibType(4160)]
+	[TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
 	[ComImport]
 	public interface IAecLayoutGrid2D : IAecCellLayoutTool
 	{
@@ -27,7 +27,7 @@ namespace AecXBase
 		[return: MarshalAs(UnmanagedType.Interface)]
 		AcadDictionary GetExtensionDictionary();
 
-		[TypeLibFunc(64)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		[DispId(1141)]
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		void Erase();

@@ -8,18 +8,18 @@ using System.Runtime.InteropServices.CustomMarshalers;
 namespace AecXBase
 {
 	[Guid("E8BFE353-BF69-431B-9153-1FF0DEF8F613")]
-	[TypeLibType(4160)]
+	[TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
 	[DefaultMember("Item")]
 	[ComImport]
 	public interface IAecLayoutGrid2DXNodes : IAecLayoutGrid2DNodes
 	{
-		[TypeLibFunc(1024)]
+		[TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
 		[DispId(0)]
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[return: MarshalAs(UnmanagedType.Interface)]
 		AecLayoutNode Item([In][MarshalAs(UnmanagedType.Struct)] object Index);
 
-		[TypeLibFunc(1024)]
+		[TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(-4)]
 		[return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalTypeRef = typeof(EnumeratorToEnumVariantMarshaler))]

@@ -9,17 +9,17 @@ namespace AecXBase
 {
 	[DefaultMember("Item")]
 	[Guid("E8BFE357-BF69-431B-9153-1FF0DEF8F613")]
-	[TypeLibType(4160)]
+	[TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
 	[ComImport]
 	public interface IAecLayoutGrid2DYNodes : IAecLayoutGrid2DNodes
 	{
-		[TypeLibFunc(1024)]
+		[TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
 		[DispId(0)]
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[return: MarshalAs(UnmanagedType.Interface)]
 		AecLayoutNode Item([In][MarshalAs(UnmanagedType.Struct)] object Index);
 
-		[TypeLibFunc(1024)]
+		[TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
 		[DispId(-4)]
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalTypeRef = typeof(EnumeratorToEnumVariantMarshaler))]

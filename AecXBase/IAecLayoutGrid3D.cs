@@ -5,7 +5,7 @@ using AXDBLib;
 
 namespace AecXBase
 {
-	[TypeLibType(4160)]
+	[TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
 	[Guid("E8BFE31F-BF69-431B-9153-1FF0DEF8F613")]
 	[ComImport]
 	public interface IAecLayoutGrid3D : IAecVolumeLayoutTool
@@ -27,7 +27,7 @@ namespace AecXBase
 		[return: MarshalAs(UnmanagedType.Interface)]
 		AcadDictionary GetExtensionDictionary();
 
-		[TypeLibFunc(64)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(1141)]
 		void Erase();

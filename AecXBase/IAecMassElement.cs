@@ -9,7 +9,7 @@ namespace AecXBase
 {
 	[ComImport]
 	[Guid("E8BFE30F-BF69-431B-9153-1FF0DEF8F613")]
-	[TypeLibType(4160)]
+	[TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
 	public interface IAecMassElement : IAecGeo
 	{
 		[DispId(1026)]
@@ -26,7 +26,7 @@ namespace AecXBase
 		AcadDictionary GetExtensionDictionary();
 
 		[DispId(1141)]
-		[TypeLibFunc(64)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		void Erase();
 
 		[DispId(1285)]

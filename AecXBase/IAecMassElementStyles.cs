@@ -10,7 +10,7 @@ namespace AecXBase
 	[ComImport]
 	[Guid("E8BFE399-BF69-431B-9153-1FF0DEF8F613")]
 	[DefaultMember("Item")]
-	[TypeLibType(4160)]
+	[TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
 	public interface IAecMassElementStyles : IAecDictionary
 	{
 		[DispId(1026)]
@@ -27,11 +27,11 @@ namespace AecXBase
 		AcadDictionary GetExtensionDictionary();
 
 		[DispId(1141)]
-		[TypeLibFunc(64)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		void Erase();
 
 		[DispId(-4)]
-		[TypeLibFunc(1024)]
+		[TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
 		[return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
 		System.Collections.IEnumerator GetEnumerator();
 
@@ -45,12 +45,12 @@ namespace AecXBase
 		void Rename([In][MarshalAs(UnmanagedType.BStr)] string OrigName, [In][MarshalAs(UnmanagedType.BStr)] string NewName);
 
 		[DispId(0)]
-		[TypeLibFunc(1024)]
+		[TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
 		[return: MarshalAs(UnmanagedType.Interface)]
 		AecMassElementStyle Item([In][MarshalAs(UnmanagedType.Struct)] object Index);
 
 		[DispId(81408)]
-		[TypeLibFunc(1024)]
+		[TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
 		[return: MarshalAs(UnmanagedType.Interface)]
 		AecMassElementStyle Add([In][MarshalAs(UnmanagedType.BStr)] string Name);
 	}

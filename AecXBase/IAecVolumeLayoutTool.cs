@@ -6,7 +6,7 @@ using AXDBLib;
 namespace AecXBase
 {
 	[ComImport]
-	[TypeLibType((short)4160)]
+	[TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FDual)]
 	[Guid("E8BFE31D-BF69-431B-9153-1FF0DEF8F613")]
 	public interface IAecVolumeLayoutTool : IAecCellLayoutTool
 	{
@@ -28,7 +28,7 @@ namespace AecXBase
 		AcadDictionary GetExtensionDictionary();
 
 		[DispId(1141)]
-		[TypeLibFunc((short)64)]
+		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		void Erase();
 
