@@ -57,12 +57,12 @@ namespace AecXBase
         [DispId(0)]
         [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [return: MarshalAs(UnmanagedType.Interface)]
-        new AecDisplayThemeStyle Item([In][MarshalAs(UnmanagedType.Struct)] object Index);
+        AecDisplayThemeStyle Item([In][MarshalAs(UnmanagedType.Struct)] object Index);
 
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
         [TypeLibFunc(TypeLibFuncFlags.FNonBrowsable)]
         [DispId(87296)]
         [return: MarshalAs(UnmanagedType.Interface)]
-        new AecDisplayThemeStyle Add([In][MarshalAs(UnmanagedType.BStr)] string Name);
+        AecDisplayThemeStyle Add([In][MarshalAs(UnmanagedType.BStr)] string Name);
     }
 }
