@@ -10,8 +10,6 @@ using Autodesk.AutoCAD.DatabaseServices;
 using Autodesk.AutoCAD.Runtime;
 using Autodesk.AutoCAD.EditorInput;
 
-using ACET = Autodesk.AutoCAD.EditorInput;
-
 namespace ContentManager
 {	
 	public class CMDialog : System.Windows.Forms.Form
